@@ -1,0 +1,50 @@
+Partial Class frmDane
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents txtPamiecB As System.Windows.Forms.Label
+    Public WithEvents fraPamiec As System.Windows.Forms.GroupBox
+    Public WithEvents cmdZamien31 As System.Windows.Forms.Button
+    Public WithEvents cmdWprowadzDane As System.Windows.Forms.Button
+    Public WithEvents cmdZamien12 As System.Windows.Forms.Button
+    Public WithEvents optPamiecC As System.Windows.Forms.RadioButton
+    Public WithEvents cmdZamien23 As System.Windows.Forms.Button
+    Public WithEvents optPamiecB As System.Windows.Forms.RadioButton
+    Public WithEvents optPamiecA As System.Windows.Forms.RadioButton
+    Public WithEvents lblPamiec As System.Windows.Forms.Label
+    Public WithEvents cboOsoby As System.Windows.Forms.ComboBox
+    Public WithEvents cboBiezacaPamiec As System.Windows.Forms.ComboBox
+    Public WithEvents fraDaneOsob As System.Windows.Forms.Panel
+    Public WithEvents txtKomentarz As System.Windows.Forms.TextBox
+    Public WithEvents lblKomentarz As System.Windows.Forms.Label
+    Friend WithEvents Czas As System.Windows.Forms.DateTimePicker
+    Public WithEvents cboDomy As System.Windows.Forms.ComboBox
+    Public WithEvents cmdCzasNieokreślony As System.Windows.Forms.Button
+    Public WithEvents txtPlec As System.Windows.Forms.TextBox
+    Public WithEvents txtImie As System.Windows.Forms.TextBox
+    Public WithEvents txtNazwisko As System.Windows.Forms.TextBox
+    Public WithEvents cmdCzasZegarowy As System.Windows.Forms.Button
+    Public WithEvents lblDomy As System.Windows.Forms.Label
+    Public WithEvents lblNazwisko As System.Windows.Forms.Label
+    Public WithEvents lblImie As System.Windows.Forms.Label
+    Public WithEvents lblPlec As System.Windows.Forms.Label
+    Public WithEvents lblCzas As System.Windows.Forms.Label
+    Public WithEvents lblData As System.Windows.Forms.Label
+    Public WithEvents fraDaneMiast As System.Windows.Forms.Panel
+    Public WithEvents chkGMT As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDlugStopien As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtDlugMinuty As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtSzerStopien As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtSzerMinuty As System.Windows.Forms.NumericUpDown
+    Public WithEvents cmdStrefyTowns5 As System.Windows.Forms.Button
+    Public WithEvents cmdStrefyTowns4 As System.Windows.Forms.Button
+    Public WithEvents cmdStrefyTowns2 As System.Windows.Forms.Button
+    Public WithEvents txtStrefa As System.Windows.Forms.TextBox
+    Public WithEvents cmdStrefyTowns3 As System.Windows.Forms.Button
+    Public WithEvents txtNS As System.Windows.Forms.TextBox
+    Public WithEvents txtWE As System.Windows.Forms.TextBox
+    Public WithEvents txtPanstwo As System.Windows.Forms.TextBox
+    Public WithEvents txtMiasto As System.Windows.Forms.TextBox
+    Public WithEvents txtStrefyTowns5 As System.Windows.Forms.TextBox
+    Public WithEvents txtStrefyTowns4 As System.Windows.Forms.TextBox
+    Public WithEvents txtStrefyTowns3 As System.Windows.Forms.TextBox
+End Class
