@@ -1,0 +1,2 @@
+' The program keeps its state in module globals, so the tests run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
