@@ -73,7 +73,7 @@ Public Class FrmAspektyK
             lblAspekt1.Text = "DO PLANETOID" : formDruk = formDruk & "do planetoid "
         ElseIf lw = "q" Then
             lblAspekt1.Text = "DO PUNKTÓW ARABSKICH" : formDruk = formDruk & "do radixu "
-        ElseIf lw = "m" And Not Left(horoskop, 11) = "okresharmon" Then
+        ElseIf lw = "m" And Not Microsoft.VisualBasic.Left(horoskop, 11) = "okresharmon" Then
             lblAspekt1.Text = "DO MIDPUNKTÓW" : formDruk = formDruk & "do pkt arabskich "
         ElseIf horoskop = "okresharmontra" Then
             lblAspekt1.Text = "do wybranych midpunktów natalnych - harmoniczna" & Str(har)

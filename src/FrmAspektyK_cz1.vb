@@ -67,7 +67,7 @@ Partial Public Class FrmAspektyK
                 End If
                 ' When sd ends in C or c, cusps 1 and 10 are measured from natal points 13 and 14
                 ' instead.
-                If Right(sd, 1) = "C" Or Right(sd, 1) = "c" Then
+                If Microsoft.VisualBasic.Right(sd, 1) = "C" Or Microsoft.VisualBasic.Right(sd, 1) = "c" Then
                     xv(i, 1) = s(i) - sA(13) : xv(i, 10) = s(i) - sA(14)
                 End If
             Next
@@ -177,7 +177,7 @@ Partial Public Class FrmAspektyK
                         If bezdom <> "t" Then
                             For j As Short = 1 To 12 : xy(i, j) = s(i) - xA(j) : Next
                         End If
-                        If Right(sd, 1) = "C" Or Right(sd, 1) = "c" Then
+                        If Microsoft.VisualBasic.Right(sd, 1) = "C" Or Microsoft.VisualBasic.Right(sd, 1) = "c" Then
                             xy(i, 1) = s(i) - sA(13) : xy(i, 10) = s(i) - sA(14)
                         End If
                     End If
@@ -408,11 +408,11 @@ Partial Public Class FrmAspektyK
         If cykl = 4 And Not dzien = h1 - 15 * (lx = 1) Then
             ' Right(Str(x), Len - 1) drops the leading space that Str gives positive numbers, so
             ' Str(7) = " 7" becomes "7".
-            wyraz0 = Right(Str(h1 - 15 * (lx = 1)), Len(Str(h1 - 15 * (lx = 1))) - 1) & "." & Mid(ng, 2 * mes + 1, 2)
+            wyraz0 = Microsoft.VisualBasic.Right(Str(h1 - 15 * (lx = 1)), Len(Str(h1 - 15 * (lx = 1))) - 1) & "." & Mid(ng, 2 * mes + 1, 2)
             dzien = h1 - 15 * (lx = 1)
         ElseIf cykl = 5 And Not dzien = des Then
             SprawdzDzienTygodnia(des, mes, ys)
-            wyraz0 = Right(Str(des), Len(Str(des)) - 1) & " " & Mid(dtyg, dt + 1, 1)
+            wyraz0 = Microsoft.VisualBasic.Right(Str(des), Len(Str(des)) - 1) & " " & Mid(dtyg, dt + 1, 1)
             If dt = 5 Then wyraz0 = wyraz0 & "t"
             dzien = des
         ElseIf cykl = 6 And Not g = gs Then

@@ -317,8 +317,8 @@ Partial Module Proced
         s(19) = vx
     End Sub
 
-    ' Procedure to calculate celestial coordinates of cusps of houses.
-    Sub ObliczDomy()
+    ' Procedure to calculate local sidereal time lc (degrees) and lg (hours) for the cusps of houses.
+    Sub czasgw()
         datajul()
 
         ' Julian centuries since J2000.
@@ -338,6 +338,5 @@ Partial Module Proced
         ' Sidereal time in hours: 360 degrees map to 24.
         lg = lc / 15
         If sc = "m" Then rownanieCzasu(1)
-        ObliczAscendent()
     End Sub
 End Module

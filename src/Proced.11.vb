@@ -89,7 +89,7 @@ Partial Module Proced
                 ' is printed for exactly 0.
                 x = 60 * (x1 - Int(x1)) : Deklar.c(j) = Int(60 * (x - Int(x)) + 0.5) : Deklar.a(j) = Int(x1) : Deklar.b(j) = Int(x)
 
-                acd(5)
+                acd(j)
                 hName("Astrolog1")
                 hprint(Mid(pla, j, 1), graph) : kredka(16)
                 hName("Arial")

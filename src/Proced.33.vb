@@ -223,7 +223,7 @@ Partial Module Proced
 
     Public Sub hlinprzer(ByVal m1 As Double, ByVal n1 As Double, ByVal m2 As Double, ByVal n2 As Double,
                      ByVal graph As Graphics)
-        Dim x1, y1, x2, y2 As Double
+        Dim x1, y1, x2, y2 As Single
 
         ' This overwrites the shared barwa, so later lines stay black too.
         If kolor = 0 Then barwa = Color.Black
@@ -266,7 +266,7 @@ Partial Module Proced
 
     Public Sub hlindot(ByVal m1 As Double, ByVal n1 As Double, ByVal m2 As Double, ByVal n2 As Double,
                        ByVal graph As Graphics)
-        Dim x1, y1, x2, y2 As Double
+        Dim x1, y1, x2, y2 As Single
 
         If kolor = 0 Then barwa = Color.Black
         x1 = m1 : x2 = m2 : y1 = n1 : y2 = n2
@@ -305,7 +305,7 @@ Partial Module Proced
 
     Public Sub hline(ByVal m1 As Double, ByVal n1 As Double, ByVal m2 As Double, ByVal n2 As Double,
                      ByVal graph As Graphics)
-        Dim x1, y1, x2, y2 As Double
+        Dim x1, y1, x2, y2 As Single
         x1 = m1 : x2 = m2 : y1 = n1 : y2 = n2
         x1 = x1 + 7 - 600 * CShort(AktForm > 2) : x2 = x2 + 7 - 600 * CShort(AktForm > 2)
         If AktForm = 1 Or AktForm = 3 Then

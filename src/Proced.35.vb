@@ -38,7 +38,7 @@ Partial Module Proced
         grubosc = 1
         If ter And typ = 1 Then
             If odkryj = "ciagly" Then
-                hDrawTer(graph)
+                termy(graph)
             Else
                 termy(graph)
             End If

@@ -1590,8 +1590,8 @@ jump1:
                         If typ > 1 And (Not amcB And (q = 13 Or q = 14) Or bezdom2 = "t" And q = 2) Then Continue For
                         If typ = 1 And (q = 6 And Not okA6 Or q = 9 And Not okA9 Or q = 10 And Not okA10 Or q = 11 And Not okA11 Or q = 12 And Not okA12 Or (q = 13 Or q = 14) And Not amcA Or (q = 15 Or q = 18) And Not okA15 Or q = 16 And Not okA16 Or q = 17 And Not okA17) Then Continue For
                         If typ > 1 And (q = 6 And Not okB6 Or q = 9 And Not okB9 Or q = 10 And Not okB10 Or q = 11 And Not okB11 Or q = 12 And Not okB12 Or (q = 13 Or q = 14) And Not amcB Or (q = 15 Or q = 18) And Not okB15 Or q = 16 And Not okB16 Or q = 17 And Not okB17) Then Continue For
-                        ' Code 14 and code 17 pairs feed the four-point l0 = 19 figures.
-                        If av(q, p) = 14 Or av(q, p) = 17 Then k += 1 : a(k) = p : b(k) = q
+                        ' Code 14 and code 16 pairs feed the four-point l0 = 19 figures.
+                        If av(q, p) = 14 Or av(q, p) = 16 Then k += 1 : a(k) = p : b(k) = q
                     Next q
                 End If
             End If
@@ -1620,7 +1620,7 @@ jump1:
                     For r As Short = 1 To l
                         If q <> r Then
                             For i1 = 1 To l
-                                If i1 <> r And i1 <> q And av(fig(q), fig(r)) = 14 And (av(fig(q), fig(i1)) = 17 Or av(fig(q), fig(i1)) = 19) Then mark(q) = 1 : Exit For
+                                If i1 <> r And i1 <> q And av(fig(q), fig(r)) = 14 And (av(fig(q), fig(i1)) = 16 Or av(fig(q), fig(i1)) = 18) Then mark(q) = 1 : Exit For
                             Next i1
                         End If
                     Next r
@@ -1635,13 +1635,13 @@ jump1:
                 l2 = 0
                 For q As Short = 1 To l
                     For r As Short = q + 1 To l
-                        ' The four points are linked as follows: q to r at av = 19, q to i1 at
-                        ' av = 14, r to i2 at av = 14, and i1 to i2 at av = 17.
-                        If av(fig(q), fig(r)) = 19 Then
+                        ' The four points are linked as follows: q to r at av = 18, q to i1 at
+                        ' av = 14, r to i2 at av = 14, and i1 to i2 at av = 16.
+                        If av(fig(q), fig(r)) = 18 Then
                             For i1 = 1 To l
                                 If i1 <> q And i1 <> r Then
                                     For i2 = 1 To l
-                                        If i2 <> i1 And av(fig(q), fig(i1)) = 14 And av(fig(r), fig(i2)) = 14 And av(fig(i1), fig(i2)) = 17 Then
+                                        If i2 <> i1 And av(fig(q), fig(i1)) = 14 And av(fig(r), fig(i2)) = 14 And av(fig(i1), fig(i2)) = 16 Then
                                             l2 += 1
                                             pl(2, 1, l2) = fig(q) : pl(2, 2, l2) = fig(r) : pl(2, 3, l2) = fig(i1) : pl(2, 4, l2) = fig(i2)
                                         End If
@@ -1672,7 +1672,7 @@ jump1:
                         If typ > 1 And (Not amcB And (q = 13 Or q = 14) Or bezdom2 = "t" And q = 2) Then Continue For
                         If typ = 1 And (q = 6 And Not okA6 Or q = 9 And Not okA9 Or q = 10 And Not okA10 Or q = 11 And Not okA11 Or q = 12 And Not okA12 Or (q = 13 Or q = 14) And Not amcA Or (q = 15 Or q = 18) And Not okA15 Or q = 16 And Not okA16 Or q = 17 And Not okA17) Then Continue For
                         If typ > 1 And (q = 6 And Not okB6 Or q = 9 And Not okB9 Or q = 10 And Not okB10 Or q = 11 And Not okB11 Or q = 12 And Not okB12 Or (q = 13 Or q = 14) And Not amcB Or (q = 15 Or q = 18) And Not okB15 Or q = 16 And Not okB16 Or q = 17 And Not okB17) Then Continue For
-                        ' Code 14 pairs feed the l0 = 20 figures: q and r at av = 18, and i1
+                        ' Code 14 pairs feed the l0 = 20 figures: q and r at av = 17, and i1
                         ' at av = 14 to both.
                         If av(q, p) = 14 Then k += 1 : a(k) = p : b(k) = q
                     Next q
@@ -1703,7 +1703,7 @@ jump1:
                     For r As Short = 1 To l
                         If q <> r Then
                             For i1 = 1 To l
-                                If i1 <> r And (av(fig(q), fig(r)) = 14 Or av(fig(q), fig(r)) = 18) And (av(fig(q), fig(i1)) = 14 Or av(fig(q), fig(i1)) = 18) Then mark(q) = 1 : Exit For
+                                If i1 <> r And (av(fig(q), fig(r)) = 14 Or av(fig(q), fig(r)) = 17) And (av(fig(q), fig(i1)) = 14 Or av(fig(q), fig(i1)) = 17) Then mark(q) = 1 : Exit For
                             Next i1
                         End If
                     Next r
@@ -1719,7 +1719,7 @@ jump1:
                 For q As Short = 1 To l
                     For r As Short = q + 1 To l
                         For i1 = 1 To l
-                            If i1 <> q And i1 <> r And av(fig(q), fig(r)) = 18 And av(fig(q), fig(i1)) = 14 And av(fig(r), fig(i1)) = 14 Then
+                            If i1 <> q And i1 <> r And av(fig(q), fig(r)) = 17 And av(fig(q), fig(i1)) = 14 And av(fig(r), fig(i1)) = 14 Then
                                 l2 += 1
                                 pl(1, 1, l2) = fig(q) : pl(1, 2, l2) = fig(r) : pl(1, 3, l2) = fig(i1)
                             End If
@@ -1747,9 +1747,9 @@ jump1:
                         If typ > 1 And (Not amcB And (q = 13 Or q = 14) Or bezdom2 = "t" And q = 2) Then Continue For
                         If typ = 1 And (q = 6 And Not okA6 Or q = 9 And Not okA9 Or q = 10 And Not okA10 Or q = 11 And Not okA11 Or q = 12 And Not okA12 Or (q = 13 Or q = 14) And Not amcA Or (q = 15 Or q = 18) And Not okA15 Or q = 16 And Not okA16 Or q = 17 And Not okA17) Then Continue For
                         If typ > 1 And (q = 6 And Not okB6 Or q = 9 And Not okB9 Or q = 10 And Not okB10 Or q = 11 And Not okB11 Or q = 12 And Not okB12 Or (q = 13 Or q = 14) And Not amcB Or (q = 15 Or q = 18) And Not okB15 Or q = 16 And Not okB16 Or q = 17 And Not okB17) Then Continue For
-                        ' Code 18 pairs feed the l0 = 21 figures: q and r at av = 14, and i1
-                        ' at av = 17 to both.
-                        If av(q, p) = 18 Then k += 1 : a(k) = p : b(k) = q
+                        ' Code 17 pairs feed the l0 = 21 figures: q and r at av = 14, and i1
+                        ' at av = 16 to both.
+                        If av(q, p) = 17 Then k += 1 : a(k) = p : b(k) = q
                     Next q
                 End If
             End If
@@ -1778,7 +1778,7 @@ jump1:
                     For r As Short = 1 To l
                         If q <> r Then
                             For i1 = 1 To l
-                                If i1 <> r And (av(fig(q), fig(r)) = 17 Or av(fig(q), fig(r)) = 14) And (av(fig(q), fig(i1)) = 17 Or av(fig(q), fig(i1)) = 14) Then mark(q) = 1 : Exit For
+                                If i1 <> r And (av(fig(q), fig(r)) = 16 Or av(fig(q), fig(r)) = 14) And (av(fig(q), fig(i1)) = 16 Or av(fig(q), fig(i1)) = 14) Then mark(q) = 1 : Exit For
                             Next i1
                         End If
                     Next r
@@ -1794,7 +1794,7 @@ jump1:
                 For q As Short = 1 To l
                     For r As Short = q + 1 To l
                         For i1 = 1 To l
-                            If i1 <> q And i1 <> r And av(fig(q), fig(r)) = 14 And av(fig(q), fig(i1)) = 17 And av(fig(r), fig(i1)) = 17 Then
+                            If i1 <> q And i1 <> r And av(fig(q), fig(r)) = 14 And av(fig(q), fig(i1)) = 16 And av(fig(r), fig(i1)) = 16 Then
                                 l2 += 1
                                 pl(1, 1, l2) = fig(q) : pl(1, 2, l2) = fig(r) : pl(1, 3, l2) = fig(i1)
                             End If

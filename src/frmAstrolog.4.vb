@@ -108,7 +108,7 @@ Partial Public Class frmAstrolog
                     ' Clearing MdiParent after Show leaves the copy as a separate top-level
                     ' window.
                     zacmik.MdiParent = Nothing
-                ElseIf Left(horoskop, 9) = "kalendarz" Then
+                ElseIf Microsoft.VisualBasic.Left(horoskop, 9) = "kalendarz" Then
                     y = yp : m = mp : d = 1 : kopiuj = True : Dim czytuj As New frmKalendarz()
                     czytuj.ControlBox = True : czytuj.MaximizeBox = False : czytuj.Icon = New System.Drawing.Icon(Application.StartupPath + "\Astrolog.ico") : czytuj.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
                     czytuj.Text = kopia & "   " & Text

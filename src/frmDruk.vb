@@ -55,7 +55,7 @@ Public Class frmDruk
 
         ' And binds tighter than Or, so lw = "x" only matters together with horoskop "osoby". The
         ' other three reports always print landscape.
-        If Left(horoskop, 9) = "kalendarz" Or horoskop = "arabskieTab" Or horoskop = "gwiazdySfer" Or lw = "x" And horoskop = "osoby" Then
+        If Microsoft.VisualBasic.Left(horoskop, 9) = "kalendarz" Or horoskop = "arabskieTab" Or horoskop = "gwiazdySfer" Or lw = "x" And horoskop = "osoby" Then
             PrintDocument1.DefaultPageSettings.Landscape = True
         Else
             PrintDocument1.DefaultPageSettings.Landscape = False
@@ -535,7 +535,7 @@ Public Class frmDruk
                         New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xn, yn + pp1 * (ij - wierszPocz) + pp1 + 3))
                 End If
             End If
-        ElseIf Left(horoskop, 9) = "kalendarz" Then
+        ElseIf Microsoft.VisualBasic.Left(horoskop, 9) = "kalendarz" Then
             Dim Visible1 As Boolean = False
             Dim color1 As System.Drawing.Brush = System.Drawing.Brushes.White
             Dim ckol As String = "^_\]"
@@ -776,7 +776,7 @@ Public Class frmDruk
                             ElseIf TABKRODZ(d, n) = 17 Then
                                 ' The character that selects the colour is the second one, or the
                                 ' third when the text starts with a double quote.
-                                If Left(wyraz1, 1) = """" Then
+                                If Microsoft.VisualBasic.Left(wyraz1, 1) = """" Then
                                     wyraz3 = Mid(wyraz1, 3, 1)
                                 Else
                                     wyraz3 = Mid(wyraz1, 2, 1)

@@ -333,7 +333,7 @@ Public Class frmEdytor
             RichTextBox1.Text = linia1
             p = edytnum
             FileClose(p)
-        ElseIf Left(horoskop, 7) = "kontakt" And (osobaA1 = "Jan Kowalski" And osobaB1 = "Zofia Malinowska" Or osobaA1 = "Zofia Malinowska" And osobaB1 = "Jan Kowalski") Then
+        ElseIf Microsoft.VisualBasic.Left(horoskop, 7) = "kontakt" And (osobaA1 = "Jan Kowalski" And osobaB1 = "Zofia Malinowska" Or osobaA1 = "Zofia Malinowska" And osobaB1 = "Jan Kowalski") Then
             If horoskop = "kontaktKrot" Then
                 nazwapliku = Application.StartupPath & "\opisy\Kontaktowy1.txt"
             ElseIf horoskop = "kontaktStar" Then

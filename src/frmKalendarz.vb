@@ -819,6 +819,7 @@ Public Class frmKalendarz
             End If
 
             ' With Deklar.unic = 1, Deklar.dte is subtracted after Proced.dete runs.
+            Deklar.jd = Deklar.jde
             If Deklar.unic = 1 Then
                 Deklar.jd = Deklar.jde
                 Proced.dete()

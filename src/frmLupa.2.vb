@@ -184,9 +184,9 @@ Partial Public Class frmLupa
                 If drukuj And (tlo = 0 Or wydruk_mono) Then
                     ' In monochrome print only a 0.05° tick is drawn at each term boundary instead
                     ' of a coloured band.
-                    graph.DrawArc(kolor, kolo_terminow, xd - kKatu - 30 * stq, 0.05)
+                    graph.DrawArc(kolor, kolo_terminow, CSng(xd - kKatu - 30 * stq), 0.05!)
                 Else
-                    graph.DrawArc(kolor, kolo_terminow, xd - kKatu - 30 * stq, k)
+                    graph.DrawArc(kolor, kolo_terminow, CSng(xd - kKatu - 30 * stq), k)
                 End If
             Next
         Next
@@ -233,43 +233,14 @@ Partial Public Class frmLupa
 
         barwa = atrament
         grubosc = 2
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o0 = 1)), m0 + 7 - o0, n0 + 11 - o0, 2 * o0, 2 * o0)
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o1 = 1)), m0 + 7 - o1, n0 + 11 - o1, 2 * o1, 2 * o1)
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o0 = 1)), CSng(m0 + 7 - o0), CSng(n0 + 11 - o0), 2 * o0, 2 * o0)
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o1 = 1)), CSng(m0 + 7 - o1), CSng(n0 + 11 - o1), 2 * o1, 2 * o1)
         ' Leaves a 1-pixel width for whatever is drawn next.
         grubosc = 1
 
     End Sub
 
 
-    Private Sub dsLupa(ByVal graph As Graphics)
-        wspolrzgeogr()
-        hName("Arial")
-        hlocate(wiersz, 1)
-        hprint("dług.geogr.", graph)
-
-        ' True is -1, so a three-digit longitude starts one column to the left.
-        hlocate(wiersz, 17 + (Val(ad) >= 100))
-        hprint(ad, graph)
-        hSize(wf + 2) : hlocate(wiersz, 20)
-        hprint("°", graph)
-        hSize(wf) : hlocate(wiersz, 21.6)
-        hprint(bd, graph)
-        hlocate(wiersz, 24.6) : hName("Astrolog1") : hprint("@", graph) : hName("Arial")
-        hlocate(wiersz, 26.5) : hprint(dg, graph)
-        If lupa Then
-            hlocate(wiersz + 4, 1)
-        Else
-            hprint("", graph)
-        End If
-        hprint("szer.geogr.", graph)
-        hlocate(wiersz, 17) : hprint(ae, graph) : hSize(wf + 2)
-        hlocate(wiersz, 20) : hprint("°", graph) : hSize(wf)
-        hlocate(wiersz, 21.6)
-        hprint(be, graph)
-        hlocate(wiersz, 24.6) : hName("Astrolog1") : hprint("@", graph) : hName("Arial")
-        hlocate(wiersz, 26.5) : hprint(sg, graph)
-
-    End Sub
 
     ''' <summary>
     ''' Waits while gFlag is 1, redraws the lines once for any value other than 0 or 1, and returns
@@ -292,22 +263,6 @@ Partial Public Class frmLupa
     End Sub
 
 
-    ''' <summary>
-    ''' Axes 1 and 7 get width 6, axes 4 and 10 width 4, the rest width 2. The width goes back to 1
-    ''' afterwards.
-    ''' </summary>
-    Private Sub grubaLupa(ByVal i As Short, ByVal graph As Graphics)
-        kredka(16 + 4 * ((i = 1) Or (i = 7)) + 3 * ((i = 4) Or (i = 10)))
-        If (i = 1) Or (i = 7) Then
-            hgruba(6) : kredka(12)
-        ElseIf (i = 4) Or (i = 10) Then
-            hgruba(4) : kredka(13)
-        Else
-            hgruba(2) : kredka(16)
-        End If
-        hline(m3, n3, m4, n4, graph)
-        hgruba(1)
-    End Sub
 
 
     ''' <summary>

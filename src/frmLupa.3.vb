@@ -12,9 +12,9 @@ Partial Public Class frmLupa
 			
 			If (i = 6 Or i = 11 Or i = 12 Or i = 17) And (yy1 < -1 Or yy1 >= 2500) Then GoTo dalej
 			
-			If (Left(horoskop, 6) = "profek" Or horoskop = "antiscia") And (i = 6 Or (i > 8 And i < 13) Or i = 16 Or i = 17 Or i = 19) Then GoTo dalej
-			If i = 13 And bezdom1 <> "m" And Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo dalej
-			If i = 14 And bezdom1 <> "a" And Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo dalej
+			If (Microsoft.VisualBasic.Left(horoskop, 6) = "profek" Or horoskop = "antiscia") And (i = 6 Or (i > 8 And i < 13) Or i = 16 Or i = 17 Or i = 19) Then GoTo dalej
+			If i = 13 And bezdom1 <> "m" And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo dalej
+			If i = 14 And bezdom1 <> "a" And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo dalej
 			
 			If horoskop = "mundoskop" And (i = 13 Or i = 14 Or i = 16 Or i > 17) Then GoTo dalej
 			
@@ -22,16 +22,16 @@ Partial Public Class frmLupa
 			' decides who moves.
 			a(i) = 0
 10:         For n = 1 To i - 1
-				If n = 13 And bezdom1 <> "m" And Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo 20
-				If n = 14 And bezdom1 <> "a" And Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo 20
-				If (n = 6 And Not wysCer) Or (n = 12 And Not wysEri) Or (n = 16 And Not wysCzK) Or (n = 17 And Not wysChi) Or (n = 19 And Not wysVtx) Or (n = 20 And Not wysPkt) And Not (Left(horoskop, 6) = "profek") And Not (horoskop = "antiscia") Then GoTo 20
+				If n = 13 And bezdom1 <> "m" And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo 20
+				If n = 14 And bezdom1 <> "a" And Microsoft.VisualBasic.Left(horoskop, 6) <> "profek" And horoskop <> "antiscia" Then GoTo 20
+				If (n = 6 And Not wysCer) Or (n = 12 And Not wysEri) Or (n = 16 And Not wysCzK) Or (n = 17 And Not wysChi) Or (n = 19 And Not wysVtx) Or (n = 20 And Not wysPkt) And Not (Microsoft.VisualBasic.Left(horoskop, 6) = "profek") And Not (horoskop = "antiscia") Then GoTo 20
 				
 				If (n = 6 Or n = 11 Or n = 12 Or n = 17) And (yy1 < -1 Or yy1 >= 2500) Then GoTo 20
 				' Entries with s1 equal to 1000 are never treated as neighbours here.
 				If (n = 6 Or n = 11 Or n = 12 Or n = 17) And s1(n) = 1000 Then GoTo 20
 				If horoskop = "mundoskop" And (n = 13 Or n = 14 Or n = 16 Or n > 17) Then GoTo 20
 				
-				If (Left(horoskop, 6) = "profek" Or horoskop = "antiscia") And (n = 6 Or (n > 8 And n < 13) Or n = 16 Or n = 17 Or n = 19) Then GoTo 20
+				If (Microsoft.VisualBasic.Left(horoskop, 6) = "profek" Or horoskop = "antiscia") And (n = 6 Or (n > 8 And n < 13) Or n = 16 Or n = 17 Or n = 19) Then GoTo 20
 				
 				' VB converts True to -1, so each level already taken widens the clash gap: 8 for
 				' a(i)=0, 10 at 1, 14 at 3; items above 14 start at 7.

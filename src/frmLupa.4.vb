@@ -697,12 +697,12 @@ L17:
             ' offset as stb = 90 - xx1(1).
             qa(biez) = xx1(biez) - xx1(1) - 360 * Int((xx1(biez) - xx1(1)) / 360) + 90
             ' Both ends of the cusp line (inner circle o4, ring o3) are computed before
-            ' grubaLupa(biez).
+            ' gruba(biez).
             m4 = m0 - fnx(o4, qa(biez))
             n4 = n0 + fny(o4, qa(biez))
             m3 = m0 - fnx(o3, qa(biez))
             n3 = n0 + fny(o3, qa(biez))
-            Call grubaLupa(biez, graph)
+            Call gruba(biez, graph)
             ewka = (o1 + o2) / 2
             mx = m0 - fnx(ewka, 15 - xd + 30 * biez)
             ny = n0 + fny(ewka, 15 - xd + 30 * biez)
@@ -738,14 +738,14 @@ L17:
         If ter And horoskop <> "mundoskop" Then
             ' Every ring shares the centre (m0 + 7, n0 + 11). While grubosc is 2 the (2 - grubosc)
             ' term is 0, so the pen width is 2.
-            graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o0 = 1)), (m0 + 7) - (o0), (n0 + 11) - (o0), 2 * (o0), 2 * (o0))
+            graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o0 = 1)), CSng((m0 + 7) - (o0)), CSng((n0 + 11) - (o0)), 2 * (o0), 2 * (o0))
         End If
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o1 = 1)), (m0 + 7) - (o1), (n0 + 11) - (o1), 2 * (o1), 2 * (o1))
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o2 = 1)), (m0 + 7) - (o2), (n0 + 11) - (o2), 2 * (o2), 2 * (o2))
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o3 = 1)), (m0 + 7) - (o3), (n0 + 11) - (o3), 2 * (o3), 2 * (o3))
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o4 = 1)), (m0 + 7) - (o4), (n0 + 11) - (o4), 2 * (o4), 2 * (o4))
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o1 = 1)), CSng((m0 + 7) - (o1)), CSng((n0 + 11) - (o1)), 2 * (o1), 2 * (o1))
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o2 = 1)), CSng((m0 + 7) - (o2)), CSng((n0 + 11) - (o2)), 2 * (o2), 2 * (o2))
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o3 = 1)), CSng((m0 + 7) - (o3)), CSng((n0 + 11) - (o3)), 2 * (o3), 2 * (o3))
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o4 = 1)), CSng((m0 + 7) - (o4)), CSng((n0 + 11) - (o4)), 2 * (o4), 2 * (o4))
         If Strings.Left(horoskop, 6) = "profek" Or horoskop = "antiscia" Then
-            graph.DrawEllipse(New Pen(barwa, grubosc), (m0 + 7) - (o4 + 14 * wp), (n0 + 11) - (o4 + 14 * wp), 2 * (o4 + 14 * wp), 2 * (o4 + 14 * wp))
+            graph.DrawEllipse(New Pen(barwa, grubosc), CSng((m0 + 7) - (o4 + 14 * wp)), CSng((n0 + 11) - (o4 + 14 * wp)), 2 * (o4 + 14 * wp), 2 * (o4 + 14 * wp))
         End If
         grubosc = 1
         If ter And Not ved And horoskop <> "mundoskop" Then
@@ -933,7 +933,7 @@ L2:         Next i
         End If
         ' The inner circle is drawn last so it stays on top of the aspect lines and the fill, in
         ' black when printing.
-        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o4 = 1)), (m0 + 7) - (o4), (n0 + 11) - (o4), 2 * (o4), 2 * (o4))
+        graph.DrawEllipse(New Pen(barwa, grubosc - (2 - grubosc) * (o4 = 1)), CSng((m0 + 7) - (o4)), CSng((n0 + 11) - (o4)), 2 * (o4), 2 * (o4))
         grubosc = 1
     End Sub
 End Class

@@ -41,7 +41,7 @@ Partial Public Class frmLupa
                         barwa = Color.Lime
                     End If
                     pioro = New Pen(barwa, 2.0!)
-                    graph.DrawLine(pioro, mi + 7, ni + 11, mj + 7, nj + 11)
+                    graph.DrawLine(pioro, CSng(mi + 7), CSng(ni + 11), CSng(mj + 7), CSng(nj + 11))
                 ElseIf (klup = 4) Or (klup = 6) Or (klup = 7) Then
                     If kolor = 0 Then
                         barwa = Color.Black
@@ -50,7 +50,7 @@ Partial Public Class frmLupa
                     End If
                     pioro = New Pen(barwa, 2.0!)
                     pioro.DashStyle = Drawing2D.DashStyle.Dash
-                    graph.DrawLine(pioro, mi + 7, ni + 11, mj + 7, nj + 11)
+                    graph.DrawLine(pioro, CSng(mi + 7), CSng(ni + 11), CSng(mj + 7), CSng(nj + 11))
                 ElseIf klup = 13 Or klup = 15 Then
                     If kolor = 0 Then
                         barwa = Color.Black
@@ -59,7 +59,7 @@ Partial Public Class frmLupa
                     End If
                     pioro = New Pen(barwa, 2.0!)
                     pioro.DashStyle = Drawing2D.DashStyle.Dot
-                    graph.DrawLine(pioro, mi + 7, ni + 11, mj + 7, nj + 11)
+                    graph.DrawLine(pioro, CSng(mi + 7), CSng(ni + 11), CSng(mj + 7), CSng(nj + 11))
                 End If
             End If
         Next

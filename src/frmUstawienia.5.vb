@@ -267,7 +267,7 @@ Partial Public Class frmUstawienia
                     iDruk(23) = 3
                 ElseIf Me.cboAyanamsa.Text = "Fagan-Bradley" Then
                     iDruk(23) = 4
-                ElseIf Me.cboAyanamsa.Text = "Galaktyczny Równk 5° Sag" Then
+                ElseIf Me.cboAyanamsa.Text = "Galaktyczny Równik 5° Sag" Then
                     iDruk(23) = 5
                 End If
             End If

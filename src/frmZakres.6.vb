@@ -12,7 +12,7 @@ Partial Public Class frmZakres
     Private Sub zaznaczLinie()
         ' This local array hides the lbl filled in Load and is rebuilt on every call.
         Dim lbl(152) As NumericUpDown
-        Dim i As Short
+        Dim i, a, c As Short
         lbl(0) = lbl0
         lbl(1) = lbl1
         lbl(2) = lbl2

@@ -444,7 +444,7 @@ Partial Public Class frmZakres
                                 ' Str puts a space before non-negative numbers and Right keeps two
                                 ' characters, matching the record length of 2: 7 is stored as "
                                 ' 7", 12 as "12". A value of 100 or more loses its leading digits.
-                                zakresTab.zakresAspektu = Right(Str(zasp(k_, j_, i_, ik_)), 2)
+                                zakresTab.zakresAspektu = Microsoft.VisualBasic.Right(Str(zasp(k_, j_, i_, ik_)), 2)
                                 FilePut(zaknum, zakresTab, xx) : xx += 1
                             End If
 
@@ -456,7 +456,7 @@ Partial Public Class frmZakres
             iw(5) = iwt5                                               'aktualizacja tablicy i współczynnika oddziaływania
             kondom = iw(5) / 100
 
-            zakresTab.zakresAspektu = Right(Str(iwt5), 2)
+            zakresTab.zakresAspektu = Microsoft.VisualBasic.Right(Str(iwt5), 2)
             FilePut(zaknum, zakresTab, xx)
 
             ' Reset to 0 so the check before the next FileOpen does not close a number that may

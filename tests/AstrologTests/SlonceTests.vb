@@ -1,12 +1,15 @@
 Public Class SlonceTests
-    ' roboczySlonce sums the Earth's series level by level, petleplanet(1, 1, level) rows each: the first
-    ' row is the constant 1.75347046 rad and level 1 (the terms times tm) starts at row 65 with 6283.0758500 rad.
+    ' 2010-01-01 0h TT is JD 2455197.5; tm counts Julian millennia from J2000.0: (2455197.5 - 2451545) / 365250.
+    ' The Sun's geometric longitude then is 280.46 deg (Meeus' low-precision solar formula, done by hand),
+    ' so the Earth's heliocentric longitude that the series sums is 100.46 deg.
     <Fact>
-    Public Sub SeriaZiemiLezyPoziomamiWedlugPetli()
+    Public Sub SeriaZiemiDajeDlugoscZiemiDlaTm()
         Planety.WczytajPetle()
         Planety.WczytajSlonce()
-        Assert.Equal(175347046.0, tabplan1(1, 1))
-        Dim wiersz As Integer = petleplanet(1, 1, 0) + 1
-        Assert.Equal(628331966747.0, tabplan1(1, wiersz))
+        tm = (2455197.5 - 2451545.0) / 365250.0
+        Roboczy.roboczySlonce()
+        Dim stopnie As Double = p(1) * 180 / Math.PI
+        stopnie -= 360 * Int(stopnie / 360)
+        Assert.InRange(stopnie, 100.46 - 0.02, 100.46 + 0.02)
     End Sub
 End Class
