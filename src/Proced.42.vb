@@ -5,9 +5,9 @@ Partial Module Proced
 
     ''' <summary>
     ''' Kąty aspektów o kodach 1..18, w kolejności warstw zasp: 1-7 co 30° od koniunkcji do opozycji,
-    ''' 8 półkwintyl, 9 kwintyl, 10 tredecyl, 11 bikwintyl, 12 septyl,
-    ''' 13 półkwadrat, 14 nonagon, 15 półtorakwadrat (glify 8-15 w kk jak w frmSymbolAspekty),
-    ''' 16 półnonagon, 17 binonagon i 18 sentagon (rodzina nonagonu, orby z warstwy 14 - zakres).
+    ''' 8 półkwintyl, 9 kwintyl, 10 tredecyl, 11 bikwintyl, 12 septyl, 13 półkwadrat, 14 nonagon,
+    ''' 15 półtorakwadrat (glify 8-15 w kk jak w frmSymbolAspekty), 16 półnonagon, 17 binonagon,
+    ''' 18 sentagon (rodzina nonagonu, orby z warstwy 14, jak je wczytuje zakres).
     ''' </summary>
     Private ReadOnly kątAspektu() As Double = {0, 0, 30, 60, 90, 120, 150, 180, 36, 72, 108, 144, 360 / 7, 45, 40, 135, 20, 80, 100}
 
@@ -25,13 +25,11 @@ Partial Module Proced
     ''' najdokładniejszy. 0 - brak aspektu. odch - odchylenie od kąta aspektu w stopniach.
     ''' </summary>
     Private Function kodAspektu(ByVal i As Short, ByVal j As Short, ByVal p1 As Double, ByVal p2 As Double, ByRef odch As Double) As Byte
-        Dim odl As Double, k As Byte
-        odl = Math.Abs(p1 - p2) : odl -= 360 * Int(odl / 360)
-        If odl > 180 Then odl = 360 - odl
+        Dim k As Byte
         kodAspektu = 0 : odch = 360
         For k = 1 To 18
-            If Math.Abs(odl - kątAspektu(k)) < zasp(wh, i, j, k) And Math.Abs(odl - kątAspektu(k)) < odch Then
-                kodAspektu = k : odch = Math.Abs(odl - kątAspektu(k))
+            If odchylenie(p1, p2, k) < zasp(wh, i, j, k) And odchylenie(p1, p2, k) < odch Then
+                kodAspektu = k : odch = odchylenie(p1, p2, k)
             End If
         Next k
     End Function
@@ -90,6 +88,7 @@ Partial Module Proced
         Dim k As Byte
         Dim odch, x0, y0, x9, y9, sz, wy As Double
         Dim wiersze(20), kolumny(20) As Short
+        ' w horoskopie planetoid horoskop 1 to planetoidy pa(1..6), horoskop 2 - planety
         If Left(horoskop, 10) = "planetoidy" Then n = 6 Else n = 20
         For i = 1 To 27
             For j = 1 To 27
@@ -99,7 +98,7 @@ Partial Module Proced
         For k = 1 To 18 : trasp(k) = "" : Next k
         For k = 1 To 7 : ha(k) = 0 : Next k
         For i = 1 To n
-            For j = 1 To n
+            For j = 1 To 20
                 If s1(i) < 1000 And s2(j) < 1000 Then
                     k = kodAspektu(i, j, s1(i), s2(j), odch)
                     If k > 0 Then
@@ -114,15 +113,17 @@ Partial Module Proced
 
         ' obiekty pokazywane w wierszach (horoskop 2) i kolumnach (horoskop 1)
         r = 0 : c = 0
-        For i = 1 To n
-            If Left(horoskop, 10) = "planetoidy" Then
-                If Not (i = 1 And wysCer Or i = 6 And wysEri) Then r += 1 : wiersze(r) = i : c += 1 : kolumny(c) = i
-            ElseIf Not (i = 18 Or i = 6 And Not wysCer Or i = 12 And Not wysEri Or i = 16 And Not wysCzK _
-                Or i = 17 And Not wysChi Or i = 19 And Not wysVtx Or i = 20 And Not wysPkt) Then
-                If Not (bezdom2 = "t" And (i = 13 Or i = 14 Or i > 18) Or s2(i) >= 1000) Then r += 1 : wiersze(r) = i
-                If Not (bezdom1 = "t" And (i = 13 Or i = 14 Or i > 18) Or s1(i) >= 1000) Then c += 1 : kolumny(c) = i
-            End If
+        For i = 1 To 20
+            If i = 18 Or i = 6 And Not wysCer Or i = 12 And Not wysEri Or i = 16 And Not wysCzK _
+                Or i = 17 And Not wysChi Or i = 19 And Not wysVtx Or i = 20 And Not wysPkt Then Continue For
+            If Not (bezdom2 = "t" And (i = 13 Or i = 14 Or i > 18) Or s2(i) >= 1000) Then r += 1 : wiersze(r) = i
+            If n = 20 And Not (bezdom1 = "t" And (i = 13 Or i = 14 Or i > 18) Or s1(i) >= 1000) Then c += 1 : kolumny(c) = i
         Next i
+        If n = 6 Then
+            For i = 1 To 6
+                If Not (i = 1 And wysCer Or i = 6 And wysEri) Then c += 1 : kolumny(c) = i
+            Next i
+        End If
         ' wiersz i kolumna 0 to glify obiektów
         l1 = 19 - r : l2 = 19 - c
         If typ = 2 Then
@@ -150,11 +151,7 @@ Partial Module Proced
         Next j
         For i = 1 To r
             hlocate((y0 + wy * (i + 0.5) - 8) / 5.5 - 1, (x0 + sz / 2 - 5) / 7)
-            If Left(horoskop, 10) = "planetoidy" Then
-                barwa2(17) : hprint(Mid(planetoidy, wiersze(i), 1), graph)
-            Else
-                barwa2(wiersze(i)) : hprint(Mid(pla, wiersze(i), 1), graph)
-            End If
+            barwa2(wiersze(i)) : hprint(Mid(pla, wiersze(i), 1), graph)
         Next i
 
         For i = 1 To r
@@ -172,7 +169,7 @@ Partial Module Proced
                         Else
                             barwa = Color.LightGray
                         End If
-                        hprostokatpelny(x0 + sz * (j + 1), y0 + wy * (i + 1), x0 + sz * j, y0 + wy * i, graph)
+                        hprostokatpelny(x0 + sz * j, y0 + wy * i, x0 + sz * (j + 1), y0 + wy * (i + 1), graph)
                         barwa = Color.Black
                     Else
                         barwa1(k)

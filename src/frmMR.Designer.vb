@@ -92,7 +92,6 @@ Partial Class frmMR
         'Data
         '
         Me.Data.CalendarFont = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.Data.CalendarMonthBackground = System.Drawing.Color.Transparent
         Me.Data.CustomFormat = "  yyyy"
         Me.Data.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.Data.Format = System.Windows.Forms.DateTimePickerFormat.Custom

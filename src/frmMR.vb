@@ -305,6 +305,6 @@ Public Class frmMR
         Kalendarz.Height = CInt(458 * skalaY)
         Kalendarz.Left = CInt((Width - Kalendarz.Width) / 2)
         Kalendarz.Top = CInt((Height - Kalendarz.Height) / 2)
-        Kalendarz.Font = New Font(Kalendarz.Font.Name, 8.25, Kalendarz.Font.Style, Kalendarz.Font.Unit)
+        If Kalendarz.Font.Size <> 8.25 Then Kalendarz.Font = New Font(Kalendarz.Font.Name, 8.25, Kalendarz.Font.Style, Kalendarz.Font.Unit)
     End Sub
 End Class

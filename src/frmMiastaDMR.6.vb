@@ -337,7 +337,7 @@ Partial Public Class frmMiastaDMR
         Kalendarz.Height = 162 * skalaY
         Kalendarz.Left = (Me.Width - Kalendarz.Width) / 2
         Kalendarz.Top = 142 * skalaY
-        Kalendarz.Font = New Font(Kalendarz.Font.Name, 8.25, Kalendarz.Font.Style, Kalendarz.Font.Unit)
+        If Kalendarz.Font.Size <> 8.25 Then Kalendarz.Font = New Font(Kalendarz.Font.Name, 8.25, Kalendarz.Font.Style, Kalendarz.Font.Unit)
     End Sub
 
     Private Sub Kalendarz_DateSelected(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles Kalendarz.DateSelected

@@ -17,10 +17,8 @@ Module Start
         For Each kat As String In {"Osoby", "Koment", "Obrazy", "Obrazy_Pdf", "Opisy", "Zakres"}
             IO.Directory.CreateDirectory(Katalog & "\" & kat)
         Next
-        druknum1 = FreeFile()
-        FileOpen(druknum1, Katalog & "\druk0.prn", OpenMode.Output, OpenAccess.Write, OpenShare.Shared, -1)
-        BiezNum = FreeFile()
-        FileOpen(BiezNum, Katalog & "\Biezacy.dat", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 1542)
+        druknum1 = OtworzJakProgram(Katalog & "\druk0.prn", OpenMode.Output, OpenAccess.Write, -1)
+        BiezNum = OtworzJakProgram(Katalog & "\Biezacy.dat", OpenMode.Random, OpenAccess.ReadWrite, 1542)
         BiezacyRecord = 0
         sprawdz = False
         WczytajMiasta()
@@ -160,6 +158,8 @@ Module Start
         FileNum = FreeFile()
         FileOpen(FileNum, Katalog & "\Zakres\Zakres.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Shared, -1)
         Input(FileNum, spiszakres(0))
+        FileClose(FileNum)
+        FileNum = 0
         FileCopy(Katalog & "\Zakres\" & spiszakres(0) & ".dat", Katalog & "\zakres.dat")
         zakres()
         test = 0
@@ -308,10 +308,20 @@ Module Start
         okresowe = "n"
         odkryj = ""
         tabele = 0
-        BazaNum = FreeFile()
         bazadat = Katalog & "\osoby\" & spistemat(0) & ".dat"
-        FileOpen(BazaNum, bazadat, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 269)
+        BazaNum = OtworzJakProgram(bazadat, OpenMode.Random, OpenAccess.ReadWrite, 269)
     End Sub
+
+    Private ostatniNumer As Integer = 200
+
+    ' Visual Basic keeps each assembly's open files apart, and Main opens these files in the program's own
+    ' table; the runtime's opener takes that assembly. The numbers start above those FreeFile hands out.
+    Public Function OtworzJakProgram(plik As String, tryb As OpenMode, dostep As OpenAccess, dlugosc As Integer) As Integer
+        ostatniNumer += 1
+        GetType(FileSystem).GetMethod("vbIOOpenFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing,
+            New Object() {GetType(Proced).Assembly, ostatniNumer, plik, tryb, dostep, OpenShare.Shared, dlugosc})
+        Return ostatniNumer
+    End Function
 
     ' Proced.Main's reading of Miasta.dat and Towns.dat, record by record through odkodujMiasto and odkodujTown.
     Public Sub WczytajMiasta()
@@ -329,6 +339,8 @@ Module Start
             miasto(ab) = Miasta.miasto : miastosd(ab) = Miasta.stopnieDlug : miastomd(ab) = Miasta.minutyDlug
             miastoss(ab) = Miasta.stopnieSzer : miastoms(ab) = Miasta.minutySzer : miastost(ab) = Miasta.strefa
         Next
+        FileClose(miastaNum)
+        miastaNum = OtworzJakProgram(Katalog & "\Miasta.dat", OpenMode.Random, OpenAccess.ReadWrite, 35)
         miastaWczyt = 0
         zz = CShort(FileLen(Katalog & "\Towns.dat") / 84)
         LastTowns = zz
@@ -345,6 +357,8 @@ Module Start
             citydg(ab) = Towns.dlugGeog : cityss(ab) = Towns.stopnieSzer : cityms(ab) = Towns.minutySzer : citysg(ab) = Towns.szerGeog
             citys1(ab) = Towns.strefa1 : citys2(ab) = Towns.strefa2 : citys3(ab) = Towns.strefa3 : citys4(ab) = Towns.strefa4 : citys5(ab) = Towns.strefa5
         Next
+        FileClose(townsNum)
+        townsNum = OtworzJakProgram(Katalog & "\Towns.dat", OpenMode.Random, OpenAccess.ReadWrite, 84)
         townsWczyt = 0
     End Sub
 End Module
