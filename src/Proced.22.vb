@@ -293,6 +293,7 @@ Partial Module Proced
             If ojciec = "dane" Then frmDane.cboMiasta.Items.Add(cm)
             If ojciec = "miasta" Then frmMiasta.cboMiasta.Items.Add(cm)
             If ojciec = "miastaDMR" Then frmMiastaDMR.cboMiasta.Items.Add(cm)
+            If ojciec = "miastaMR" Then frmMiastaMR.cboMiasta.Items.Add(cm)
 
             CurrentRecord = CurrentRecord + 1
         Loop
@@ -304,6 +305,8 @@ Partial Module Proced
             frmMiasta.cboMiasta.Text = frmMiasta.cboMiasta.Items(0) : frmMiasta.cmdOK.Focus()
         ElseIf ojciec = "miastaDMR" Then
             frmMiastaDMR.cboMiasta.Text = frmMiastaDMR.cboMiasta.Items(0) : frmMiastaDMR.cmdOK.Focus()
+        ElseIf ojciec = "miastaMR" Then
+            frmMiastaMR.cboMiasta.Text = frmMiastaMR.cboMiasta.Items(0) : frmMiastaMR.cmdOK.Focus()
         End If
         miastaWczyt = 1
 

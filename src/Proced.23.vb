@@ -113,6 +113,8 @@ Partial Module Proced
                 frmMiasta.cboTown.Items.Add(linia) 'wyśw. rekordu
             ElseIf ojciec = "miastaDMR" Then
                 frmMiastaDMR.cboTown.Items.Add(linia) 'wyśw. rekordu
+            ElseIf ojciec = "miastaMR" Then
+                frmMiastaMR.cboTown.Items.Add(linia)
             End If
             CurrentRecord += 1
         Loop
@@ -123,6 +125,8 @@ Partial Module Proced
             frmMiasta.cboTown.Text = CStr(frmMiasta.cboTown.Items(0))
         ElseIf ojciec = "miastaDMR" Then
             frmMiastaDMR.cboTown.Text = CStr(frmMiastaDMR.cboTown.Items(0))
+        ElseIf ojciec = "miastaMR" Then
+            frmMiastaMR.cboTown.Text = CStr(frmMiastaMR.cboTown.Items(0))
         End If
         townWczyt = 1 'flaga 1- wczytano
     End Sub
@@ -167,6 +171,8 @@ Partial Module Proced
                 frmMiasta.cboTowns.Items.Add(linia) 'wyśw. rekordu
             ElseIf ojciec = "miastaDMR" Then
                 frmMiastaDMR.cboTowns.Items.Add(linia) 'wyśw. rekordu
+            ElseIf ojciec = "miastaMR" Then
+                frmMiastaMR.cboTowns.Items.Add(linia)
             End If
             CurrentRecord += 1
         Loop
@@ -177,6 +183,8 @@ Partial Module Proced
             frmMiasta.cboTowns.Text = CStr(frmMiasta.cboTowns.Items(0))
         ElseIf ojciec = "miastaDMR" Then
             frmMiastaDMR.cboTowns.Text = CStr(frmMiastaDMR.cboTowns.Items(0))
+        ElseIf ojciec = "miastaMR" Then
+            frmMiastaMR.cboTowns.Text = CStr(frmMiastaMR.cboTowns.Items(0))
         End If
         townsWczyt = 1 'flaga 1- wczytano
     End Sub

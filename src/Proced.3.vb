@@ -102,8 +102,9 @@ Sub dyspozytorzy(ByVal graph As System.Drawing.Graphics)
 
     ' When lw is "%" and ir1 is nonzero, each flag needs ip1 above its own threshold. For example,
     ' ip1 = 10 leaves wysCHI and wysLIL False and wysSED and lokERI True.
-    lokCER = lw <> "%" Or ir1 = 0
-    wysCHI = lw <> "%" Or ir1 = 0 Or ip1 > 11
+    ' Ceres (6) and Eris (12) without a position (1000) are left out as hidden ones are.
+    lokCER = (lw <> "%" Or ir1 = 0) And s1(12) < 1000
+    wysCHI = (lw <> "%" Or ir1 = 0 Or ip1 > 11) And s1(6) < 1000
     wysLIL = lw <> "%" Or ir1 = 0 Or ip1 > 10
     wysSED = lw <> "%" Or ir1 = 0 Or ip1 > 9
     lokERI = lw <> "%" Or ir1 = 0 Or ip1 > 8

@@ -149,7 +149,7 @@ Partial Module Proced
                     Input(druknum1, poz2)
                     prost = New Rectangle(x1 + 7 - x2, y1 + 11 - x2, 2 * x2, 2 * x2)
 
-                    If drukuj And (tlo = 0 Or wydruk_mono) Then
+                    If tlo = 0 Or drukuj And wydruk_mono Then
                         tlo1 = Brushes.White
                     Else
                         ' Colours repeat every four signs. A kolG outside 1..12 keeps the previous

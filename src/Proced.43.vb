@@ -276,7 +276,7 @@ Partial Module Proced
     ''' current row at column kol, with the same skip rules as the wheel.
     ''' </summary>
     Public Sub drukujPlanety(ByVal nr As Short, ByVal graph As Graphics, Optional ByVal kol As Double = 1)
-        Dim rok As Integer
+        Dim rok As Integer, odl, wyr As Double
         If nr = 1 Then rok = yy1 Else rok = yy2
         hName("Arial") : kredka(16) : hBold(False)
         hlocate(wiersz, kol)
@@ -294,6 +294,17 @@ Partial Module Proced
                 x1 = s2(i) : karet = kka2(i)
             End If
             If x1 = 1000 Then Continue For
+            ' Dom ciała (fi) obok jego znaku (da): wierzchołek, od którego ciało leży najbliżej
+            ' w kierunku znaków. Czytają je dyspozytorzy (planety w domach) i figury.
+            If i < 18 Then
+                fi(i) = 0 : odl = 360
+                For dom As Short = 1 To 12
+                    If bezdom = "t" Then Exit For
+                    If nr = 1 Then wyr = x1 - xx1(dom) Else wyr = x1 - xx2(dom)
+                    wyr -= 360 * Int(wyr / 360)
+                    If wyr < odl Then odl = wyr : fi(i) = dom
+                Next
+            End If
             drukujPozycje(i, 6, graph)
             kredka(9)
             hlocate(wiersz + 0.1, kolumna)

@@ -216,8 +216,6 @@ Partial Public Class frmAstrolog
             SprawdzStrefe(2)
             wloz = True : wpiszTytuł()
             frm1.Refresh()
-            ' Return skips the generic refresh below, which would clear the state set here.
-            Return
         ElseIf horoskop = "doradixu" Then
             blokspis = False : menuHide() : typ = 1
             If lw = "t" Then

@@ -92,7 +92,7 @@ Partial Public Class frmAstrolog
     Private Sub mnuKopia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuKopia.Click
         ' kopia is checked before it is incremented, so at most 255 copies open, each numbered in
         ' its title.
-        If kopia < 256 Then
+        If kopia < 255 Then
             ' While lupka is set, the menu item is disabled and no copy is made.
             If lupka Then
                 mnuKopia.Enabled = False : Exit Sub

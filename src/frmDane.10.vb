@@ -121,10 +121,10 @@ Partial Friend Class frmDane
                 ' Record count is file length / record size, e.g. 3500 / 35 = 100. It must fit in
                 ' a Short.
                 ostatniRekord = CShort(FileLen(Application.StartupPath & ("\Miasta.dat")) / 35)
-                FileOpen(FN, Application.StartupPath & ("\Roboczy.dat"), OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
+                FileOpen(FN, Application.StartupPath & ("\roboczy.dat"), OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
             Else
                 ostatniRekord = CShort(FileLen(Application.StartupPath & ("\Towns.dat")) / 84)
-                FileOpen(FN, Application.StartupPath & ("\Roboczy.dat"), OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 84)
+                FileOpen(FN, Application.StartupPath & ("\roboczy.dat"), OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 84)
             End If
             ' i walks every record of the source file, and j is the next free slot in Roboczy.dat.
             ' The chosen record is skipped, so later records move down by one and the file is

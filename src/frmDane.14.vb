@@ -80,6 +80,7 @@ Partial Friend Class frmDane
             Osoby.dzienur = Mid(ng, 2 * Data.Value.Day + 1, 2)
             Osoby.godzinaur = Mid(ng, 2 * Czas.Value.Hour + 1, 2)
             Osoby.minutyur = Mid(ng, 2 * Czas.Value.Minute + 1, 2)
+            Osoby.sekundyur = Mid(ng, 2 * Czas.Value.Second + 1, 2)
             If txtMiasto.Text = Nothing Then txtMiasto.Text = Space(24)
             Osoby.miasto = txtMiasto.Text
             If txtPanstwo.Text = Nothing Then txtPanstwo.Text = Space(24)

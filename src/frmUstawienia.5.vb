@@ -438,7 +438,7 @@ Partial Public Class frmUstawienia
         End If
         If zmianaZakresu Then
             For Each PliczekZakresu As String In Directory.GetFiles(Application.StartupPath & "\Zakres")
-                If System.IO.Path.GetFileName(PliczekZakresu) = ".old" Then
+                If System.IO.Path.GetExtension(PliczekZakresu) = ".old" Then
                     FileCopy(Application.StartupPath & "\Zakres\" & System.IO.Path.GetFileName(PliczekZakresu), _
                     Application.StartupPath & "\Zakres\" & System.IO.Path.GetFileNameWithoutExtension(PliczekZakresu) & ".dat")
                 End If

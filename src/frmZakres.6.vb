@@ -253,10 +253,10 @@ Partial Public Class frmZakres
         If wybraneTlo = Color.FromArgb(64, 64, 64) Then BackgroundImage = Nothing Else BackColor = Color.MidnightBlue
         forma = "Zakres"
         skalaFormy = lupka
-        wczytajPliki()
         ' zakresdat holds "start" only while the load steps below run, and is cleared further
         ' down.
         zakresdat = "start"
+        wczytajPliki()
         ' zaspt is a working copy of zasp covering all five chart types (ik 0..4), planet pairs
         ' 1..18 by 1..18, and aspect slots 1..18, in the order (chart type, row, column, aspect).
         ' Grid edits write only to zaspt.

@@ -15,7 +15,9 @@ Module Komunikaty
             If okno.GetType().Name.Contains("MessageBox") Then
                 Dim pole = okno.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Teksty.Add(okno.Text & ": " & If(pole Is Nothing, "", CStr(pole.GetValue(okno))))
-                okno.Close()
+                Dim przyciski = okno.GetType().GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim domyslny = okno.GetType().GetField("msgbox_default", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If przyciski Is Nothing Or domyslny Is Nothing Then okno.Close() Else CType(przyciski.GetValue(okno), Button())(CInt(domyslny.GetValue(okno)) \ 256).PerformClick()
             End If
         Next
     End Sub

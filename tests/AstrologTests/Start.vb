@@ -20,7 +20,8 @@ Module Start
         druknum1 = OtworzJakProgram(Katalog & "\druk0.prn", OpenMode.Output, OpenAccess.Write, -1)
         BiezNum = OtworzJakProgram(Katalog & "\Biezacy.dat", OpenMode.Random, OpenAccess.ReadWrite, 1542)
         BiezacyRecord = 0
-        sprawdz = False
+        ' porownaj, the licence comparison that the main window makes once, counts as made: the tests begin behind it.
+        sprawdz = True
         WczytajMiasta()
 
         townWczyt = 0
@@ -300,8 +301,13 @@ Module Start
             sysd = "Placidus"
         End If
         mt = "Warszawa" : mpol = "p" : l1m = 21 : l2m = 2 : dg = "E" : b1m = 52 : b2m = 12 : sg = "N" : tetka = "3" : ptw = "Polska"
-        If IO.File.Exists(Katalog & "\zegar.txt") Then zegczas()
-        TabeleStref()
+        If IO.File.Exists(Katalog & "\zegar.txt") Then
+            zegczas()
+            TabeleStref()
+        Else
+            TabeleStref()
+            zegzap()
+        End If
         astromapa = "Świat"
         horoskop = "menu"
         aw = "" : bw = "" : lw = ""
@@ -316,8 +322,13 @@ Module Start
 
     ' Visual Basic keeps each assembly's open files apart, and Main opens these files in the program's own
     ' table; the runtime's opener takes that assembly. The numbers start above those FreeFile hands out.
+    ' A file opened so once keeps its number: a second call hands the same number on.
+    Private otwarte As New Dictionary(Of String, Integer)
+
     Public Function OtworzJakProgram(plik As String, tryb As OpenMode, dostep As OpenAccess, dlugosc As Integer) As Integer
+        If otwarte.ContainsKey(plik) Then Return otwarte(plik)
         ostatniNumer += 1
+        otwarte(plik) = ostatniNumer
         GetType(FileSystem).GetMethod("vbIOOpenFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing,
             New Object() {GetType(Proced).Assembly, ostatniNumer, plik, tryb, dostep, OpenShare.Shared, dlugosc})
         Return ostatniNumer

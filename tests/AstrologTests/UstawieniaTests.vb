@@ -1,53 +1,175 @@
 Public Class UstawieniaTests
-    ' The settings window opens from the program's menu handler and Accept writes the chosen values:
-    ' the house system into domy.txt and the 32 settings into ustaw.txt (iDruk(2) is its second field).
+    ' Ustawienia → Użytkownika: Accept writes the house system into domy.txt and the 32 settings into
+    ' ustaw.txt (iDruk(2), the barren rays, is its second field), and the next chart reads them from sysd
+    ' and jałowy.
     <Fact>
     Public Sub AkceptujZapisujeWybraneUstawienia()
-        Dim katalog As String = Application.StartupPath
-        Dim pliki() As String = {katalog & "\ustaw.txt", katalog & "\domy.txt"}
-        Dim dawne(1)() As Byte
-        For i As Integer = 0 To 1
-            If File.Exists(pliki(i)) Then dawne(i) = File.ReadAllBytes(pliki(i))
-        Next
-        Dim dawnyDruk() As Short = CType(iDruk.Clone(), Short()), dawneDomy As String = sysd
-        ' Main fills iDruk from ustaw.txt (without the file, with these defaults) and wczytajUstawienia
-        ' turns them into the program's globals.
-        Dim domyslne() As Short = {0, 1, 5, 1, 111, 1, 0, 79, 0, 2, 1, 1, 48, 0, 1, 0, 0, 1, 1, 0, 1, 1, 45, 0, 3, 1, 1, 1, 1, 0, 1, 0, 0}
-        Array.Copy(domyslne, iDruk, 33)
-        wczytajUstawienia()
-        ' The window backs up Zakres\zakres.txt and shows the ekran previews for tlo 1 with termy
-        ' (whiteter) and coloured small aspects (whiteasppm).
-        Directory.CreateDirectory(katalog & "\Zakres")
-        If Not File.Exists(katalog & "\Zakres\zakres.txt") Then File.WriteAllText(katalog & "\Zakres\zakres.txt", "standard")
-        Directory.CreateDirectory(katalog & "\ekran")
-        For Each obraz As String In {"whiteter", "whiteasppm"}
-            If Not File.Exists(katalog & "\ekran\" & obraz & ".png") Then
-                Using b As New Bitmap(1, 1)
-                    b.Save(katalog & "\ekran\" & obraz & ".png", Imaging.ImageFormat.Png)
-                End Using
-            End If
-        Next
-
-        Dim formy = Global.WindowsApplication.My.MyProject.Forms
+        StanUstawien.Zachowaj()
         Try
-            formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Dim okno As frmUstawienia = formy.frmUstawienia
+            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
+            Dim okno As frmUstawienia = Formy.frmUstawienia
             Assert.True(okno.Visible)
             okno.optKoch.Checked = True
             okno.cboJalowy.Text = "Półsekstyl i kwinkunks Tak"
             okno.cmdAkceptuj.PerformClick()
 
-            Assert.Equal("Koch", File.ReadAllText(pliki(1)).Trim())
-            Assert.Equal("7", File.ReadAllText(pliki(0)).Split(","c)(1))
+            Assert.Equal("Koch", File.ReadAllText(StanUstawien.Plik("domy.txt")).Trim())
+            Assert.Equal("7", File.ReadAllText(StanUstawien.Plik("ustaw.txt")).Split(","c)(1))
+            Assert.Equal("Koch", sysd)
+            Assert.Equal(7, CInt(jałowy))
         Finally
-            ' The other tests share the start-up state: the two files, the settings, and the main window's timers stay stopped.
-            formy.frmAstrolog.Timer1.Stop() : formy.frmAstrolog.Timer2.Stop()
-            Array.Copy(dawnyDruk, iDruk, 33)
-            wczytajUstawienia()
-            sysd = dawneDomy
-            For i As Integer = 0 To 1
-                If dawne(i) Is Nothing Then File.Delete(pliki(i)) Else File.WriteAllBytes(pliki(i), dawne(i))
-            Next
+            StanUstawien.Przywroc()
+        End Try
+    End Sub
+
+    ' Cancel leaves both files and the settings as they were, and puts back a range file changed while
+    ' the window was open from the copy (.old) the window made on opening.
+    <Fact>
+    Public Sub AnulujCofaZmiany()
+        StanUstawien.Zachowaj()
+        Dim proba As String = StanUstawien.Plik("Zakres\Proba.dat")
+        Try
+            FileCopy(StanUstawien.Plik("Zakres\Standard.dat"), proba)
+            Dim ustaw As String = File.ReadAllText(StanUstawien.Plik("ustaw.txt")), dom As String = sysd
+            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
+            Dim okno As frmUstawienia = Formy.frmUstawienia
+            okno.optCampanus.Checked = True
+            okno.chkLinieAsp.Checked = Not okno.chkLinieAsp.Checked
+            okno.cmdZakres.PerformClick()
+            Formy.frmZakres.cmdAnuluj.PerformClick()
+            File.WriteAllBytes(proba, New Byte(9) {})
+            okno.cmdAnuluj.PerformClick()
+
+            Assert.Equal(ustaw, File.ReadAllText(StanUstawien.Plik("ustaw.txt")))
+            Assert.Equal(dom, sysd)
+            Assert.Equal(58322, FileLen(proba))
+        Finally
+            StanUstawien.Przywroc()
+        End Try
+    End Sub
+
+    ' Ustawienia → Standardowe writes Placidus into domy.txt as the window opens and shows the program's
+    ' standard choices, which Accept then saves (barren rays "Kwinkunks Tak" = 5).
+    <Fact>
+    Public Sub StandardoweWracajaDoUstawienProgramu()
+        StanUstawien.Zachowaj()
+        Try
+            File.WriteAllText(StanUstawien.Plik("domy.txt"), "Koch")
+            ' Under Mono, giving a window its MDI parent raises Activated, which clears wyraz before the
+            ' window's Load reads it; with the parent already given, the order is Windows' one.
+            Formy.frmUstawienia.MdiParent = Formy.frmAstrolog
+            Formy.frmAstrolog.mnuNasze.PerformClick()
+            Dim okno As frmUstawienia = Formy.frmUstawienia
+            Assert.Equal("Placidus", File.ReadAllText(StanUstawien.Plik("domy.txt")).Trim())
+            Assert.Equal("Kwinkunks Tak", okno.cboJalowy.Text)
+            okno.cmdAkceptuj.PerformClick()
+
+            Assert.Equal("5", File.ReadAllText(StanUstawien.Plik("ustaw.txt")).Split(","c)(1))
+            Assert.Equal("Placidus", sysd)
+        Finally
+            StanUstawien.Przywroc()
+        End Try
+    End Sub
+
+    ' Obiekty: the bodies ticked there are shown in the next chart (WybranaPlaneta) once the settings are
+    ' accepted, and reach ustaw.txt as the bit mask wyswietl (field 7: Vertex 16).
+    <Fact>
+    Public Sub ObiektyWybraneWUstawieniach()
+        StanUstawien.Zachowaj()
+        Try
+            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
+            Dim okno As frmUstawienia = Formy.frmUstawienia
+            okno.cmdObiekty.PerformClick()
+            Dim obiekty As frmObiekty = Formy.frmObiekty
+            obiekty.cmdOdznacz.PerformClick()
+            obiekty.chkVertex.Checked = True
+            obiekty.cmdOK.PerformClick()
+            okno.cmdAkceptuj.PerformClick()
+
+            Assert.Equal(16, CInt(File.ReadAllText(StanUstawien.Plik("ustaw.txt")).Split(","c)(6)) And 31)
+            Assert.True(WybranaPlaneta(0, 19))
+            Assert.False(WybranaPlaneta(0, 17))
+        Finally
+            StanUstawien.Przywroc()
+        End Try
+    End Sub
+
+    ' At most four of the six extra bodies: a fifth keeps the window open with the program's message.
+    <Fact>
+    Public Sub ObiektowNajwyzejCztery()
+        StanUstawien.Zachowaj()
+        Try
+            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
+            Formy.frmUstawienia.cmdObiekty.PerformClick()
+            Dim obiekty As frmObiekty = Formy.frmObiekty
+            obiekty.cmdZaznacz.PerformClick()
+            obiekty.chkVertex.Checked = True
+            Komunikaty.Odpowiadaj()
+            obiekty.cmdOK.PerformClick()
+
+            Assert.Contains(Komunikaty.Teksty, Function(t) t.Contains("conajwyżej cztery obiekty"))
+            Assert.True(obiekty.Visible)
+            obiekty.cmdAnuluj.PerformClick()
+            Formy.frmUstawienia.cmdAnuluj.PerformClick()
+        Finally
+            StanUstawien.Przywroc()
         End Try
     End Sub
 End Class
+
+' The settings windows change the program's settings, its files and its main window: a test keeps them
+' before it starts and puts them back after it.
+Module StanUstawien
+    Private druk() As Short, domy As String, orby(,,,) As Byte, orbDomu As Byte, spis As String, pliki As Dictionary(Of String, Byte())
+
+    Public ReadOnly Property Formy As Global.WindowsApplication.My.MyProject.MyForms
+        Get
+            Return Global.WindowsApplication.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Function Plik(nazwa As String) As String
+        Return Application.StartupPath & "\" & nazwa
+    End Function
+
+    Public Sub Zachowaj()
+        Start.Uruchom()
+        Komunikaty.Odpowiadaj()
+        druk = CType(iDruk.Clone(), Short()) : domy = sysd : orby = CType(zasp.Clone(), Byte(,,,)) : orbDomu = iw(5) : spis = spiszakres(0)
+        pliki = New Dictionary(Of String, Byte())
+        For Each nazwa As String In {Plik("ustaw.txt"), Plik("domy.txt")}.Concat(PlikiZakresow())
+            If File.Exists(nazwa) Then pliki(nazwa) = File.ReadAllBytes(nazwa)
+        Next
+    End Sub
+
+    ' On Linux the Zakres folder also holds links for the second spelling of its names (linki.sh): they stay.
+    Private Function PlikiZakresow() As IEnumerable(Of String)
+        Return Directory.GetFiles(Plik("Zakres")).Where(Function(n) (File.GetAttributes(n) And FileAttributes.ReparsePoint) = 0)
+    End Function
+
+    ' Calls a window's handler by name: the demo keeps some of its buttons disabled.
+    Public Sub Wywolaj(okno As Form, nazwa As String)
+        okno.GetType().GetMethod(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(okno, {okno, EventArgs.Empty})
+    End Sub
+
+    Public Sub Przywroc()
+        ' The windows start the main window's fade-in timer, whose end runs the licence check: it stays stopped.
+        Formy.frmAstrolog.Timer1.Stop() : Formy.frmAstrolog.Timer2.Stop()
+        Formy.frmAstrolog.Hide() : Formy.frmAstrolog.Opacity = 0
+        ' The windows' pending messages are handled while they are open, so none waits for a closed one.
+        Application.DoEvents()
+        Dim okna() As Type = {GetType(frmZakres), GetType(frmBarwy), GetType(frmObiekty), GetType(frmFormularz), GetType(frmUstawienia)}
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) okna.Contains(f.GetType())).ToList()
+            okno.Close()
+        Next
+        Application.DoEvents()
+        For Each nazwa As String In PlikiZakresow()
+            If Not pliki.ContainsKey(nazwa) Then File.Delete(nazwa)
+        Next
+        For Each para In pliki
+            File.WriteAllBytes(para.Key, para.Value)
+        Next
+        Array.Copy(druk, iDruk, druk.Length) : wczytajUstawienia()
+        sysd = domy : Array.Copy(orby, zasp, orby.Length) : iw(5) = orbDomu : kondom = iw(5) / 100 : spiszakres(0) = spis
+    End Sub
+End Module
