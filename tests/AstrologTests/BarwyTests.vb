@@ -6,9 +6,8 @@ Public Class BarwyTests
         StanUstawien.Zachowaj()
         Try
             iDruk(4) = 111 : wczytajUstawienia()
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Formy.frmUstawienia.cmdEkran.PerformClick()
-            Dim okno As frmBarwy = Formy.frmBarwy
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim okno As frmBarwy = StanUstawien.Otworz(ustawienia.cmdEkran, Formy.frmBarwy)
             Kliknij(okno.picNiebieski)
             okno.chkAspekty.Checked = False
             okno.cmdOk.PerformClick()
@@ -27,9 +26,8 @@ Public Class BarwyTests
         StanUstawien.Zachowaj()
         Try
             iDruk(4) = 111 : wczytajUstawienia()
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Formy.frmUstawienia.cmdEkran.PerformClick()
-            Dim okno As frmBarwy = Formy.frmBarwy
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim okno As frmBarwy = StanUstawien.Otworz(ustawienia.cmdEkran, Formy.frmBarwy)
             okno.cmdOk.PerformClick()
             Kliknij(okno.picKolor)
             Kliknij(okno.picGranat)
@@ -54,14 +52,10 @@ Public Class BarwyTests
         StanUstawien.Zachowaj()
         Try
             iDruk(14) = 1 : wczytajUstawienia()
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Dim ustawienia As frmUstawienia = Formy.frmUstawienia
-            ustawienia.cmdFormularz.PerformClick()
-            Formy.frmFormularz.cmdOK3.PerformClick()
-            Formy.frmFormularz.cmdOk.PerformClick()
-            ' Windows raises Activated as the settings window shows again; Mono keeps it the active child
-            ' and raises nothing.
-            StanUstawien.Wywolaj(ustawienia, "frmUstawienia_Activated")
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim formularz As frmFormularz = StanUstawien.Otworz(ustawienia.cmdFormularz, Formy.frmFormularz)
+            formularz.cmdOK3.PerformClick()
+            formularz.cmdOk.PerformClick()
 
             Assert.Equal("3", ustawienia.lblWzór.Text)
             Assert.Equal(Color.FromArgb(64, 64, 64), ustawienia.fraKolorystyka.BackColor)

@@ -9,13 +9,10 @@ Public Class RadixTests
     End Property
 
     ' Main reads the screen size before the licence check, and frm1_Activated compares it with the
-    ' screen. sprawdz marks porownaj as done: the main window runs it on its first deactivation.
-    ' druk0.prn stays open as Start opened it (number 201) when a test has set druknum1 to 0.
+    ' screen.
     Private Sub Otworz()
         Start.Uruchom()
-        If druknum1 = 0 Then druknum1 = 201
         pixX = Screen.PrimaryScreen.Bounds.Width : pixY = Screen.PrimaryScreen.Bounds.Height
-        sprawdz = True
         Komunikaty.Odpowiadaj()
         With Formy.frmAstrolog
             If Not .Visible Then .Show() : .Timer1.Stop() : .Opacity = 1

@@ -1,4 +1,18 @@
 Public Class SolariuszTests
+    Implements IDisposable
+
+    ' Each test hides the main window again and stops the clock's timer, as the other tests of windows
+    ' leave them.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Schowaj()
+    End Sub
+
+    Friend Shared Sub Schowaj()
+        Dim formy = Global.WindowsApplication.My.MyProject.Forms
+        formy.frm1.Timer1.Stop()
+        formy.frmAstrolog.Timer1.Stop() : formy.frmAstrolog.Hide()
+    End Sub
+
     ' The main window behind the licence check: the start-up steps (Start), the screen size that Main reads
     ' before the check (frm1_Activated ends the program when it differs from the screen), porownaj passed
     ' (sprawdz: the fade-in and Deactivate call porownaj while it is False) and the fade-in over (its timer
@@ -66,7 +80,8 @@ Public Class SolariuszTests
         dane.cmdWykreslHoroskop.PerformClick()
     End Sub
 
-    ' Jan Kowalski (2 January 1970, 08:30, Warszawa; Sun 281.494°) in Warszawa in 2022: the Sun comes back
+    ' Jan Kowalski (2 January 1970, 08:30, Warszawa; Sun 281.494°) in Warszawa in 2022 (the demo takes 2021
+    ' and 2022 in frmMiastaMR): the Sun comes back
     ' on 1 January 2022 at 23:4x CET (22:4x UT by the low-precision solar formula), and on 2 January 2023 at
     ' 05:3x CET after Następny; Poprzedni steps back to 2022.
     <Fact>

@@ -6,8 +6,7 @@ Public Class UstawieniaTests
     Public Sub AkceptujZapisujeWybraneUstawienia()
         StanUstawien.Zachowaj()
         Try
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Dim okno As frmUstawienia = Formy.frmUstawienia
+            Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
             Assert.True(okno.Visible)
             okno.optKoch.Checked = True
             okno.cboJalowy.Text = "Półsekstyl i kwinkunks Tak"
@@ -31,12 +30,10 @@ Public Class UstawieniaTests
         Try
             FileCopy(StanUstawien.Plik("Zakres\Standard.dat"), proba)
             Dim ustaw As String = File.ReadAllText(StanUstawien.Plik("ustaw.txt")), dom As String = sysd
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Dim okno As frmUstawienia = Formy.frmUstawienia
+            Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
             okno.optCampanus.Checked = True
             okno.chkLinieAsp.Checked = Not okno.chkLinieAsp.Checked
-            okno.cmdZakres.PerformClick()
-            Formy.frmZakres.cmdAnuluj.PerformClick()
+            StanUstawien.Otworz(okno.cmdZakres, Formy.frmZakres).cmdAnuluj.PerformClick()
             File.WriteAllBytes(proba, New Byte(9) {})
             okno.cmdAnuluj.PerformClick()
 
@@ -55,11 +52,7 @@ Public Class UstawieniaTests
         StanUstawien.Zachowaj()
         Try
             File.WriteAllText(StanUstawien.Plik("domy.txt"), "Koch")
-            ' Under Mono, giving a window its MDI parent raises Activated, which clears wyraz before the
-            ' window's Load reads it; with the parent already given, the order is Windows' one.
-            Formy.frmUstawienia.MdiParent = Formy.frmAstrolog
-            Formy.frmAstrolog.mnuNasze.PerformClick()
-            Dim okno As frmUstawienia = Formy.frmUstawienia
+            Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuNasze, Formy.frmUstawienia)
             Assert.Equal("Placidus", File.ReadAllText(StanUstawien.Plik("domy.txt")).Trim())
             Assert.Equal("Kwinkunks Tak", okno.cboJalowy.Text)
             okno.cmdAkceptuj.PerformClick()
@@ -77,10 +70,8 @@ Public Class UstawieniaTests
     Public Sub ObiektyWybraneWUstawieniach()
         StanUstawien.Zachowaj()
         Try
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Dim okno As frmUstawienia = Formy.frmUstawienia
-            okno.cmdObiekty.PerformClick()
-            Dim obiekty As frmObiekty = Formy.frmObiekty
+            Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim obiekty As frmObiekty = StanUstawien.Otworz(okno.cmdObiekty, Formy.frmObiekty)
             obiekty.cmdOdznacz.PerformClick()
             obiekty.chkVertex.Checked = True
             obiekty.cmdOK.PerformClick()
@@ -99,9 +90,8 @@ Public Class UstawieniaTests
     Public Sub ObiektowNajwyzejCztery()
         StanUstawien.Zachowaj()
         Try
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Formy.frmUstawienia.cmdObiekty.PerformClick()
-            Dim obiekty As frmObiekty = Formy.frmObiekty
+            Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim obiekty As frmObiekty = StanUstawien.Otworz(okno.cmdObiekty, Formy.frmObiekty)
             obiekty.cmdZaznacz.PerformClick()
             obiekty.chkVertex.Checked = True
             Komunikaty.Odpowiadaj()
@@ -110,7 +100,7 @@ Public Class UstawieniaTests
             Assert.Contains(Komunikaty.Teksty, Function(t) t.Contains("conajwyżej cztery obiekty"))
             Assert.True(obiekty.Visible)
             obiekty.cmdAnuluj.PerformClick()
-            Formy.frmUstawienia.cmdAnuluj.PerformClick()
+            okno.cmdAnuluj.PerformClick()
         Finally
             StanUstawien.Przywroc()
         End Try
@@ -147,6 +137,17 @@ Module StanUstawien
         Return Directory.GetFiles(Plik("Zakres")).Where(Function(n) (File.GetAttributes(n) And FileAttributes.ReparsePoint) = 0)
     End Function
 
+    ' Clicks the menu item or button that shows the window, the window given its MDI parent first. The
+    ' windows give it themselves in Load, and under Mono that makes their native window anew: Activated
+    ' comes before Load has read its settings (wyraz), and the old native window keeps getting messages
+    ' that fail, upon which Mono closes every window. Given beforehand, the parent stays as it is.
+    Public Function Otworz(Of T As Form)(przycisk As Object, okno As T) As T
+        okno.MdiParent = Formy.frmAstrolog
+        przycisk.PerformClick()
+        Formy.frmAstrolog.Timer1.Stop()
+        Return okno
+    End Function
+
     ' Calls a window's handler by name: the demo keeps some of its buttons disabled.
     Public Sub Wywolaj(okno As Form, nazwa As String)
         okno.GetType().GetMethod(nazwa, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(okno, {okno, EventArgs.Empty})
@@ -155,14 +156,12 @@ Module StanUstawien
     Public Sub Przywroc()
         ' The windows start the main window's fade-in timer, whose end runs the licence check: it stays stopped.
         Formy.frmAstrolog.Timer1.Stop() : Formy.frmAstrolog.Timer2.Stop()
-        Formy.frmAstrolog.Hide() : Formy.frmAstrolog.Opacity = 0
-        ' The windows' pending messages are handled while they are open, so none waits for a closed one.
-        Application.DoEvents()
         Dim okna() As Type = {GetType(frmZakres), GetType(frmBarwy), GetType(frmObiekty), GetType(frmFormularz), GetType(frmUstawienia)}
         For Each okno As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) okna.Contains(f.GetType())).ToList()
             okno.Close()
         Next
-        Application.DoEvents()
+        ' The main window goes too, so that the next test finds it not yet shown, as before this one.
+        Formy.frmAstrolog.Dispose()
         For Each nazwa As String In PlikiZakresow()
             If Not pliki.ContainsKey(nazwa) Then File.Delete(nazwa)
         Next

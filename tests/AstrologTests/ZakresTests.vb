@@ -8,9 +8,8 @@ Public Class ZakresTests
         StanUstawien.Zachowaj()
         Try
             Dim dawny As Byte = zasp(0, 2, 1, 1)
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Formy.frmUstawienia.cmdZakres.PerformClick()
-            Dim okno As frmZakres = Formy.frmZakres
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim okno As frmZakres = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
             okno.lbl0.Value = 3
             okno.chkZbiorczy.Checked = True
             okno.optWiersz.Checked = True
@@ -24,9 +23,9 @@ Public Class ZakresTests
             StanUstawien.Wywolaj(okno, "cmdOK_Click")
 
             Assert.Equal({3, 3, 4, 4, 5, 5}, {zasp(0, 2, 1, 1), zasp(0, 1, 2, 1), zasp(0, 3, 1, 1), zasp(0, 3, 2, 1), zasp(0, 8, 7, 1), zasp(0, 17, 7, 1)}.Select(Function(b) CInt(b)))
-            Formy.frmUstawienia.cmdZakres.PerformClick()
-            Assert.Equal(3D, Formy.frmZakres.lbl0.Value)
-            Formy.frmZakres.cmdAnuluj.PerformClick()
+            okno = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
+            Assert.Equal(3D, okno.lbl0.Value)
+            okno.cmdAnuluj.PerformClick()
             Assert.Equal(dawny, zasp(0, 2, 1, 1))
         Finally
             StanUstawien.Przywroc()
@@ -40,9 +39,8 @@ Public Class ZakresTests
         StanUstawien.Zachowaj()
         Dim proba As String = StanUstawien.Plik("Zakres\Proba.dat")
         Try
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
-            Formy.frmUstawienia.cmdZakres.PerformClick()
-            Dim okno As frmZakres = Formy.frmZakres
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim okno As frmZakres = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
             okno.lbl0.Value = 3
             okno.cboZakres.Text = "standard"
             StanUstawien.Wywolaj(okno, "cmdZapisz_Click")
@@ -51,8 +49,7 @@ Public Class ZakresTests
             StanUstawien.Wywolaj(okno, "cmdZapisz_Click")
             Assert.Equal(58322, FileLen(proba))
 
-            Formy.frmUstawienia.cmdZakres.PerformClick()
-            okno = Formy.frmZakres
+            okno = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
             Assert.Contains("Proba", okno.cboZakres.Items.Cast(Of String))
             okno.cboZakres.SelectedItem = "Proba"
             okno.cboZakres.SelectedItem = "Standard"
@@ -79,13 +76,13 @@ Public Class ZakresTests
         Dim proba As String = StanUstawien.Plik("Zakres\Proba.dat")
         Try
             FileCopy(StanUstawien.Plik("Zakres\Standard.dat"), proba)
-            Formy.frmAstrolog.mnuUzytkownika.PerformClick()
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
             File.WriteAllBytes(proba, New Byte(9) {})
             File.WriteAllBytes(StanUstawien.Plik("Zakres\Zly.dat"), New Byte(9) {})
-            Formy.frmUstawienia.cmdZakres.PerformClick()
+            Dim okno As frmZakres = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
 
             Assert.Equal(58322, FileLen(proba))
-            Assert.DoesNotContain("Zly", Formy.frmZakres.cboZakres.Items.Cast(Of String))
+            Assert.DoesNotContain("Zly", okno.cboZakres.Items.Cast(Of String))
         Finally
             StanUstawien.Przywroc()
         End Try

@@ -1,15 +1,20 @@
 Public Class ZegarTests
+    Implements IDisposable
+
     Private Shared ReadOnly Plik As String = Path.Combine(Application.StartupPath, "zegar.txt")
 
-    ' The clock runs on frm1's one-second timer, and zegar.txt is the computer's place (as zegzap writes it:
-    ' place, p/z, longitude, latitude, zone, zone table, country). Both are put back after each test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SolariuszTests.Schowaj()
+    End Sub
+
+    ' zegar.txt is the computer's place, as zegzap writes it: place, p/z, longitude, latitude, zone, zone
+    ' table, country. It is put back after each test.
     Private Shared Sub ZPlikiem(tresc As String, test As Action)
         Dim dawny() As Byte = If(File.Exists(Plik), File.ReadAllBytes(Plik), Nothing)
         Try
             File.WriteAllText(Plik, tresc)
             test()
         Finally
-            Global.WindowsApplication.My.MyProject.Forms.frm1.Timer1.Stop()
             If dawny Is Nothing Then File.Delete(Plik) Else File.WriteAllBytes(Plik, dawny)
         End Try
     End Sub
