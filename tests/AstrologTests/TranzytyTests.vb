@@ -10,12 +10,14 @@ Public Class TranzytyTests
 
     ' Behind the licence check (Start) with the screen size Main reads before it (frm1 ends the program
     ' when it differs), from the main menu as "Menu" leaves it. Mono raises its own faults from the
-    ' message loop (SetCursor, mouse over a closed window); they are taken here instead of its dialog.
+    ' message loop (SetCursor, mouse over a closed window); they are taken here instead of its dialog,
+    ' and the pointer waits in the screen's corner, where no window of an earlier test can lie under it.
     Private Sub Ustaw()
         Start.Uruchom()
         pixX = Screen.PrimaryScreen.Bounds.Width : pixY = Screen.PrimaryScreen.Bounds.Height
         If Not sluchaWyjatkow Then AddHandler Application.ThreadException, Sub(o, e) Return
         sluchaWyjatkow = True
+        Cursor.Position = New Point(pixX - 1, pixY - 1)
         Komunikaty.Odpowiadaj()
         Wolaj(Formy.frmAstrolog, "mnuMenu_Click")
     End Sub
