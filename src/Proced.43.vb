@@ -151,7 +151,11 @@ Partial Module Proced
         hlocate(wiersz, 26.5) : hprint(sg, graph)
     End Sub
 
-    ' Osoba A w trzech wierszach; bez trzeciego wiersza kursor zostaje w drugim.
+    ' Wiersz pod nagłówkiem i domami lewej kolumny (osobaA, drukujDomy): kolko przestawia kursor,
+    ' a lista pozycji planet (drukujPlanety w kolumnie 1) zaczyna się nie wyżej.
+    Private koniecLewej As Double
+
+    ' Osoba A w trzech wierszach; kursor zostaje w wierszu pod ostatnim.
     Public Sub osobaA(ByVal graph As Graphics)
         If osobaA1 <> "" Then
             hprint(osobaA1, graph)
@@ -165,9 +169,9 @@ Partial Module Proced
         End If
         If osobaA3 <> "" Then
             hprint(osobaA3, graph)
-        Else
-            hlocate(wiersz - 2.5, 1)
+            hlocate(wiersz + 2.5, 1)
         End If
+        koniecLewej = wiersz
     End Sub
 
     ' Podgłówka strony: osoba, data ze strefą i miejsce bieżącego horoskopu.
@@ -269,16 +273,19 @@ Partial Module Proced
             hlocate(wiersz - 0.1 + 2.2, 1)
         Next
         hName("Arial")
+        koniecLewej = wiersz
     End Sub
 
     ''' <summary>
     ''' Lists the positions of chart nr (1: s1 and kka1, 2: s2 and kka2), one body a row from the
-    ''' current row at column kol, with the same skip rules as the wheel.
+    ''' current row at column kol (in column 1 a row under koniecLewej at least), with the same skip rules as the wheel.
     ''' </summary>
     Public Sub drukujPlanety(ByVal nr As Short, ByVal graph As Graphics, Optional ByVal kol As Double = 1)
         Dim rok As Integer, odl, wyr As Double
         If nr = 1 Then rok = yy1 Else rok = yy2
-        hName("Arial") : kredka(16) : hBold(False)
+        hName("Arial") : hSize(9) : kredka(16) : hBold(False)
+        If kol = 1 And wiersz < koniecLewej + 1 Then wiersz = koniecLewej + 1
+        koniecLewej = 0
         hlocate(wiersz, kol)
         hprint("pozycje planet", graph)
         hlocate(wiersz + 2.8, kol)

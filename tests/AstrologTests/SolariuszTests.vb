@@ -83,7 +83,7 @@ Public Class SolariuszTests
     ' Jan Kowalski (2 January 1970, 08:30, Warszawa; Sun 281.494°) in Warszawa in 2022 (the demo takes 2021
     ' and 2022 in frmMiastaMR): the Sun comes back
     ' on 1 January 2022 at 23:4x CET (22:4x UT by the low-precision solar formula), and on 2 January 2023 at
-    ' 05:3x CET after Następny; Poprzedni steps back to 2022.
+    ' 05:3x CET after Następny; Poprzedni steps back to 2022. The houses are listed under the person's place.
     <Fact>
     Public Sub SolariuszStawiaSlonceNaMiejscuUrodzeniowym()
         Dim glowne As frmAstrolog = Okno()
@@ -100,6 +100,7 @@ Public Class SolariuszTests
         Assert.InRange(sA(1), 281.49, 281.5)
         Assert.Equal({2022, 1, 1, 23}, {CInt(y), CInt(m), CInt(d), CInt(g)})
         Assert.InRange(s1(1) - sA(1), -0.001, 0.001)
+        Assert.True(TranzytyTests.Wysokosc("print,domy~wg~Placidusa,") > TranzytyTests.Wysokosc("print,Warszawa,") + 12)
 
         glowne.mnuNastepny.PerformClick()
         Rysuj()

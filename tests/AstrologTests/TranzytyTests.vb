@@ -55,7 +55,8 @@ Public Class TranzytyTests
     End Sub
 
     ' Transits of 21 June 2024, 12:00 summer time in Warsaw, over Jan Kowalski's chart: the Sun is
-    ' 0°31' Cancer (10:00 UT) on the outer ring, his Sun 11°29' Capricorn inside.
+    ' 0°31' Cancer (10:00 UT) on the outer ring, his Sun 11°29' Capricorn inside. The list of positions
+    ' (druk0.prn's records) begins under the header's last line, his place, wherever kolko left the cursor.
     <Fact>
     Public Sub HoroskopTranzytowy()
         Ustaw()
@@ -73,7 +74,15 @@ Public Class TranzytyTests
         Assert.InRange(s1(1), 90.5, 90.55)
         Assert.InRange(s2(1), 281.47, 281.52)
         Assert.Equal(sA(1), s2(1))
+        Assert.True(Wysokosc("print,pozycje~planet,") > Wysokosc("print,Warszawa,") + 12)
     End Sub
+
+    ' The height on the page of the last text record of the drawing in druk0.prn that begins so.
+    Friend Shared Function Wysokosc(poczatek As String) As Double
+        Using plik As New FileStream(Start.Katalog & "\druk0.prn", FileMode.Open, FileAccess.Read, FileShare.ReadWrite), czytnik As New StreamReader(plik)
+            Return Val(czytnik.ReadToEnd().Split({vbCrLf}, StringSplitOptions.None).Last(Function(z) z.StartsWith(poczatek)).Split(","c).Last())
+        End Using
+    End Function
 
     ' The demo draws transits only for the two sample persons: anyone else gets the notice, no date window.
     <Fact>
