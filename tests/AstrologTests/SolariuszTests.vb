@@ -84,6 +84,7 @@ Public Class SolariuszTests
     ' and 2022 in frmMiastaMR): the Sun comes back
     ' on 1 January 2022 at 23:4x CET (22:4x UT by the low-precision solar formula), and on 2 January 2023 at
     ' 05:3x CET after Następny; Poprzedni steps back to 2022. The houses are listed under the person's place.
+    ' Do radixu gives the demo's notice.
     <Fact>
     Public Sub SolariuszStawiaSlonceNaMiejscuUrodzeniowym()
         Dim glowne As frmAstrolog = Okno()
@@ -111,6 +112,9 @@ Public Class SolariuszTests
         Rysuj()
         Assert.Equal({2022, 1, 1, 23}, {CInt(y), CInt(m), CInt(d), CInt(g)})
         Assert.InRange(s1(1) - sA(1), -0.001, 0.001)
+
+        glowne.mnuDoradixu.PerformClick()
+        Assert.StartsWith("WERSJA 4.2 DEMO: W wersji DEMO nie można nałożyć solariusz", Komunikaty.Teksty.Last())
     End Sub
 
     ' The return moment searched across 0° Aries: for a natal Sun at 0.3° the search starts on the birthday
