@@ -6,7 +6,8 @@ set -u
 cd "$(dirname "$0")/.."
 dotnet build tests/AstrologTests -nologo -v q || exit 1
 cd tests/AstrologTests/bin/Debug/net48
-export MONO_IOMAP=all
+# The program is Polish: its Chr, Asc and FileGet take the Polish code page (1250) from the culture.
+export MONO_IOMAP=all LANG=pl_PL.UTF-8
 wynik=$(mktemp)
 passed=0
 failed=0

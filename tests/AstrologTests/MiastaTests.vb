@@ -1,13 +1,14 @@
 Public Class MiastaTests
     ' A record is encoded for record 3 (bkod 2), put to a file and read back: decoded for the
-    ' neighbouring position it gives nothing back, decoded for its own position every field.
+    ' neighbouring position it gives nothing back, decoded for its own position every field, Polish
+    ' letters too (the program's code page is Polish Windows' 1250: tests/run.sh runs in pl_PL).
     <Fact>
     Public Sub MiastoWracaTylkoPrzyTymSamymBkod()
         Dim plik As String = Path.GetTempFileName()
         Dim n As Integer = FreeFile()
         FileOpen(n, plik, OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 35)
-        Miasta.miasto = "Kraków" : Miasta.stopnieDlug = "19" : Miasta.minutyDlug = "56"
-        Miasta.stopnieSzer = "50" : Miasta.minutySzer = "04" : Miasta.strefa = "1"
+        Miasta.miasto = "Łódź" : Miasta.stopnieDlug = "19" : Miasta.minutyDlug = "28"
+        Miasta.stopnieSzer = "51" : Miasta.minutySzer = "46" : Miasta.strefa = "1"
         bkod = 2
         kodujMiasto()
         FilePut(n, Miasta, 3)
@@ -18,13 +19,13 @@ Public Class MiastaTests
         Miasta = objM
         bkod = 3
         odkodujMiasto()
-        Assert.NotEqual("Kraków", Miasta.miasto)
+        Assert.NotEqual("Łódź", Miasta.miasto)
         Assert.NotEqual("1", Miasta.strefa)
 
         Miasta = objM
         bkod = 2
         odkodujMiasto()
-        Assert.Equal({"Kraków", "19", "56", "50", "04", "1"}, {Miasta.miasto, Miasta.stopnieDlug, Miasta.minutyDlug, Miasta.stopnieSzer, Miasta.minutySzer, Miasta.strefa})
+        Assert.Equal({"Łódź", "19", "28", "51", "46", "1"}, {Miasta.miasto, Miasta.stopnieDlug, Miasta.minutyDlug, Miasta.stopnieSzer, Miasta.minutySzer, Miasta.strefa})
     End Sub
 
     <Fact>
