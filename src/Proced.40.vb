@@ -173,12 +173,7 @@ Partial Module Proced
 
     ' Bieżąca data (dzienbiez, dzienbiezPDF) i data z czasem (databiez, databiezPDF) z y, m, d, g, f, skd.
     Public Sub datybiez()
-        dzienbiez = Trim(Mid(nd, 2 * d + 1, 2)) & "." & Mid(ng, 2 * m + 1, 2) & "."
-        If y > 0 Then
-            dzienbiez = dzienbiez & Trim(Str(y))
-        Else
-            dzienbiez = dzienbiez & Trim(Str(Math.Abs(y - 1))) & " p.n.e."
-        End If
+        dzienbiez = dataDnia()
         dzienbiezPDF = dzienbiez
         databiezPDF = dzienbiez & " " & Mid(ng, 2 * g + 1, 2) & "." & Mid(ng, 2 * f + 1, 2)
         datybiezInfo()
@@ -186,17 +181,19 @@ Partial Module Proced
 
     ' Sama data z czasem (databiez) do menu, bez zmiany pozostałych napisów datybiez.
     Public Sub datybiezInfo()
-        Dim dzn As String
-
-        dzn = Trim(Mid(nd, 2 * d + 1, 2)) & "." & Mid(ng, 2 * m + 1, 2) & "."
-        If y > 0 Then
-            dzn = dzn & Trim(Str(y))
-        Else
-            dzn = dzn & Trim(Str(Math.Abs(y - 1))) & " p.n.e."
-        End If
-        databiez = dzn & "  " & Mid(ng, 2 * g + 1, 2) & ":" & Mid(ng, 2 * f + 1, 2)
+        databiez = dataDnia() & "  " & Mid(ng, 2 * g + 1, 2) & ":" & Mid(ng, 2 * f + 1, 2)
         If liczSekundy Then databiez = databiez & ":" & Mid(ng, 2 * skd + 1, 2)
     End Sub
+
+    ' Data d.m.y; lata przed naszą erą (y <= 0) jako 1 - y "p.n.e.".
+    Private Function dataDnia() As String
+        dataDnia = Trim(Mid(nd, 2 * d + 1, 2)) & "." & Mid(ng, 2 * m + 1, 2) & "."
+        If y > 0 Then
+            dataDnia = dataDnia & Trim(Str(y))
+        Else
+            dataDnia = dataDnia & Trim(Str(Math.Abs(y - 1))) & " p.n.e."
+        End If
+    End Function
 
     ' Opis zapisany w dataplik, do wyraz: dla zaćmień rodzaj zaćmienia (kod lk jak w zac(4, ...)).
     Public Sub OkreślDataplik()

@@ -460,23 +460,10 @@ Partial Module Proced
     ''' tak, by ten ciąg leżał środkiem na miejscu 1 (dla 3: n, 1, 2; dla 5: n - 1 .. 3).
     ''' </summary>
     Public Sub cyklujDwójkowoPlanety()
-        Dim n, p, q, dl, pocz, r As Short
-        n = Len(wyraz4)
-        num2 = 0 : pocz = 1
-        For p = 1 To n
-            If Mid(wyraz4, p, 1) <> "0" And Mid(wyraz4, (p + n - 2) Mod n + 1, 1) = "0" Then
-                dl = 0 : q = p
-                Do While Mid(wyraz4, q, 1) <> "0" And dl < n
-                    dl += 1 : q = q Mod n + 1
-                Loop
-                If dl > num2 Then num2 = dl : pocz = p
-            End If
-        Next p
-        If InStr(wyraz4, "0") = 0 Then num2 = n
-        If num2 = 0 Or num2 = n Then Exit Sub
-        For r = 1 To (n - Int((num2 - 1) / 2) + 1 - pocz + 2 * n) Mod n
-            cyklujRaz()
-        Next r
+        Dim pocz As Short
+        num2 = najdluzszyCiag(False, pocz)
+        If InStr(wyraz4, "0") = 0 Then num2 = Len(wyraz4)
+        If num2 > 0 And num2 < Len(wyraz4) Then obrocNaSrodek(num2, pocz)
     End Sub
 
     ''' <summary>
@@ -484,20 +471,33 @@ Partial Module Proced
     ''' cyklujDwójkowoPlanety.
     ''' </summary>
     Public Sub cyklujDwójkowoDziury()
-        Dim n, p, q, dl, pocz, r As Short
-        n = Len(wyraz4)
-        num3 = 0 : pocz = 1
+        Dim pocz As Short
+        num3 = najdluzszyCiag(True, pocz)
+        If num3 > 0 Then obrocNaSrodek(num3, pocz)
+    End Sub
+
+    ' Długość najdłuższego ciągu sąsiednich (po okręgu) dziur (cyfra 0 w wyraz4) albo planet z
+    ' gałęziami; pocz - jego pierwsze miejsce.
+    Private Function najdluzszyCiag(ByVal dziury As Boolean, ByRef pocz As Short) As Short
+        Dim n, p, q, dl, naj As Short
+        n = Len(wyraz4) : pocz = 1
         For p = 1 To n
-            If Mid(wyraz4, p, 1) = "0" And Mid(wyraz4, (p + n - 2) Mod n + 1, 1) <> "0" Then
+            If (Mid(wyraz4, p, 1) = "0") = dziury And (Mid(wyraz4, (p + n - 2) Mod n + 1, 1) = "0") <> dziury Then
                 dl = 0 : q = p
-                Do While Mid(wyraz4, q, 1) = "0" And dl < n
+                Do While (Mid(wyraz4, q, 1) = "0") = dziury And dl < n
                     dl += 1 : q = q Mod n + 1
                 Loop
-                If dl > num3 Then num3 = dl : pocz = p
+                If dl > naj Then naj = dl : pocz = p
             End If
         Next p
-        If num3 = 0 Then Exit Sub
-        For r = 1 To (n - Int((num3 - 1) / 2) + 1 - pocz + 2 * n) Mod n
+        Return naj
+    End Function
+
+    ' Obraca cykl, aż ciąg dl miejsc od pocz leży środkiem na miejscu 1.
+    Private Sub obrocNaSrodek(ByVal dl As Short, ByVal pocz As Short)
+        Dim n, r As Short
+        n = Len(wyraz4)
+        For r = 1 To (n - Int((dl - 1) / 2) + 1 - pocz + 2 * n) Mod n
             cyklujRaz()
         Next r
     End Sub

@@ -8,21 +8,7 @@ Partial Module Proced
     ''' range, so no character of the code page is lost.
     ''' </summary>
     Public Sub kodujMiasto()
-        Dim rekord, nazwa As String
-        Dim i, iter As Integer
-        rekord = LSet(Miasta.miasto, 24) & LSet(Miasta.stopnieDlug, 2) & LSet(Miasta.minutyDlug, 2) & LSet(Miasta.stopnieSzer, 2) & LSet(Miasta.minutySzer, 2) & LSet(Miasta.strefa, 3)
-        nazwa = Nothing
-        For i = 1 To 35 Step 1
-            iter = Asc(Mid(rekord, i, 1))
-            iter += ((i + bkod) Mod 11)
-            nazwa &= Chr(iter Mod 256)
-        Next i
-        Miasta.miasto = Mid(nazwa, 1, 24)
-        Miasta.stopnieDlug = Mid(nazwa, 25, 2)
-        Miasta.minutyDlug = Mid(nazwa, 27, 2)
-        Miasta.stopnieSzer = Mid(nazwa, 29, 2)
-        Miasta.minutySzer = Mid(nazwa, 31, 2)
-        Miasta.strefa = Mid(nazwa, 33, 3)
+        polaMiasta(przesun(rekordMiasta(), 1), False)
     End Sub
 
     ''' <summary>
@@ -31,22 +17,7 @@ Partial Module Proced
     ''' field is trimmed as TabeleStref trims the zone fields.
     ''' </summary>
     Public Sub odkodujMiasto()
-        Dim rekord, nazwa As String
-        Dim i, iter As Integer
-        rekord = LSet(Miasta.miasto, 24) & LSet(Miasta.stopnieDlug, 2) & LSet(Miasta.minutyDlug, 2) & LSet(Miasta.stopnieSzer, 2) & LSet(Miasta.minutySzer, 2) & LSet(Miasta.strefa, 3)
-        nazwa = Nothing
-        For i = 1 To 35 Step 1
-            iter = Asc(Mid(rekord, i, 1))
-            iter -= ((i + bkod) Mod 11)
-            If iter < 0 Then iter += 256
-            nazwa &= Chr(iter)
-        Next i
-        Miasta.miasto = Trim(Mid(nazwa, 1, 24))
-        Miasta.stopnieDlug = Trim(Mid(nazwa, 25, 2))
-        Miasta.minutyDlug = Trim(Mid(nazwa, 27, 2))
-        Miasta.stopnieSzer = Trim(Mid(nazwa, 29, 2))
-        Miasta.minutySzer = Trim(Mid(nazwa, 31, 2))
-        Miasta.strefa = Trim(Mid(nazwa, 33, 3))
+        polaMiasta(przesun(rekordMiasta(), -1), True)
     End Sub
 
     ''' <summary>
@@ -54,29 +25,7 @@ Partial Module Proced
     ''' 84 characters of the record.
     ''' </summary>
     Public Sub kodujTown()
-        Dim rekord, nazwa As String
-        Dim i, iter As Integer
-        rekord = LSet(Towns.panstwo, 24) & LSet(Towns.miasto, 24) & LSet(Towns.stopnieDlug, 3) & LSet(Towns.minutyDlug, 2) & LSet(Towns.dlugGeog, 1) & LSet(Towns.stopnieSzer, 2) & LSet(Towns.minutySzer, 2) & LSet(Towns.szerGeog, 1) _
-            & LSet(Towns.strefa1, 5) & LSet(Towns.strefa2, 5) & LSet(Towns.strefa3, 5) & LSet(Towns.strefa4, 5) & LSet(Towns.strefa5, 5)
-        nazwa = Nothing
-        For i = 1 To 84 Step 1
-            iter = Asc(Mid(rekord, i, 1))
-            iter += ((i + bkod) Mod 11)
-            nazwa &= Chr(iter Mod 256)
-        Next i
-        Towns.panstwo = Mid(nazwa, 1, 24)
-        Towns.miasto = Mid(nazwa, 25, 24)
-        Towns.stopnieDlug = Mid(nazwa, 49, 3)
-        Towns.minutyDlug = Mid(nazwa, 52, 2)
-        Towns.dlugGeog = Mid(nazwa, 54, 1)
-        Towns.stopnieSzer = Mid(nazwa, 55, 2)
-        Towns.minutySzer = Mid(nazwa, 57, 2)
-        Towns.szerGeog = Mid(nazwa, 59, 1)
-        Towns.strefa1 = Mid(nazwa, 60, 5)
-        Towns.strefa2 = Mid(nazwa, 65, 5)
-        Towns.strefa3 = Mid(nazwa, 70, 5)
-        Towns.strefa4 = Mid(nazwa, 75, 5)
-        Towns.strefa5 = Mid(nazwa, 80, 5)
+        polaTown(przesun(rekordTown(), 1), False)
     End Sub
 
     ''' <summary>
@@ -84,30 +33,55 @@ Partial Module Proced
     ''' reverse of kodujTown, with every field trimmed.
     ''' </summary>
     Public Sub odkodujTown()
-        Dim rekord, nazwa As String
-        Dim i, iter As Integer
-        rekord = LSet(Towns.panstwo, 24) & LSet(Towns.miasto, 24) & LSet(Towns.stopnieDlug, 3) & LSet(Towns.minutyDlug, 2) & LSet(Towns.dlugGeog, 1) & LSet(Towns.stopnieSzer, 2) & LSet(Towns.minutySzer, 2) & LSet(Towns.szerGeog, 1) _
-            & LSet(Towns.strefa1, 5) & LSet(Towns.strefa2, 5) & LSet(Towns.strefa3, 5) & LSet(Towns.strefa4, 5) & LSet(Towns.strefa5, 5)
-        nazwa = Nothing
-        For i = 1 To 84 Step 1
-            iter = Asc(Mid(rekord, i, 1))
-            iter -= ((i + bkod) Mod 11)
-            If iter < 0 Then iter += 256
-            nazwa &= Chr(iter)
+        polaTown(przesun(rekordTown(), -1), True)
+    End Sub
+
+    ' Każdy znak rekordu przesunięty o (pozycja + bkod) Mod 11: w górę (kierunek 1) lub w dół (-1),
+    ' w obrębie kodów 0-255.
+    Private Function przesun(ByVal rekord As String, ByVal kierunek As Integer) As String
+        Dim nazwa As String = Nothing
+        For i As Integer = 1 To Len(rekord)
+            nazwa &= Chr((Asc(Mid(rekord, i, 1)) + kierunek * ((i + bkod) Mod 11) + 256) Mod 256)
         Next i
-        Towns.panstwo = Trim(Mid(nazwa, 1, 24))
-        Towns.miasto = Trim(Mid(nazwa, 25, 24))
-        Towns.stopnieDlug = Trim(Mid(nazwa, 49, 3))
-        Towns.minutyDlug = Trim(Mid(nazwa, 52, 2))
-        Towns.dlugGeog = Trim(Mid(nazwa, 54, 1))
-        Towns.stopnieSzer = Trim(Mid(nazwa, 55, 2))
-        Towns.minutySzer = Trim(Mid(nazwa, 57, 2))
-        Towns.szerGeog = Trim(Mid(nazwa, 59, 1))
-        Towns.strefa1 = Trim(Mid(nazwa, 60, 5))
-        Towns.strefa2 = Trim(Mid(nazwa, 65, 5))
-        Towns.strefa3 = Trim(Mid(nazwa, 70, 5))
-        Towns.strefa4 = Trim(Mid(nazwa, 75, 5))
-        Towns.strefa5 = Trim(Mid(nazwa, 80, 5))
+        Return nazwa
+    End Function
+
+    ' Pola rekordu miasta dopełnione do swoich szerokości, jedno za drugim (35 znaków).
+    Private Function rekordMiasta() As String
+        Return LSet(Miasta.miasto, 24) & LSet(Miasta.stopnieDlug, 2) & LSet(Miasta.minutyDlug, 2) & LSet(Miasta.stopnieSzer, 2) & LSet(Miasta.minutySzer, 2) & LSet(Miasta.strefa, 3)
+    End Function
+
+    Private Sub polaMiasta(ByVal nazwa As String, ByVal przytnij As Boolean)
+        Dim pole = Function(od As Integer, dl As Integer) If(przytnij, Trim(Mid(nazwa, od, dl)), Mid(nazwa, od, dl))
+        Miasta.miasto = pole(1, 24)
+        Miasta.stopnieDlug = pole(25, 2)
+        Miasta.minutyDlug = pole(27, 2)
+        Miasta.stopnieSzer = pole(29, 2)
+        Miasta.minutySzer = pole(31, 2)
+        Miasta.strefa = pole(33, 3)
+    End Sub
+
+    ' Pola rekordu miasta zagranicznego, jak rekordMiasta (84 znaki).
+    Private Function rekordTown() As String
+        Return LSet(Towns.panstwo, 24) & LSet(Towns.miasto, 24) & LSet(Towns.stopnieDlug, 3) & LSet(Towns.minutyDlug, 2) & LSet(Towns.dlugGeog, 1) & LSet(Towns.stopnieSzer, 2) & LSet(Towns.minutySzer, 2) & LSet(Towns.szerGeog, 1) _
+            & LSet(Towns.strefa1, 5) & LSet(Towns.strefa2, 5) & LSet(Towns.strefa3, 5) & LSet(Towns.strefa4, 5) & LSet(Towns.strefa5, 5)
+    End Function
+
+    Private Sub polaTown(ByVal nazwa As String, ByVal przytnij As Boolean)
+        Dim pole = Function(od As Integer, dl As Integer) If(przytnij, Trim(Mid(nazwa, od, dl)), Mid(nazwa, od, dl))
+        Towns.panstwo = pole(1, 24)
+        Towns.miasto = pole(25, 24)
+        Towns.stopnieDlug = pole(49, 3)
+        Towns.minutyDlug = pole(52, 2)
+        Towns.dlugGeog = pole(54, 1)
+        Towns.stopnieSzer = pole(55, 2)
+        Towns.minutySzer = pole(57, 2)
+        Towns.szerGeog = pole(59, 1)
+        Towns.strefa1 = pole(60, 5)
+        Towns.strefa2 = pole(65, 5)
+        Towns.strefa3 = pole(70, 5)
+        Towns.strefa4 = pole(75, 5)
+        Towns.strefa5 = pole(80, 5)
     End Sub
 
 End Module
