@@ -26,6 +26,7 @@ Partial Module Proced
         frmAstrolog.menuAstrolog2.Visible = False
         frmAstrolog.menuForm.Visible = False
         frmAstrolog.Panel1.Visible = False
+        frmAstrolog.Timer2.Stop()
     End Sub
     Public Sub frmMenuShow()
         frmAstrolog.menuAstrolog1.Visible = True

@@ -146,6 +146,30 @@ Public Class SolariuszTests
         Assert.Equal({sB(1), sA(1)}, {s1(1), s2(1)})
     End Sub
 
+    ' The menu's animation runs on as the fade-in leaves it (Timer2) and stops when a menu item hides the main
+    ' window, as Deactivate stops it on Windows. Its ticks would set the scale from the main window's size while
+    ' the user picks the persons of a second chart, and each piece of a row of positions would stand lower than
+    ' the one before.
+    <Fact>
+    Public Sub AnimacjaMenuStajeZaWykresem()
+        Dim glowne As frmAstrolog = Okno()
+        Dim formy = Global.WindowsApplication.My.MyProject.Forms
+        glowne.Timer2.Start()
+        For wykres = 1 To 2
+            glowne.mnuPartner.PerformClick()
+            Dim koniec = Now.AddMilliseconds(300)
+            Do : Application.DoEvents() : Loop Until Now > koniec
+            DwieOsoby(Pokazane(formy.frmDane), "Kowalski Jan", "Malinowska Zofia")
+            Rysuj()
+        Next
+        Dim zapis As String()
+        Using plik As New FileStream(Start.Katalog & "\druk0.prn", FileMode.Open, FileAccess.Read, FileShare.ReadWrite), czytnik As New StreamReader(plik)
+            zapis = czytnik.ReadToEnd().Split({vbCrLf}, StringSplitOptions.None)
+        End Using
+        Dim wiersz = zapis.Skip(Array.LastIndexOf(zapis, zapis.Last(Function(z) z.StartsWith("print,pozycje~planet,"))) + 1).Take(4)
+        Assert.Single(wiersz.Select(Function(z) z.Split(","c).Last()).Distinct())
+    End Sub
+
     ' Contact chart: each body at the midpoint of the two persons (Sun: 281.494° and 64.178°, midpoints
     ' 172.836° and 352.836°). Po krótszym łuku takes the midpoint of the shorter arc (352.8°); od starszej
     ' do młodszej the midpoint of the arc from the older person's body forward to the younger's (352.8°); od
