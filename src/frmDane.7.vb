@@ -230,7 +230,7 @@ cboBiezacaPamiec_Click_Error:
     ''' With no known birth time, the chart is set to noon and switched to no houses.
     ''' </summary>
     Private Sub cmdCzasNieokreślony_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)   Handles cmdCzasNieokreślony.Click
-        Czas.Text = "12:00"
+        Czas.Value = DateTime.Parse("12:00")
         g = 12
         f = 0
         cboDomy.Text = "Bez domów"

@@ -336,8 +336,8 @@ err_cmdSelect_Click:
 		' call.
 		zegczas()
 		strefazap = sc
-		Data.Text = Now.ToString ("d")
-		Czas.Text = Now.ToString ("HH:mm")
+		Data.Value = DateTime.Parse(Now.ToString ("d"))
+		Czas.Value = DateTime.Parse(Now.ToString ("HH:mm"))
 		txtMiasto.Text = mt
 		txtPanstwo.Text = ptw
 		txtDlugStopien.Text = Trim(l1m.ToString)

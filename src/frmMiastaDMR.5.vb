@@ -23,14 +23,14 @@ Partial Public Class frmMiastaDMR
             ' And binds tighter than Or. An empty chart, or lw = "t" with cykl = 6, starts at
             ' midnight with the hour, minute and second counters cleared.
             If lw = "t" And cykl = 6 Or horoskop = "pusty" Then
-                Czas.Text = "00:00"
+                Czas.Value = DateTime.Parse("00:00")
                 g = 0
                 f = 0
                 skd = 0
             ElseIf liczSekundy Then
-                Czas.Text = Now.ToString("HH:mm:ss")
+                Czas.Value = DateTime.Parse(Now.ToString("HH:mm:ss"))
             Else
-                Czas.Text = Now.ToString("HH:mm")
+                Czas.Value = DateTime.Parse(Now.ToString("HH:mm"))
             End If
         End If
         zmiana = "n"

@@ -297,6 +297,24 @@ Public Class DaneTests
         End Try
     End Sub
 
+    ' "nieznany" sets the time to noon and the chart to no houses; "komputera" takes the computer's date, time
+    ' and place (zegar.txt: Warszawa) in place of Zofia Malinowska's.
+    <Fact>
+    Public Sub CzasNieznanyIKomputera()
+        Otworz()
+        Try
+            WczytajOsobe("Malinowska")
+            Klik(Okno.cmdCzasNieokreślony)
+            Assert.Equal({"12:00", "Bez domów"}, {Okno.Czas.Value.ToString("HH:mm"), Okno.cboDomy.Text})
+            Klik(Okno.cmdCzasZegarowy)
+            Assert.Equal(Today, Okno.Data.Value.Date)
+            Assert.InRange(Okno.Czas.Value.TimeOfDay, Now.TimeOfDay.Subtract(TimeSpan.FromMinutes(2)), Now.TimeOfDay)
+            Assert.Equal({"Warszawa", "Polska", "21", "52"}, {Okno.txtMiasto.Text, Okno.txtPanstwo.Text, Okno.txtDlugStopien.Text, Okno.txtSzerStopien.Text})
+        Finally
+            Zamknij()
+        End Try
+    End Sub
+
     ' Persons go into memory slots A and B and trade places; a comparison chart asks for both slots.
     <Fact>
     Public Sub PamieciAIBWypelniajaSieIZamieniaja()
