@@ -134,6 +134,22 @@ Public Class DrukTests
         End Try
     End Sub
 
+    ' "Zmiana drukarki PDF na domyślną" goes through the program's SetDefaultPrinter: with two CUPS queues (.ci/run)
+    ' a new PrintDocument then reports the other queue, and a name that is no printer leaves the default as it was.
+    <Fact>
+    Public Sub DrukarkaDomyslnaZmieniaSie()
+        Dim domyslna As String = New Drawing.Printing.PrintDocument().PrinterSettings.PrinterName
+        Dim inna As String = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String).First(Function(n) n <> domyslna)
+        Try
+            Assert.True(frmAstrolog.SetDefaultPrinter(inna))
+            Assert.Equal(inna, New Drawing.Printing.PrintDocument().PrinterSettings.PrinterName)
+            Assert.False(frmAstrolog.SetDefaultPrinter("Brak drukarki"))
+            Assert.Equal(inna, New Drawing.Printing.PrintDocument().PrinterSettings.PrinterName)
+        Finally
+            frmAstrolog.SetDefaultPrinter(domyslna)
+        End Try
+    End Sub
+
     ' The magnifier (Lupa) prints its enlarged chart to a PDF file of its own name.
     <Fact>
     Public Sub LupaZapisujePowiekszonyHoroskopWPdf()
