@@ -68,7 +68,7 @@ Public Class RadixTests
     End Sub
 
     ' The text records of the last drawing in druk0.prn (spaces are written as ~).
-    Private Function Napisy() As String
+    Friend Shared Function Napisy() As String
         Using plik As New IO.FileStream(Start.Katalog & "\druk0.prn", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite), czytnik As New IO.StreamReader(plik)
             Return czytnik.ReadToEnd()
         End Using

@@ -162,10 +162,7 @@ Public Class SolariuszTests
             DwieOsoby(Pokazane(formy.frmDane), "Kowalski Jan", "Malinowska Zofia")
             Rysuj()
         Next
-        Dim zapis As String()
-        Using plik As New FileStream(Start.Katalog & "\druk0.prn", FileMode.Open, FileAccess.Read, FileShare.ReadWrite), czytnik As New StreamReader(plik)
-            zapis = czytnik.ReadToEnd().Split({vbCrLf}, StringSplitOptions.None)
-        End Using
+        Dim zapis = RadixTests.Napisy().Split({vbCrLf}, StringSplitOptions.None)
         Dim wiersz = zapis.Skip(Array.LastIndexOf(zapis, zapis.Last(Function(z) z.StartsWith("print,pozycje~planet,"))) + 1).Take(4)
         Assert.Single(wiersz.Select(Function(z) z.Split(","c).Last()).Distinct())
     End Sub

@@ -79,9 +79,7 @@ Public Class TranzytyTests
 
     ' The height on the page of the last text record of the drawing in druk0.prn that begins so.
     Friend Shared Function Wysokosc(poczatek As String) As Double
-        Using plik As New FileStream(Start.Katalog & "\druk0.prn", FileMode.Open, FileAccess.Read, FileShare.ReadWrite), czytnik As New StreamReader(plik)
-            Return Val(czytnik.ReadToEnd().Split({vbCrLf}, StringSplitOptions.None).Last(Function(z) z.StartsWith(poczatek)).Split(","c).Last())
-        End Using
+        Return Val(RadixTests.Napisy().Split({vbCrLf}, StringSplitOptions.None).Last(Function(z) z.StartsWith(poczatek)).Split(","c).Last())
     End Function
 
     ' The demo draws transits only for the two sample persons: anyone else gets the notice, no date window.
