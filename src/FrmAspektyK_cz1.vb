@@ -5,7 +5,7 @@ Partial Public Class FrmAspektyK
     ''' row.
     ''' </summary>
     Public Sub TranAspekty()
-        Dim krok As Short, bb As Integer, bb1 As String
+        Dim krok As Integer, bb As Integer, bb1 As String
         lx = 0 : dzien = 0 : lic = 0 : licz = 0 : liczmax = 0 : bu = False
         ' True is -1, so wh is 3 for transits and 4 for progressions or directions. It selects the
         ' zasp table.
@@ -103,7 +103,7 @@ Partial Public Class FrmAspektyK
                 ' closed.
                 If gFlag = 5 Then
                     gFlag = 1
-                    If opistran And ezak And FileNum > 0 Then FileClose(FileNum) : FileNum = 0
+                    If (opistran And lw = "t" Or opisprog And lw = "o" Or opissolar And lw = "s") And ezak And FileNum > 0 Then FileClose(FileNum) : FileNum = 0
                     Exit Sub
                 End If
                 des = d : mes = m : ys = y : gs = g : fs = f
@@ -337,6 +337,8 @@ Partial Public Class FrmAspektyK
                 frmAstrolog.mnuCzas.Text = "generowanie opisów interpretacyjnych" : frmAstrolog.menuForm.Refresh()
                 If FileNum > 0 Then FileClose(FileNum) : FileNum = 0
                 tranPliki() : frmAstrolog.mnuCzas.Text = Nothing : frmAstrolog.menuForm.Refresh()
+            ElseIf opissolar And lw = "s" And ezak And FileNum > 0 Then
+                FileClose(FileNum) : FileNum = 0
             End If
             etra = 2 : hName("Arial") : hSize(9)
             If Not bu Then
