@@ -53,7 +53,7 @@ Partial Friend Class frmDane
             Else
                 txtStrefyTowns3.Focus()
             End If
-        ElseIf (KeyAscii <> 8) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
+        ElseIf (KeyAscii <> 8) And (KeyAscii <> 44) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
             KeyAscii = 0
             MsgBox("Wprowadzono znak, nie będący cyfrą, minusem lub kropką.", MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
         ElseIf KeyAscii = 44 Then
@@ -82,7 +82,7 @@ Partial Friend Class frmDane
             Else
                 txtStrefyTowns4.Focus()
             End If
-        ElseIf (KeyAscii <> 8) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
+        ElseIf (KeyAscii <> 8) And (KeyAscii <> 44) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
             KeyAscii = 0
             MsgBox("Wprowadzono znak, nie będący cyfrą, minusem lub kropką.", MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
         ElseIf KeyAscii = 44 Then
@@ -111,7 +111,7 @@ Partial Friend Class frmDane
             Else
                 txtStrefyTowns5.Focus()
             End If
-        ElseIf (KeyAscii <> 8) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
+        ElseIf (KeyAscii <> 8) And (KeyAscii <> 44) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
             KeyAscii = 0
             MsgBox("Wprowadzono znak, nie będący cyfrą, minusem lub kropką.", MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
         ElseIf KeyAscii = 44 Then
@@ -135,7 +135,7 @@ Partial Friend Class frmDane
         If KeyAscii = 13 Then
             KeyAscii = 0
             cmdStrefyTowns1.Focus()
-        ElseIf (KeyAscii <> 8) And (KeyAscii <> 13) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
+        ElseIf (KeyAscii <> 8) And (KeyAscii <> 13) And (KeyAscii <> 44) And (KeyAscii <> 45) And (KeyAscii <> 46) And (KeyAscii < 48 Or KeyAscii > 57) Then
             KeyAscii = 0
             MsgBox("Wprowadzono znak, nie będący cyfrą, minusem lub kropką.", MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
         ElseIf KeyAscii = 44 Then
