@@ -1291,7 +1291,7 @@ Partial Module Planety
 
         Deklar.tabplan1(5, 306) = 11
         Deklar.tabplan2(5, 306) = 4.88
-        Deklar.tabplan3(5, 306) = 948.18
+        Deklar.tabplan3(5, 306) = 949.18
 
         Deklar.tabplan1(5, 307) = 6
         Deklar.tabplan2(5, 307) = 6.21
