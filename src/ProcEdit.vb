@@ -21,17 +21,17 @@ startdo:
         End If
         If (x = 1) Then
             ' Mid takes the two-character slot of ng for the index, e.g. dk = 0 gives characters
-            ' 1-2; Right$ drops the leading space Str$ adds to a positive year.
-            Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Right$(Str$(yk), Len(Str$(yk)) - 1) & (Chr(34))) 'kule
+            ' 1-2; Trim$ drops the leading space Str$ adds to a positive year.
+            Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Trim$(Str$(yk)) & (Chr(34))) 'kule
             Print(FileNum2, "," & vbCrLf)
         ElseIf (x = 2) Then
             If (znak(x) = "0") Then
-                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, CByte(2 * mk + 1), 2) & "." & Right$(Str$(yk), Len(Str$(yk)) - 1) & (Chr(34)))
+                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, CByte(2 * mk + 1), 2) & "." & Trim$(Str$(yk)) & (Chr(34)))
                 Print(FileNum2, ",")
-                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(x) + 1, 2) & "." & Mid(ng, 2 * b(x) + 1, 2) & "." & Right$(Str$(c(x)), Len(Str$(c(x))) - 1) & (Chr(34)))
+                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(x) + 1, 2) & "." & Mid(ng, 2 * b(x) + 1, 2) & "." & Trim$(Str$(c(x))) & (Chr(34)))
                 Print(FileNum2, vbCrLf)
             Else
-                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(x) + 1, 2) & "." & Mid(ng, 2 * b(x) + 1, 2) & "." & Right$(Str$(c(x)), Len(Str$(c(x))) - 1) & (Chr(34)))
+                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(x) + 1, 2) & "." & Mid(ng, 2 * b(x) + 1, 2) & "." & Trim$(Str$(c(x))) & (Chr(34)))
                 Print(FileNum2, "," & Chr(34) & Chr(34) & vbCrLf)
             End If
         ElseIf (x > 2) Then
@@ -39,11 +39,11 @@ startdo:
             ' quoted list.
             For y = 2 To x Step 1
                 If (znak(y) <> "0") Then
-                    Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(y) + 1, 2) & "." & Mid(ng, 2 * b(y) + 1, 2) & "." & Right$(Str$(c(y)), Len(Str$(c(y))) - 1) & (Chr(34)))
+                    Print(FileNum2, (Chr(34)) & Mid(ng, 2 * a(y) + 1, 2) & "." & Mid(ng, 2 * b(y) + 1, 2) & "." & Trim$(Str$(c(y))) & (Chr(34)))
                     Print(FileNum2, ",")
                     Print(FileNum2, (Chr(34)))
                     For n = 2 To y - 1 Step 1
-                        Print(FileNum2, Mid(ng, 2 * a(n) + 1, 2) & "." & Mid(ng, 2 * b(n) + 1, 2) & "." & Right$(Str$(c(n)), Len(Str$(c(n))) - 1) & " ")
+                        Print(FileNum2, Mid(ng, 2 * a(n) + 1, 2) & "." & Mid(ng, 2 * b(n) + 1, 2) & "." & Trim$(Str$(c(n))) & " ")
                     Next
                     Print(FileNum2, (Chr(34)))
                     If (y < x) Then
@@ -65,11 +65,11 @@ startdo:
                     End If
                 End If
             Next
-            Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Right$(Str$(yk), Len(Str$(yk)) - 1) & (Chr(34))) 'kule
+            Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Trim$(Str$(yk)) & (Chr(34))) 'kule
             Print(FileNum2, ",")
             Print(FileNum2, (Chr(34)))
             For n = 2 To x Step 1
-                Print(FileNum2, Mid(ng, 2 * a(n) + 1, 2) & "." & Mid(ng, 2 * b(n) + 1, 2) & "." & Right$(Str$(c(n)), Len(Str$(c(n))) - 1) & " ")
+                Print(FileNum2, Mid(ng, 2 * a(n) + 1, 2) & "." & Mid(ng, 2 * b(n) + 1, 2) & "." & Trim$(Str$(c(n))) & " ")
             Next
             Print(FileNum2, (Chr(34)))
             Print(FileNum2, vbCrLf)
@@ -127,9 +127,9 @@ startdo:
             ' Under the same lp the record ends at the current date; otherwise it ends at the
             ' dk/mk/yk date.
             If (lp = i) Then
-                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * des + 1, 2) & "." & Mid(ng, 2 * mes + 1, 2) & "." & Right$(Str$(ys), Len(Str$(ys)) - 1) & (Chr(34)) & "," & (Chr(34)) & (Chr(34)))
+                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * des + 1, 2) & "." & Mid(ng, 2 * mes + 1, 2) & "." & Trim$(Str$(ys)) & (Chr(34)) & "," & (Chr(34)) & (Chr(34)))
             Else
-                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Right$(Str$(yk), Len(Str$(yk)) - 1) & (Chr(34)) & "," & (Chr(34)) & (Chr(34)))
+                Print(FileNum2, (Chr(34)) & Mid(ng, 2 * dk + 1, 2) & "." & Mid(ng, 2 * mk + 1, 2) & "." & Trim$(Str$(yk)) & (Chr(34)) & "," & (Chr(34)) & (Chr(34)))
             End If
             Print(FileNum2, vbCrLf)
         ElseIf (ld = 0) Then
