@@ -10,7 +10,7 @@ Partial Module Proced
             ' glyph 7. Each term nudges the position for particular glyphs, and glyph 2 also
             ' depends on sk.
             hlocate(ny / 5.5 - 0.7 - 0.2 * (i = 7) - 0.1 * (i = 9 Or i = 18), mx / 7 - 1 - 0.7 * (i = 16) - 0.6 * (i = 17) - 0.5 * (i = 2 And sk >= 180 Or i = 14) - 0.2 * (i = 2 And sk < 180 Or i = 7 Or i = 8 Or i = 13) - 0.35 * (i = 3 Or i = 4 Or i = 6 Or i = 9 Or i = 10 Or i = 11 Or i = 12 Or i = 15 Or i = 18))
-            hgumka(CSng(7 * kolumna - 6) - 6 * (i = 2 And sk <= 180), 5.5 * wiersz + 3 - 5 * (i = 5), CSng(7 * (kolumna + 2)) - 6 * (i = 1) - 1 * (i = 7 Or i = 8) + 6 * (i = 2 And sk > 180 Or i = 16) + 4 * (i = 17), 5.5 * wiersz + 3 - 5 * (i = 5), 16 + 4 * (i = 5), graph)
+            hgumka(CSng(7 * kolumna - 6) - 6 * (i = 2 And sk < 180), 5.5 * wiersz + 3 - 5 * (i = 5), CSng(7 * (kolumna + 2)) - 6 * (i = 1) - 1 * (i = 7 Or i = 8) + 6 * (i = 2 And sk >= 180 Or i = 16) + 4 * (i = 17), 5.5 * wiersz + 3 - 5 * (i = 5), 16 + 4 * (i = 5), graph)
         End If
 
         ' These coordinates must stay identical to the erase position above, so the glyph lands
