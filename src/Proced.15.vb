@@ -132,7 +132,7 @@ Partial Module Proced
                     Biezacy.imie = Trim(nazwisA)
                 End If
             Else
-                Biezacy.imie = Trim(osobaA1) + " - "
+                Biezacy.imie = Trim(osobaA1)
             End If
 
             If nieradixB <> "Radix" Then
@@ -161,6 +161,10 @@ Partial Module Proced
             Biezacy.osobaA1 = osoba1
             Biezacy.osobaA2 = osoba2
             Biezacy.osobaA3 = osoba3
+
+            Biezacy.osobaB1 = vbNullString
+            Biezacy.osobaB2 = vbNullString
+            Biezacy.osobaB3 = vbNullString
         End If
 
         If nieradix = "Radix" Then
