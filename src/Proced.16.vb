@@ -105,7 +105,7 @@ Partial Module Proced
                     End If
                     dd = dd + 1
                 Loop While dd <= 12
-                If lk > 1 And v1 > 1 / 100 Or v2 > 1 / 100 Then param = param * ((lk - 1) / 2 - v1 - v2) / (lk - 1) / 2
+                If lk > 1 And (v1 > 1 / 100 Or v2 > 1 / 100) Then param = param * ((lk - 1) / 2 - v1 - v2) / (lk - 1) / 2
             End If
         End If
         skik = param
@@ -340,14 +340,12 @@ Partial Module Proced
         End If
 
         FileNum = FreeFile()
-        If wyraz = "standard" Then
-            FileOpen(FileNum,
-                     Application.StartupPath & "standard.dat",
-                     OpenMode.Random,
-                     OpenAccess.Read,
-                     OpenShare.Shared,
-                     2)
-        End If
+        FileOpen(FileNum,
+                 System.IO.Path.Combine(Application.StartupPath, "standard.dat"),
+                 OpenMode.Random,
+                 OpenAccess.Read,
+                 OpenShare.Shared,
+                 2)
         ' There are 5 × 18 × 18 × 18 = 29160 records, with xc varying fastest, then xp, then xb,
         ' then xa. Record number = 1 + xa·5832 + (xb-1)·324 + (xp-1)·18 + (xc-1).
         xa = 0
