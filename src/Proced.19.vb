@@ -121,13 +121,13 @@ S:          If plik > 0 Then
             If mpol = "p" Then
                 ' Records are fixed at 53 bytes, so the fields sit at fixed character
                 ' positions 1 to 53.
-                FileOpen(plik, Application.StartupPath & "\STREFYPL.TXT", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 53)
+                FileOpen(plik, Application.StartupPath & "\STREFYPL.TXT", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 53)
                 ' CShort rounds the quotient, so a file length that is not a multiple of 53
                 ' still yields a whole record count.
                 rD = CShort(FileLen(Application.StartupPath & "\STREFYPL.TXT") / 53)
                 x = tetkaPol(tetka2, 1)
             Else
-                FileOpen(plik, Application.StartupPath & "\STREFY.TXT", OpenMode.Random, OpenAccess.ReadWrite, OpenShare.Shared, 53)
+                FileOpen(plik, Application.StartupPath & "\STREFY.TXT", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 53)
                 rD = CShort(FileLen(Application.StartupPath & "\STREFY.TXT") / 53)
                 x = tetkaZag(tetka2, 1)
             End If
@@ -166,6 +166,7 @@ S:          If plik > 0 Then
         End If
         ' A start record of 0 means no table exists for tetka2, so sc is left unchanged.
         If x = 0 Then
+            FileClose(plik)
             Exit Sub
         Else
             ' Because bkod is incremented before each record, record n is decoded with bkod =
@@ -436,13 +437,16 @@ S:          If plik > 0 Then
                             godzinaObliczonaStrefy = Int(100 * godzinaObliczonaStrefy + 0.5)
                             sc = sc & "." & Mid(ng, CByte(2 * godzinaObliczonaStrefy + 1), 2)
                         End If
-                    Else
+                    ElseIf Trim(o1z) <> Nothing Then
                         sc = Trim(o1z)
                         If d1z <> Nothing Then
                             godzinaObliczonaStrefy = Val(d1z) / 60
                             godzinaObliczonaStrefy = Int(100 * godzinaObliczonaStrefy + 0.5)
                             sc = sc & "." & Mid(ng, CByte(2 * godzinaObliczonaStrefy + 1), 2)
                         End If
+                    Else
+                        sc = "m"
+                        tetka = "m"
                     End If
                     Exit Sub
                 Else
