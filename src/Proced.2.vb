@@ -72,10 +72,10 @@ Partial Module Proced
             ' Adding 360 keeps the MC-to-ascendant arc non-negative. Asc 10 and MC 280 give 90.
             ia = (x(1) - x(10) - 360 * CShort(x(1) - x(10) < 0))
             iy = 180 - ia
-            x(2) = x(1) + iy / 3
-            x(3) = x(2) + iy / 3
-            x(11) = x(10) + ia / 3
-            x(12) = x(11) + ia / 3
+            x(2) = x(1) + iy / 3 - 360 * Int((x(1) + iy / 3) / 360)
+            x(3) = x(2) + iy / 3 - 360 * Int((x(2) + iy / 3) / 360)
+            x(11) = x(10) + ia / 3 - 360 * Int((x(10) + ia / 3) / 360)
+            x(12) = x(11) + ia / 3 - 360 * Int((x(11) + ia / 3) / 360)
         ElseIf sd = "Koch" Then
             x1 = Sin(x(10) * q) * Sin(ekl * q)
             ' Arcsine written with Atan, valid only while |x1| < 1.
