@@ -70,7 +70,7 @@ Partial Module Proced
             tau = tn
             i = 47.0029 * tau - 0.03302 * tau ^ 2 + 0.00006 * tau ^ 3
             i = i / 3600 * q : h = (174.876384 - 869.8089 * tau / 3600 + 0.03536 * tau ^ 2 / 3600) * q
-            p = 5029.0966 * tau + 1.11113 * tau ^ 2 - 0.000006 * tau ^ 2
+            p = 5029.0966 * tau + 1.11113 * tau ^ 2 - 0.000006 * tau ^ 3
             p = p / 3600 * q
             a = Math.Cos(i) * Math.Cos(bpl) * Math.Sin(h - lpl) - Math.Sin(i) * Math.Sin(bpl)
             b = Math.Cos(bpl) * Math.Cos(h - lpl)
@@ -115,6 +115,7 @@ Partial Module Proced
             e = 0.016708617 - 0.000042037 * tn - 0.0000001236 * tn ^ 2 + 0.00000000004 * tn ^ 3
             f = 102.937348 + 1.7195269 * tn + 0.00045962 * tn ^ 2 + 0.000000499 * tn ^ 3
             p = lzet + pi
+            kab = 20.49552
             g = -kab * Math.Cos(p - s(11) * q) + e * kab * Math.Cos(f * q - s(11) * q)
             g = g / Math.Cos(va(11) * q) / 3600 * q
             d = -kab * Math.Sin(va(11) * q) * (Math.Sin(p - s(11) * q) - e * Math.Sin(f * q - s(11) * q))
