@@ -136,8 +136,8 @@ Partial Module Proced
             jdrad = jd
             erad = ekl
         Else
-            jd = Val(Biezacy.datajulianska)
-            ekl = Val(Biezacy.nachylenieEkl)
+            jd = Val(Biezacy.datajulianska.Replace(",", "."))
+            ekl = Val(Biezacy.nachylenieEkl.Replace(",", "."))
             osoba1 = Trim(frmDane.txtImie.Text)
         End If
         If Trim(Biezacy.nieradix) = "Kontakt" Then
