@@ -40,41 +40,41 @@ Partial Module Proced
                                 zasp(t2, t, j, t1) = zasp(t2, 15, j, t1)
                             ElseIf ((t = 19) And (j = 20)) Or ((t = 20) And (j = 19)) Then
                                 If t1 < 2 Then
-                                    zasp(wh, t, j, t1) = zasp(wh, 13, 14, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 13, 14, t1)
                                 Else
-                                    zasp(wh, t, j, t1) = zasp(wh, 14, 14, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 14, 14, t1)
                                 End If
                             ElseIf (j = 19) Or (j = 20) Then
-                                zasp(wh, t, j, t1) = zasp(wh, t, 13, t1)
+                                zasp(t2, t, j, t1) = zasp(t2, t, 13, t1)
                             ElseIf (t = 19) Or (t = 20) Then
-                                zasp(wh, t, j, t1) = zasp(wh, 13, j, t1)
+                                zasp(t2, t, j, t1) = zasp(t2, 13, j, t1)
                             ElseIf (t > 20) And (t < 25) And (j > 20) And (j < 25) Then
                                 If t1 < 2 Then
-                                    zasp(wh, t, j, t1) = zasp(wh, 13, 14, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 13, 14, t1)
                                 Else
-                                    zasp(wh, t, j, t1) = zasp(wh, 14, 14, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 14, 14, t1)
                                 End If
-                            ElseIf (j > 20) And (j < 24) Then
-                                zasp(wh, t, j, t1) = zasp(wh, t, 14, t1)
-                            ElseIf (t > 20) And (t < 24) Then
-                                zasp(wh, t, j, t1) = zasp(wh, 14, j, t1)
+                            ElseIf (j > 20) And (j < 25) Then
+                                zasp(t2, t, j, t1) = zasp(t2, t, 14, t1)
+                            ElseIf (t > 20) And (t < 25) Then
+                                zasp(t2, t, j, t1) = zasp(t2, 14, j, t1)
                             ElseIf (t > 24) And (j > 24) Then
                                 If t1 < 2 Then
-                                    zasp(wh, t, j, t1) = zasp(wh, 6, 12, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 6, 12, t1)
                                 Else
-                                    zasp(wh, t, j, t1) = zasp(wh, 17, 17, t1)
+                                    zasp(t2, t, j, t1) = zasp(t2, 17, 17, t1)
                                 End If
                             ElseIf j > 24 Then
-                                zasp(wh, t, j, t1) = zasp(wh, t, 17, t1)
+                                zasp(t2, t, j, t1) = zasp(t2, t, 17, t1)
                             ElseIf t > 24 Then
-                                zasp(wh, t, j, t1) = zasp(wh, 17, j, t1)
+                                zasp(t2, t, j, t1) = zasp(t2, 17, j, t1)
                             End If
 
                         Else
 
                             ' Layers 16 to 18 copy layer 14, which t1's upward order has already
                             ' filled.
-                            zasp(wh, t, j, t1) = zasp(wh, t, j, 14)
+                            zasp(t2, t, j, t1) = zasp(t2, t, j, 14)
                         End If
                     Next j
                 Next t
