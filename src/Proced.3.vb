@@ -989,7 +989,7 @@ Sub dyspozytorzy(ByVal graph As System.Drawing.Graphics)
                         poziomy(h, 1) = Mid(wyraz3, 7, 2)
                         poziomy(h, 2) = Mid(wyraz3, 5, 2) & "XX" & Mid(wyraz3, 9, 2)
                         poziomy(h, 3) = Mid(wyraz3, 3, 2) & "XX" & Mid(wyraz3, 11, 2)
-                        poziomy(h, 4) = Mid(wyraz3, 1, 2) & Mid(wyraz3, 7, 1)
+                        poziomy(h, 4) = Mid(wyraz3, 1, 2) & Mid(wyraz3, 13, 2)
                         wyraz1 = "53340"
                         wyraz2 = "57760"
                     ElseIf odwrót(h) = "t" Then
@@ -1056,7 +1056,7 @@ Sub dyspozytorzy(ByVal graph As System.Drawing.Graphics)
                         poziomy(h, 2) = Mid(wyraz3, 7, 2) & "XX" & Mid(wyraz3, 15, 2)
                         poziomy(h, 3) = Mid(wyraz3, 5, 2) & "XXXX" & Mid(wyraz3, 17, 2)
                         poziomy(h, 4) = Mid(wyraz3, 3, 2) & "XX" & Mid(wyraz3, 19, 2)
-                        poziomy(h, 5) = Mid(wyraz3, 1, 1)
+                        poziomy(h, 5) = Mid(wyraz3, 1, 2)
                         wyraz1 = "43235"
                         wyraz2 = "67875"
                     ElseIf odwrót(h) = "n" Then
