@@ -20,9 +20,9 @@ Partial Module Proced
 
         d = 1
 
-        ' And binds tighter than Or, so each okstref test pairs only with its own code. For "so"
-        ' and "no", d becomes wd, so the weekday is taken from that day instead of the 1st.
-        If okstref = 1 And (Left(DzienStref1, 2) = "so" Or Left(DzienStref1, 2) = "no") Or okstref = 2 And (Left(DzienStref2, 2) = "so" Or Left(DzienStref2, 2) = "no") Then verdat() : d = wd
+        ' And binds tighter than Or, so each okstref test pairs only with its own code. For
+        ' "po", "so" and "no", d becomes wd, so the weekday is taken from that day instead of the 1st.
+        If okstref = 1 And (Left(DzienStref1, 2) = "po" Or Left(DzienStref1, 2) = "so" Or Left(DzienStref1, 2) = "no") Or okstref = 2 And (Left(DzienStref2, 2) = "po" Or Left(DzienStref2, 2) = "so" Or Left(DzienStref2, 2) = "no") Then verdat() : d = wd
 
         datajul()
 
