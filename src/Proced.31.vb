@@ -202,7 +202,7 @@ Partial Module Proced
                         ElseIf Deklar.tetka = Trim(Deklar.miastost(ix1)) Then
                             repiter = repiter + 1
                         ElseIf Val(Deklar.miastost(ix1)) > 0 Then
-                            repiter = repiter + 1
+                            repiter = -1
                             Exit For
                         End If
                     End If
@@ -245,6 +245,7 @@ Partial Module Proced
                                     Deklar.strefa3 = Deklar.citys3(ix1)
                                     Deklar.strefa4 = Deklar.citys4(ix1)
                                     Deklar.strefa5 = Deklar.citys5(ix1)
+                                    repiter = repiter + 1
                                 ElseIf Deklar.strefa1 = Deklar.citys1(ix1) And Deklar.strefa2 = Deklar.citys2(ix1) And Deklar.strefa3 = Deklar.citys3(ix1) And Deklar.strefa4 = Deklar.citys4(ix1) And Deklar.strefa5 = Deklar.citys5(ix1) Then
                                     repiter = repiter + 1
                                     Deklar.tetka = "s"
