@@ -6,6 +6,8 @@ Imports System.Drawing.Text
 Partial Module Proced
 
     Dim ikona As Icon
+    Dim zoltyPedzel As New SolidBrush(Color.FromArgb(255, 255, 128))
+    Dim pisakLinii As Pen
 
     Public Sub hfillKolko(ByVal o As Integer, ByVal i As Integer, ByVal grubosc As Integer,
           ByVal graph As Graphics)
@@ -41,7 +43,7 @@ Partial Module Proced
         ElseIf i = 1 Then
             pedzel = Brushes.LightSalmon
         ElseIf i = 2 Then
-            pedzel = New SolidBrush(Color.FromArgb(255, 255, 128))
+            pedzel = zoltyPedzel
         ElseIf i = 3 Then
             pedzel = Brushes.LightGreen
         ElseIf i = 4 Then
@@ -49,7 +51,7 @@ Partial Module Proced
         ElseIf i = 5 Then
             pedzel = Brushes.LightSalmon
         ElseIf i = 6 Then
-            pedzel = New SolidBrush(Color.FromArgb(255, 255, 128))
+            pedzel = zoltyPedzel
         ElseIf i = 7 Then
             pedzel = Brushes.LightGreen
         ElseIf i = 8 Then
@@ -57,7 +59,7 @@ Partial Module Proced
         ElseIf i = 9 Then
             pedzel = Brushes.LightSalmon
         ElseIf i = 10 Then
-            pedzel = New SolidBrush(Color.FromArgb(255, 255, 128))
+            pedzel = zoltyPedzel
         ElseIf i = 11 Then
             pedzel = Brushes.LightGreen
         ElseIf i = 12 Then
@@ -152,6 +154,7 @@ Partial Module Proced
                         ByVal graph As Graphics)
         ' The icon is reloaded from the program folder on every call, and this step is never
         ' written to the record file.
+        If ikona IsNot Nothing Then ikona.Dispose()
         ikona = New System.Drawing.Icon(Application.StartupPath & "\Astrolog.ico")
         Dim rect As New Rectangle(x0, y0, z0, z0)
         graph.DrawIcon(ikona, rect)
@@ -321,7 +324,9 @@ Partial Module Proced
         End If
 
         ' Only the pen width is scaled by skalaF. The record keeps the plain grubosc.
+        If pisakLinii IsNot Nothing AndAlso pisak Is pisakLinii Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc * skalaF)
+        pisakLinii = pisak
         graph.DrawLine(pisak, x1, y1, x2, y2)
         If odkryj <> "ciagly" And
             druknum1 > 0 And Not drukuj And Not lupa And
@@ -368,8 +373,9 @@ Partial Module Proced
         End If
 
         ' The file at sciezka must be a readable image.
-        Dim image As New System.Drawing.Bitmap(sciezka)
-        graph.DrawImage(image, fnhpos, fnhcsrlin, image.Width * CSng(zet0), image.Height * CSng(zet0))
+        Using image As New System.Drawing.Bitmap(sciezka)
+            graph.DrawImage(image, fnhpos, fnhcsrlin, image.Width * CSng(zet0), image.Height * CSng(zet0))
+        End Using
 
         'pozostał ciągły druk
         If druknum1 > 0 And Not drukuj And Not lupa And
