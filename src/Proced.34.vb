@@ -3,7 +3,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Partial Module Proced
     Public Sub hprint(tekst As String, graph As Graphics)
-        Dim i As Byte
+        Dim i As Integer
         Dim dl As Byte
         Dim s As String
         Dim tekst1 As String
@@ -51,7 +51,9 @@ Partial Module Proced
             If fontSize / skalaF > 8 Then fnhcsrlin = fnhcsrlin + 15 * skalaY Else fnhcsrlin = fnhcsrlin + 13 * skalaY
             fnhpos = 7 * skalaX
         Else
-            graph.DrawString(tekst, New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(fnhpos, fnhcsrlin))
+            Using fnt As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                graph.DrawString(tekst, fnt, pedzel, New PointF(fnhpos, fnhcsrlin))
+            End Using
             s = ""
             For i = 1 To Len(tekst)
                 tekst1 = Mid(tekst, i, 1)
@@ -65,7 +67,7 @@ Partial Module Proced
                     If tekst1 = Chr(13) Or tekst1 = vbNewLine Or tekst1 = vbCrLf Then
                         ' At a line break the text gathered so far is written with the position of
                         ' its own line, before the cursor moves.
-                        If druknum1 > 0 And Not drukuj And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc") Then
+                        If odkryj <> "ciagly" And druknum1 > 0 And Not drukuj And Not lupa And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc" Or lupka) Then
                             Print(druknum1, "print," & s & "," & fontName & "," & Str(fontSize) & "," & Str(fontStyl) & "," & Str(barwa.R) & "," & Str(barwa.G) & "," & Str(barwa.B) & "," & Str(fnhpos - bmtx * (((lw = "v") And jestastro Or orient And Not drukuj))) & "," & Str(fnhcsrlin - bmty * (((lw = "v") And jestastro Or orient And Not drukuj))) & vbCrLf)
                         End If
                         If fontSize / skalaF > 8 Then fnhcsrlin = fnhcsrlin + 15 * skalaY Else fnhcsrlin = fnhcsrlin + 13 * skalaY
@@ -125,6 +127,7 @@ Partial Module Proced
         End If
         ' When printing in this orientation with no background or in mono, the fill is white
         ' instead of barwa.
+        If mazak IsNot Nothing Then mazak.Dispose()
         If drukuj And orient And (tlo = 0 Or wydruk_mono) Then mazak = New SolidBrush(Color.White) Else mazak = New SolidBrush(barwa)
         ' The corner is always m1,n1 and Abs keeps the size non-negative. Double values are
         ' converted to Integer here.
@@ -158,6 +161,7 @@ Partial Module Proced
             n1 = n1 * skalaY
             n2 = n2 * skalaY
         End If
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc)
         Dim prostokat As New Rectangle(m1, n1, Math.Abs(m2 - m1), Math.Abs(n2 - n1))
         graph.DrawRectangle(pisak, prostokat)
