@@ -301,6 +301,7 @@ segment3: If typ > 1 Then
                 ' lands at the same angle as chart one's ascendant cusp.
                 stb2 = qa(1) - xx1(1) : sk = s1(2) - s1(1)
             Else
+                stb3 = xx3(1) - xx2(1) - 360 * Int((xx3(1) - xx2(1)) / 360) + 90
                 stb2 = stb3 - xx3(1) : sk = s3(2) - s3(1)
             End If
             sk -= 360 * Int(sk / 360)
