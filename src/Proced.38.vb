@@ -59,6 +59,7 @@ Partial Module Proced
                     If drukuj And (Color.FromArgb(kolR, kolG, kolB) = Color.FromArgb(255, 255, 255) Or tlo = 0 Or wydruk_mono) Then kolor = New Pen(Color.Black, kr) Else kolor = New Pen(Color.FromArgb(kolR, kolG, kolB), kr)
                     kolor.DashStyle = Drawing2D.DashStyle.Solid
                     graph.DrawLine(kolor, x1, y1, x2, y2)
+                    kolor.Dispose()
                 Case "lindot"
                     Input(druknum1, x1)
                     Input(druknum1, y1)
@@ -72,6 +73,7 @@ Partial Module Proced
                     If drukuj And (Color.FromArgb(kolR, kolG, kolB) = Color.FromArgb(255, 255, 255) Or tlo = 0 Or wydruk_mono) Then kolor = New Pen(Color.Black, kr) Else kolor = New Pen(Color.FromArgb(kolR, kolG, kolB), kr)
                     kolor.DashStyle = Drawing2D.DashStyle.Dot
                     graph.DrawLine(kolor, x1, y1, x2, y2)
+                    kolor.Dispose()
                 Case "linprzer"
                     Input(druknum1, x1)
                     Input(druknum1, y1)
@@ -85,6 +87,7 @@ Partial Module Proced
                     If drukuj And (Color.FromArgb(kolR, kolG, kolB) = Color.FromArgb(255, 255, 255) Or tlo = 0 Or wydruk_mono) Then kolor = New Pen(Color.Black, kr) Else kolor = New Pen(Color.FromArgb(kolR, kolG, kolB), kr)
                     kolor.DashStyle = Drawing2D.DashStyle.Dash
                     graph.DrawLine(kolor, x1, y1, x2, y2)
+                    kolor.Dispose()
                 Case "prostokatpelny"
                     Input(druknum1, x1)
                     Input(druknum1, y1)
@@ -113,6 +116,7 @@ Partial Module Proced
 
                     If drukuj And (Color.FromArgb(kolR, kolG, kolB) = Color.FromArgb(255, 255, 255) Or tlo = 0 Or wydruk_mono) Then kolor = New Pen(Color.Black, kr) Else kolor = New Pen(Color.FromArgb(kolR, kolG, kolB), kr)
                     graph.DrawRectangle(kolor, New Rectangle(x1, y1, Abs(x2 - x1), Abs(y2 - y1)))
+                    kolor.Dispose()
                 Case "okrag"
                     Input(druknum1, x1)
                     Input(druknum1, y1)
@@ -132,6 +136,7 @@ Partial Module Proced
                     ' = -1. Example: x1 = 100, x2 = 50, y2 = 3 gives left = 100 + 7 + 600 - 50 =
                     ' 657.
                     graph.DrawEllipse(kolor, x1 + 7 - CShort(y2 = 3) * 600 - x2, y1 + 11 - CShort(y2 = 2) * 462 - x2, 2 * x2, 2 * x2)
+                    kolor.Dispose()
                 Case "obraz"
                     Input(druknum1, sciezka)
                     Input(druknum1, x1)
@@ -139,6 +144,7 @@ Partial Module Proced
                     Input(druknum1, x2)
                     imageFile = New Bitmap(sciezka)
                     graph.DrawImage(imageFile, x1, y1, imageFile.Width * x2, imageFile.Height * x2)
+                    imageFile.Dispose()
                 Case "fill"
                     Input(druknum1, x1)
                     Input(druknum1, y1)
@@ -277,6 +283,7 @@ Partial Module Proced
                     If drukuj Or tlo < 2 Then kolor = New Pen(Color.White, kr) Else kolor = New Pen(Color.FromArgb(kolR, kolG, kolB), kr)
 
                     graph.DrawLine(kolor, x1, y1, x2, y2)
+                    kolor.Dispose()
                 Case "print"
                     Input(druknum1, linetxt)
                     Input(druknum1, fontName)
@@ -309,7 +316,9 @@ Partial Module Proced
 
                     If drukuj And (Color.FromArgb(kolR, kolG, kolB) = Color.FromArgb(255, 255, 255) Or tlo = 0 Or wydruk_mono) Then barwa = Color.Black Else If drukuj And Left(fontName, 8) = "Astrolog" And kolR = 255 And kolG = 255 And kolB = 0 Then barwa = Color.Orange Else If drukuj And Left(fontName, 8) = "Astrolog" And kolR = 0 And kolG = 255 And kolB = 255 Then barwa = Color.Navy Else barwa = Color.FromArgb(kolR, kolG, kolB)
 
-                    graph.DrawString(linetxt, New Font(fontName, fontSize, fontStyl), New SolidBrush(barwa), New PointF(fnhpos, fnhcsrlin))
+                    Using czcionka As New Font(fontName, fontSize, fontStyl), pedzel As New SolidBrush(barwa)
+                        graph.DrawString(linetxt, czcionka, pedzel, New PointF(fnhpos, fnhcsrlin))
+                    End Using
 
             End Select
         Loop Until EOF(druknum1)
