@@ -93,6 +93,7 @@ Partial Module Proced
             p = New Pen(barwa, grubosc - (2 - grubosc) * (o = 1))
             graph.DrawEllipse(p, CInt(m + 7 + 600 - o), CInt(n + 11 - o), CInt(2 * o), CInt(2 * o))
         End If
+        If p IsNot Nothing Then p.Dispose()
         If odkryj <> "ciagly" And druknum1 > 0 And Not lupa And Not drukuj _
         And Not (lw = "v" And blokujMysze = "klik") And Not (horoskop = "sfera" And grafik Or horoskop = "pomoc" Or lupka) Then
             ' The comparison gives -1 when true, so this adds bmtx or bmty to the logged position.
