@@ -810,6 +810,9 @@ jump1:
                         Next r
                     Next q
                     j = 0
+                    For q As Short = 1 To fig3Count
+                        keep(q) = 1
+                    Next q
                     For q As Short = 1 To l
                         If mark(q) <> 0 Then
                             j += 1 : fig(j) = fig(q)
@@ -827,11 +830,11 @@ jump1:
                         If keep(q) <> 0 Then
                             j += 1
                             For i1 = 1 To 4
-                                pl(2, i1, j) = pl(2, i1, q)
+                                pl(3, i1, j) = pl(3, i1, q)
                             Next i1
                         End If
                     Next q
-                    fig2Count = j
+                    fig3Count = j
                 End If
                 ' The l0 = 12 figures are drawn only when more than one pl(2) figure survived
                 ' and more than three members passed the pruning.
@@ -2070,7 +2073,7 @@ jump1:
                 ' Str gives a positive number a leading space, which stays in the printed
                 ' text.
                 hprint(Str(l1) & " figura planetarna", graph)
-            ElseIf l1 - 10 * Int(l1 / 10) = 2 Or l1 - 10 * Int(l1 / 10) = 3 Or l1 - 10 * Int(l1 / 10) = 4 Then
+            ElseIf (l1 - 10 * Int(l1 / 10) = 2 Or l1 - 10 * Int(l1 / 10) = 3 Or l1 - 10 * Int(l1 / 10) = 4) And Int(l1 / 10) - 10 * Int(l1 / 100) <> 1 Then
                 hprint(Str(l1) & " figury planetarne", graph)
             Else
                 hprint(Str(l1) & " figur planetarnych", graph)
