@@ -142,7 +142,7 @@ Partial Module Proced
                 ' join the natal side.
                 For x = 1 To Len(trasp(1)) / 4
                     lp = lp + 1
-                    If lp > 1000 Then ReDim figtra(lp), figrad(lp), figpla(lp) : ReDim tabela(lp)
+                    If lp > 1000 Then ReDim Preserve figtra(lp), figrad(lp), figpla(lp) : ReDim Preserve tabela(lp)
                     k = Mid$(trasp(1), 4 * x - 3, 2)
                     j = Mid$(trasp(1), 4 * x - 1, 2)
                     ' Str puts a leading space before a positive number, so Right(..., 2) turns 5
@@ -300,14 +300,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(5), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 6 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 6 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -324,14 +324,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(6), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -348,14 +348,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(6), 4 * x1 - 1, 2)
                         If j = j1 And av(k, kk) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
                         End If
                         If k = kk And avrad(j, j1) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt dynamiczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -383,7 +383,7 @@ Partial Module Proced
                             If j = j1 And j = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                 av(k, kk) = 3 And av(kk, k3) = 7 And av(k, k3) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "trapez"
                                 figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                 figrad(lp) = Right(Str(j), 2)
@@ -391,7 +391,7 @@ Partial Module Proced
                             If k = kk And k = k3 And j <> j1 And j <> j3 And j1 <> j3 And _
                                 avrad(j, j1) = 3 And avrad(j1, j3) = 7 And avrad(j, j3) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "trapez"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -406,7 +406,7 @@ Partial Module Proced
                                 If j = j1 And j = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                     av(k, kk) = 3 And av(kk, k3) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                     figrad(lp) = Right(Str(j), 2)
@@ -414,7 +414,7 @@ Partial Module Proced
                                 If k = kk And k = k3 And j <> j1 And j <> j3 And j1 <> j3 And _
                                     avrad(j, j1) = 3 And avrad(j1, j3) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(k), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -443,7 +443,7 @@ Partial Module Proced
                                 If j = j1 And k <> kk And j3 = j4 And j <> j3 And k = k3 And kk = k4 And _
                                     av(k, kk) = 3 And avrad(j, j3) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "trapez"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -458,7 +458,7 @@ Partial Module Proced
                                     If j = j1 And k <> kk And j3 = j4 And j <> j3 And k = k3 And kk = k4 And _
                                         av(k, kk) = 3 And avrad(j, j3) = 3 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "trapez"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -483,14 +483,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(7), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 4 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -507,14 +507,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(4), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "półkrzyż"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -540,7 +540,7 @@ Partial Module Proced
                             If j = j1 And j = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                 av(k, kk) = 4 And av(kk, k3) = 4 And av(k, k3) = 7 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "krzyż"
                                 figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                 figrad(lp) = Right(Str(j), 2)
@@ -548,7 +548,7 @@ Partial Module Proced
                             If k = kk And k = k3 And j <> j1 And j <> j3 And j1 <> j3 And _
                                 avrad(j, j1) = 4 And avrad(j1, j3) = 4 And avrad(j, j3) = 7 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "krzyż"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -576,7 +576,7 @@ Partial Module Proced
                                 If j = j1 And k <> kk And j3 = j4 And j <> j3 And k = k3 And kk = k4 And _
                                     av(k, kk) = 7 And avrad(j, j3) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "krzyż"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -592,10 +592,10 @@ Partial Module Proced
                                 For y1 = y + 1 To Len(trasp(7)) / 4
                                     k4 = Mid$(trasp(7), 4 * y1 - 3, 2)
                                     j4 = Mid$(trasp(7), 4 * y1 - 1, 2)
-                                    If j = j3 And k <> kk And j1 = j4 And j <> j1 And k = k3 And kk = k4 And _
+                                    If j1 = j3 And k <> kk And j = j4 And j <> j1 And k = k3 And kk = k4 And _
                                         av(k, kk) = 4 And avrad(j, j1) = 4 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "krzyż"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -620,14 +620,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(5), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "wielki trygon"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "wielki trygon"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -658,7 +658,7 @@ Partial Module Proced
                             For y = 1 To 18
                                 If av(k, y) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(y), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -671,7 +671,7 @@ Partial Module Proced
                                 ' 2).
                                 If k = CByte(Mid$(trasp(7), 4 * y - 3, 2)) Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang"
                                     figtra(lp) = Right(Str(k), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Mid$(trasp(7), 4 * y - 1, 2)
@@ -680,7 +680,7 @@ Partial Module Proced
                             Next
                             If wyraz = "" Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "palec boży"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -691,7 +691,7 @@ Partial Module Proced
                             For y = 1 To Len(trasp(7)) / 4
                                 If j = Val(Mid$(trasp(7), 4 * y - 1, 2)) Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Mid$(trasp(7), 4 * y - 3, 2)
                                     figrad(lp) = Right(Str(j), 2)
@@ -701,7 +701,7 @@ Partial Module Proced
                             For y = 1 To 18
                                 If avrad(j, y) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "bumerang"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(y), 2)
@@ -710,7 +710,7 @@ Partial Module Proced
                             Next y
                             If wyraz = "" Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "palec boży"
                                 figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                 figrad(lp) = Right(Str(j), 2)
@@ -732,7 +732,7 @@ Partial Module Proced
                                 For y = 1 To Len(trasp(7)) / 4
                                     If j1 = CByte(Mid$(trasp(7), 4 * y - 1, 2)) Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang"
                                         figtra(lp) = Right(Str(k), 2) & Mid$(trasp(7), 4 * y - 3, 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -742,7 +742,7 @@ Partial Module Proced
                                 For y = 1 To 18
                                     If avrad(j1, y) = 7 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang"
                                         figtra(lp) = Right(Str(k), 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(y), 2)
@@ -751,7 +751,7 @@ Partial Module Proced
                                 Next y
                                 If wyraz = "" Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "palec boży"
                                     figtra(lp) = Right(Str(k), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
@@ -762,7 +762,7 @@ Partial Module Proced
                                 For y = 1 To 18
                                     If av(kk, y) = 7 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(y), 2)
                                         figrad(lp) = Right(Str(j), 2)
@@ -772,7 +772,7 @@ Partial Module Proced
                                 For y = 1 To Len(trasp(7)) / 4
                                     If kk = CByte(Mid$(trasp(7), 4 * y - 3, 2)) Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "bumerang"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                         figrad(lp) = Right(Str(j), 2) & Mid$(trasp(7), 4 * y - 1, 2)
@@ -781,7 +781,7 @@ Partial Module Proced
                                 Next y
                                 If wyraz = "" Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "palec boży"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2)
@@ -843,7 +843,7 @@ Partial Module Proced
                             If j = j1 And j = j3 And j1 = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                 av(k, kk) = 5 And av(kk, k3) = 5 And av(k, k3) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                 figrad(lp) = Right(Str(j), 2)
@@ -851,7 +851,7 @@ Partial Module Proced
                             If k = kk And k = k3 And kk = k3 And j <> j1 And j <> j3 And j1 <> j3 And _
                                 avrad(j, j1) = 5 And avrad(j1, j3) = 5 And avrad(j, j3) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -864,7 +864,7 @@ Partial Module Proced
                                 If x <> y And j = j1 And j = j3 And j1 = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                     av(k, kk) = 3 And av(kk, k3) = 5 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "latawiec"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                     figrad(lp) = Right(Str(j), 2)
@@ -877,7 +877,7 @@ Partial Module Proced
                                     If j = j1 And j3 = j4 And k = k3 And kk = k4 And k <> kk And _
                                         av(k, kk) = 5 And avrad(j, j3) = 3 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "latawiec"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -901,7 +901,7 @@ Partial Module Proced
                             If j = j1 And j = j3 And j1 = j3 And k <> kk And k <> k3 And kk <> k3 And _
                                 av(k, kk) = 3 And av(kk, k3) = 3 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                 figrad(lp) = Right(Str(j), 2)
@@ -909,7 +909,7 @@ Partial Module Proced
                             If k = kk And k = k3 And kk = k3 And j <> j1 And j <> j3 And j1 <> j3 And _
                                 avrad(j, j1) = 3 And avrad(j1, j3) = 3 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -921,7 +921,7 @@ Partial Module Proced
                                     If j = j1 And j3 = j4 And k <> kk And k = k3 And kk = k4 And _
                                         av(k, kk) = 3 And avrad(j, j3) = 5 Then
                                         lp = lp + 1
-                                        If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                        If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                         figpla(lp) = "latawiec"
                                         figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                         figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -947,7 +947,7 @@ Partial Module Proced
                             If j <> j1 And j <> j3 And j1 <> j3 And k = kk And k = k3 And kk = k3 And _
                                 avrad(j, j1) = 3 And avrad(j1, j3) = 5 Then
                                 lp = lp + 1
-                                If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                 figpla(lp) = "latawiec"
                                 figtra(lp) = Right(Str(k), 2)
                                 figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -967,7 +967,7 @@ Partial Module Proced
                     ' at the closing check if no sextile results. figpla(lp) is set only when the
                     ' chain closes.
                     lp = lp + 1
-                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp), tabela(lp)
                     k = Mid$(trasp(3), 4 * x - 3, 2)
                     j = Mid$(trasp(3), 4 * x - 1, 2)
                     figtra(lp) = Mid$(trasp(3), 4 * x - 3, 2)
@@ -1128,7 +1128,7 @@ Partial Module Proced
                     ' and the last body must meet the listed codes against the start pair;
                     ' otherwise figpla is blanked and the entry is dropped. Surviving entries are
                     ' sorted like stellia so duplicates compare equal.
-                    If i = 6 And wyraz <> "" And ((zet0 > zet And Math.Abs(zet - zet0) < 180) Or ( _
+                    If y = 6 And wyraz <> "" And ((zet0 > zet And Math.Abs(zet - zet0) < 180) Or ( _
                         zet0 < zet And Math.Abs(zet0 - zet) > 180)) Then
                         If wyraz = "tranzyt" And wyraz0 = "tranzyt" And _
                             av(l, k) = 3 And avtra(l, j) = 5 Then
@@ -1137,7 +1137,7 @@ Partial Module Proced
                             avtra(l, j) = 3 And av(l, k) = 5 Then
                             figpla(lp) = "wielki sekstyl"
                         ElseIf wyraz = "radix" And wyraz0 = "tranzyt" And _
-                            avtra(k, l) = 3 And avrad(j, x) = 5 Then
+                            avtra(k, l) = 3 And avrad(j, l) = 5 Then
                             figpla(lp) = "wielki sekstyl"
                         ElseIf wyraz = "radix" And wyraz0 = "radix" And _
                             avrad(j, l) = 3 And avtra(k, l) = 5 Then
@@ -1214,7 +1214,7 @@ Partial Module Proced
                                 If k <> kk And kk <> k3 And k <> k3 And j = j1 And j1 = j3 And j = j3 And _
                                     av(k, k3) = 3 And av(kk, k3) = 5 And av(k, kk) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2) & Right(Str(k3), 2)
                                     figrad(lp) = Right(Str(j), 2)
@@ -1222,7 +1222,7 @@ Partial Module Proced
                                 If j <> j1 And j1 <> j3 And j <> j3 And k = kk And kk = k3 And k = k3 And _
                                     avrad(j, j3) = 3 And avrad(j1, j3) = 5 And avrad(j, j1) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(k), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2) & Right(Str(j3), 2)
@@ -1242,7 +1242,7 @@ Partial Module Proced
                                 If j = j1 And j3 = j4 And k = k3 And kk = k4 And j <> j3 And k <> kk And _
                                     av(k, kk) = 7 And avrad(j, j3) = 7 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -1268,7 +1268,7 @@ Partial Module Proced
                                 If k = k3 And kk = k4 And k <> kk And j = j1 And j3 = j4 And _
                                     av(k, kk) = 3 And avrad(j, j3) = 3 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -1294,7 +1294,7 @@ Partial Module Proced
                                 If k = k3 And kk = k4 And k <> kk And j = j1 And j3 = j4 And _
                                     av(k, kk) = 5 And avrad(j, j3) = 5 Then
                                     lp = lp + 1
-                                    If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                                    If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                                     figpla(lp) = "mistyczny prostokąt"
                                     figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                                     figrad(lp) = Right(Str(j), 2) & Right(Str(j3), 2)
@@ -1319,14 +1319,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(5), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 7 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -1343,14 +1343,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(7), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -1367,14 +1367,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(7), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "trójkąt syntetyczny"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -1396,14 +1396,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(5), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 3 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
@@ -1418,14 +1418,14 @@ Partial Module Proced
                         j1 = Mid$(trasp(3), 4 * x1 - 1, 2)
                         If k = kk And avrad(j, j1) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl"
                             figtra(lp) = Right(Str(k), 2)
                             figrad(lp) = Right(Str(j), 2) & Right(Str(j1), 2)
                         End If
                         If j = j1 And av(k, kk) = 5 Then
                             lp = lp + 1
-                            If lp > 1000 Then ReDim figpla(lp), figtra(lp), figrad(lp)
+                            If lp > 1000 Then ReDim Preserve figpla(lp), figtra(lp), figrad(lp)
                             figpla(lp) = "bisekstyl"
                             figtra(lp) = Right(Str(k), 2) & Right(Str(kk), 2)
                             figrad(lp) = Right(Str(j), 2)
