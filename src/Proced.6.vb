@@ -48,9 +48,9 @@ Partial Module Proced
                             If lp > 1000 Then
                                 ' figpla, figtra and figrad are parallel: index lp names one
                                 ' figure in all three, so each resize touches all three together.
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "palec diabła"
                             ' Right$(Str$(n), 2) writes every planet code as exactly two
@@ -61,12 +61,12 @@ Partial Module Proced
                             figtra(lp) = Right$(Str$(i2), 2)
                             figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i6), 2)
                         End If
-                        If i3 = i6 And av(i2, i5) = 4 Then
+                        If i3 = i6 And av(i2, i5) = 15 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "palec diabła"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -87,9 +87,9 @@ Partial Module Proced
                         If i2 = i5 And avrad(i3, i6) = 4 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "palec diabła"
                             figtra(lp) = Right$(Str$(i2), 2)
@@ -98,9 +98,9 @@ Partial Module Proced
                         If i3 = i6 And av(i2, i5) = 4 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "palec diabła"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -124,9 +124,9 @@ Partial Module Proced
                         If i2 = i5 And avrad(i3, i6) = 11 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "trójkąt twórczy"
                             figtra(lp) = Right$(Str$(i2), 2)
@@ -135,9 +135,9 @@ Partial Module Proced
                         If i3 = i6 And av(i2, i5) = 11 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "trójkąt twórczy"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -154,9 +154,9 @@ Partial Module Proced
                         If i2 = i5 And avrad(i3, i6) = 9 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "trójkąt twórczy"
                             figtra(lp) = Right$(Str$(i2), 2)
@@ -165,9 +165,9 @@ Partial Module Proced
                         If i3 = i6 And av(i2, i5) = 9 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "trójkąt twórczy"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -191,9 +191,9 @@ Partial Module Proced
                         If i2 = i5 And avrad(i3, i6) = 9 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "statek"
                             figtra(lp) = Right$(Str$(i2), 2)
@@ -202,9 +202,9 @@ Partial Module Proced
                         If i3 = i6 And av(i2, i5) = 9 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "statek"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -221,9 +221,9 @@ Partial Module Proced
                         If i2 = i5 And avrad(i3, i6) = 11 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "statek"
                             figtra(lp) = Right$(Str$(i2), 2)
@@ -232,9 +232,9 @@ Partial Module Proced
                         If i3 = i6 And av(i2, i5) = 11 Then
                             lp = lp + 1
                             If lp > 1000 Then
-                                ReDim figpla(lp)
-                                ReDim figtra(lp)
-                                ReDim figrad(lp)
+                                ReDim Preserve figpla(lp)
+                                ReDim Preserve figtra(lp)
+                                ReDim Preserve figrad(lp)
                             End If
                             figpla(lp) = "statek"
                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -286,7 +286,7 @@ Partial Module Proced
                         For i4 = (i1 + 1) To (Len(trasp(14)) / 4)
                             i5 = CByte(Mid$(trasp(14), 4 * i4 - 3, 2))
                             i6 = CByte(Mid$(trasp(14), 4 * i4 - 1, 2))
-                            For i7 = (i1 + 1) To (Len(trasp(3)) / 4)
+                            For i7 = 1 To (Len(trasp(3)) / 4)
                                 i8 = CByte(Mid$(trasp(3), 4 * i7 - 3, 2))
                                 i9 = CByte(Mid$(trasp(3), 4 * i7 - 1, 2))
                                 ' Three entries that share one radix planet need pairwise aspects
@@ -296,9 +296,9 @@ Partial Module Proced
                                 If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 17 And av(i2, i8) = 18 And av(i5, i8) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -307,9 +307,9 @@ Partial Module Proced
                                 If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 17 And avrad(i3, i9) = 18 And avrad(i6, i9) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right$(Str$(i2), 2)
@@ -330,9 +330,9 @@ Partial Module Proced
                                     If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 3 And av(i2, i8) = 18 And av(i5, i8) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -341,9 +341,9 @@ Partial Module Proced
                                     If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 3 And avrad(i3, i9) = 18 And avrad(i6, i9) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2)
@@ -362,9 +362,9 @@ Partial Module Proced
                                     If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 16 And av(i2, i8) = 3 And av(i5, i8) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -373,9 +373,9 @@ Partial Module Proced
                                     If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 16 And avrad(i3, i9) = 3 And avrad(i6, i9) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2)
@@ -404,9 +404,9 @@ Partial Module Proced
                                 If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 14 And av(i2, i8) = 3 And av(i5, i8) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -415,9 +415,9 @@ Partial Module Proced
                                 If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 14 And avrad(i3, i9) = 3 And avrad(i6, i9) = 16 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "pudło"
                                     figtra(lp) = Right$(Str$(i2), 2)
@@ -445,9 +445,9 @@ Partial Module Proced
                                     If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 3 And av(i2, i8) = 18 And av(i5, i8) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -456,9 +456,9 @@ Partial Module Proced
                                     If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 3 And avrad(i3, i9) = 18 And avrad(i6, i9) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2)
@@ -477,9 +477,9 @@ Partial Module Proced
                                     If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i5) = 14 And av(i2, i8) = 17 And av(i5, i8) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -488,9 +488,9 @@ Partial Module Proced
                                     If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i6) = 14 And avrad(i3, i9) = 17 And avrad(i6, i9) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2)
@@ -525,9 +525,9 @@ Partial Module Proced
                                         If i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And avrad(i3, i9) = 18 And av(i2, i5) = 16 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "pudło"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -539,9 +539,9 @@ Partial Module Proced
                                         If i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And av(i2, i8) = 18 And avrad(i3, i6) = 16 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "pudło"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
@@ -559,9 +559,9 @@ Partial Module Proced
                                             If i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And avrad(i3, i9) = 14 And av(i2, i5) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -570,9 +570,9 @@ Partial Module Proced
                                             If i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And av(i2, i8) = 14 And avrad(i3, i6) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
@@ -581,20 +581,20 @@ Partial Module Proced
                                             If i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And avrad(i3, i6) = 14 And av(i2, i8) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
                                                 figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i6), 2)
                                             End If
-                                            If i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And i3 = i6 And i6 = i12 And i3 <> i9 And i6 <> i12 And av(i2, i8) = 14 And avrad(i3, i9) = 18 Then
+                                            If i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And av(i2, i5) = 14 And avrad(i3, i9) = 18 Then
                                                 lp = lp + 1
                                                 If lp > 1000 Then
-                                                    ReDim figpla(lp)
-                                                    ReDim figtra(lp)
-                                                    ReDim figrad(lp)
+                                                    ReDim Preserve figpla(lp)
+                                                    ReDim Preserve figtra(lp)
+                                                    ReDim Preserve figrad(lp)
                                                 End If
                                                 figpla(lp) = "pudło"
                                                 figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -628,9 +628,9 @@ Partial Module Proced
                                     If i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And avrad(i3, i9) = 14 And av(i2, i5) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -639,9 +639,9 @@ Partial Module Proced
                                     If i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And av(i2, i8) = 14 And avrad(i3, i6) = 14 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
@@ -665,7 +665,7 @@ Partial Module Proced
                             For i7 = 1 To (Len(trasp(14)) / 4)
                                 i8 = CByte(Mid$(trasp(14), 4 * i7 - 3, 2))
                                 i9 = CByte(Mid$(trasp(14), 4 * i7 - 1, 2))
-                                For i10 = i1 + 1 To (Len(trasp(3)) / 4)
+                                For i10 = 1 To (Len(trasp(3)) / 4)
                                     i11 = CByte(Mid$(trasp(3), 4 * i10 - 3, 2))
                                     i12 = CByte(Mid$(trasp(3), 4 * i10 - 1, 2))
                                     ' Same shape again: T1–R1 from trasp(17), T2–R1 from
@@ -673,9 +673,9 @@ Partial Module Proced
                                     If i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And avrad(i3, i9) = 14 And av(i2, i5) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -684,9 +684,9 @@ Partial Module Proced
                                     If i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And av(i2, i8) = 14 And avrad(i3, i6) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
@@ -695,20 +695,20 @@ Partial Module Proced
                                     If i3 = i9 And i6 = i12 And i3 <> i6 And i9 <> i12 And i2 = i5 And i8 = i11 And i2 <> i8 And i5 <> i11 And avrad(i3, i6) = 14 And av(i2, i8) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i8), 2)
                                         figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i6), 2)
                                     End If
-                                    If i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And i3 = i6 And i6 = i9 And i3 <> i9 And i6 <> i12 And av(i2, i5) = 14 And avrad(i3, i9) = 16 Then
+                                    If i2 = i8 And i5 = i11 And i2 <> i5 And i8 <> i11 And i3 = i6 And i9 = i12 And i3 <> i9 And i6 <> i12 And av(i2, i5) = 14 And avrad(i3, i9) = 16 Then
                                         lp = lp + 1
                                         If lp > 1000 Then
-                                            ReDim figpla(lp)
-                                            ReDim figtra(lp)
-                                            ReDim figrad(lp)
+                                            ReDim Preserve figpla(lp)
+                                            ReDim Preserve figtra(lp)
+                                            ReDim Preserve figrad(lp)
                                         End If
                                         figpla(lp) = "pudło"
                                         figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -814,9 +814,9 @@ Partial Module Proced
                                         If i2 <> i5 And i5 <> i8 And i2 <> i8 And i2 = i11 And i5 = i14 And i8 = i17 And i11 <> i14 And i14 <> i17 And i11 <> i17 And i3 = i6 And i3 = i9 And i6 = i9 And i3 <> i12 And i6 <> i15 And i9 <> i18 And i12 = i15 And i15 = i18 And i12 = i18 And avrad(i3, i12) = 11 And av(i2, i5) = 9 And av(i2, i8) = 11 And av(i5, i8) = 11 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -827,9 +827,9 @@ Partial Module Proced
                                         If i3 <> i6 And i6 <> i9 And i3 <> i9 And i3 = i12 And i6 = i15 And i9 = i18 And i12 <> i15 And i15 <> i18 And i12 <> i18 And i2 = i5 And i2 = i8 And i5 = i8 And i2 <> i11 And i5 <> i14 And i8 <> i17 And i11 = i14 And i14 = i17 And i11 = i17 And av(i2, i11) = 11 And avrad(i3, i6) = 9 And avrad(i3, i9) = 11 And avrad(i6, i9) = 11 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i11), 2)
@@ -850,9 +850,9 @@ Partial Module Proced
                                         If i2 <> i5 And i5 <> i8 And i2 <> i8 And i2 = i11 And i5 = i14 And i8 = i17 And i11 <> i14 And i14 <> i17 And i11 <> i17 And i3 = i6 And i3 = i9 And i6 = i9 And i3 <> i12 And i6 <> i15 And i9 <> i18 And i12 = i15 And i15 = i18 And i12 = i18 And avrad(i3, i12) = 11 And av(i2, i5) = 11 And av(i2, i8) = 11 And av(i5, i8) = 9 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -861,9 +861,9 @@ Partial Module Proced
                                         If i3 <> i6 And i6 <> i9 And i3 <> i9 And i3 = i12 And i6 = i15 And i9 = i18 And i12 <> i15 And i15 <> i18 And i12 <> i18 And i2 = i5 And i2 = i8 And i5 = i8 And i2 <> i11 And i5 <> i14 And i8 <> i17 And i11 = i14 And i14 = i17 And i11 = i17 And av(i2, i11) = 11 And avrad(i3, i6) = 11 And avrad(i3, i9) = 11 And avrad(i6, i9) = 9 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i11), 2)
@@ -885,9 +885,9 @@ Partial Module Proced
                                 If i3 = i6 And i6 = i9 And i9 = i12 And i2 <> i5 And i5 <> i8 And i8 <> i11 And i2 <> i8 And i2 <> i11 And i5 <> i11 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "wieniec"
                                     figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2) & Right$(Str$(i11), 2)
@@ -896,9 +896,9 @@ Partial Module Proced
                                 If i2 = i5 And i5 = i8 And i8 = i11 And i3 <> i6 And i6 <> i9 And i9 <> i12 And i3 <> i9 And i3 <> i12 And i6 <> i12 Then
                                     lp = lp + 1
                                     If lp > 1000 Then
-                                        ReDim figpla(lp)
-                                        ReDim figtra(lp)
-                                        ReDim figrad(lp)
+                                        ReDim Preserve figpla(lp)
+                                        ReDim Preserve figtra(lp)
+                                        ReDim Preserve figrad(lp)
                                     End If
                                     figpla(lp) = "wieniec"
                                     figtra(lp) = Right$(Str$(i2), 2)
@@ -917,20 +917,19 @@ Partial Module Proced
                                         If i3 = i6 And i6 = i9 And i3 = i9 And i3 <> i12 And i6 <> i15 And i9 <> i18 And i12 = i15 And i15 = i18 And i12 = i18 And i2 = i11 And i5 = i14 And i8 = i17 And i2 <> i5 And i5 <> i8 And i2 <> i8 And i11 <> i14 And i14 <> i17 And i11 <> i17 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
                                             figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i12), 2)
-                                        End If
-                                        If i3 = i6 And i6 = i9 And i3 = i9 And i3 <> i12 And i6 <> i15 And i9 <> i18 And i12 = i15 And i15 = i18 And i12 = i18 And i2 = i11 And i5 = i14 And i8 = i17 And i2 <> i5 And i5 <> i8 And i2 <> i8 And i11 <> i14 And i14 <> i17 And i11 <> i17 Then
+                                        ElseIf i3 = i6 And i6 = i9 And i3 = i9 And i3 <> i12 And i6 <> i15 And i9 <> i18 And i12 = i15 And i15 = i18 And i12 = i18 And i2 = i11 And i5 = i14 And i8 = i17 And i2 <> i5 And i5 <> i8 And i2 <> i8 And i11 <> i14 And i14 <> i17 And i11 <> i17 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -939,9 +938,9 @@ Partial Module Proced
                                         If i2 = i5 And i5 = i8 And i2 = i8 And i2 <> i11 And i5 <> i14 And i8 <> i17 And i11 = i14 And i14 = i17 And i11 = i17 And i3 = i12 And i6 = i15 And i9 = i18 And i3 <> i6 And i6 <> i9 And i3 <> i9 And i12 <> i15 And i15 <> i18 And i12 <> i18 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "wieniec"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i11), 2)
@@ -969,9 +968,10 @@ Partial Module Proced
                         ' and 995 give it back when no cage results.
                         lp = lp + 1
                         If lp > 1000 Then
-                            ReDim figpla(lp)
-                            ReDim figtra(lp)
-                            ReDim figrad(lp)
+                            ReDim Preserve figpla(lp)
+                            ReDim Preserve figtra(lp)
+                            ReDim Preserve figrad(lp)
+                            ReDim Preserve a(lp)
                         End If
                         i2 = CByte(Mid$(trasp(14), 4 * i1 - 3, 2))
                         i3 = CByte(Mid$(trasp(14), 4 * i1 - 1, 2))
@@ -1003,9 +1003,9 @@ Partial Module Proced
                         ' planet codes for a planet in aspect 14 with the current end l that lies
                         ' ahead of zet.
                         For j4 = 3 To 8
+                            j3 = Len(figtra(lp)) + Len(figrad(lp))
                             For j5 = 1 To 18
                                 If wyraz = "tranzyt" Then
-                                    wyraz = ""
                                     ' "Ahead" means within 180 degrees forward of zet, counting
                                     ' the wrap at 360. With zet = 350, a planet at 20 qualifies:
                                     ' 20 < 350 and the gap of 330 exceeds 180. With zet = 100, a
@@ -1029,7 +1029,6 @@ Partial Module Proced
                                 Else
                                     ' Here l is a radix planet, so the transit candidate j5 goes
                                     ' first in avtra, and radix neighbours are tested with avrad.
-                                    wyraz = ""
                                     If avtra(j5, l) = 14 And ((s(j5) > zet And Math.Abs(zet - s(j5)) < 180) Or (s(j5) < zet And Math.Abs(s(j5) - zet) > 180)) Then
                                         wyraz = "tranzyt"
                                         figtra(lp) = figtra(lp) & Right$(Str$(j5), 2)
@@ -1044,6 +1043,7 @@ Partial Module Proced
                                     End If
                                 End If
                             Next j5
+                            If Len(figtra(lp)) + Len(figrad(lp)) = j3 Then wyraz = ""
                             ' If wyraz is empty after scanning j5 = 1..18, the reserved entry is
                             ' given back and this chain ends.
                             If wyraz = "" Then
@@ -1109,6 +1109,8 @@ Partial Module Proced
                             Else
                                 lp = lp - 1
                             End If
+                        ElseIf wyraz <> "" Then
+                            lp = lp - 1
                         End If
                     Next i1
                     'przeniesienie klatkowych figur
@@ -1157,9 +1159,9 @@ Partial Module Proced
                                         If i2 <> i5 And i5 <> i8 And i2 <> i8 And i3 = i6 And i6 = i9 And i3 = i9 And av(i2, i8) = 13 And av(i5, i8) = 15 And av(i2, i5) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2) & Right$(Str$(i8), 2)
@@ -1168,9 +1170,9 @@ Partial Module Proced
                                         If i3 <> i6 And i6 <> i9 And i3 <> i9 And i2 = i5 And i5 = i8 And i2 = i8 And avrad(i3, i9) = 13 And avrad(i6, i9) = 15 And avrad(i3, i6) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right$(Str$(i2), 2)
@@ -1191,13 +1193,13 @@ Partial Module Proced
                                         If i3 = i6 And i9 = i12 And i2 = i8 And i5 = i11 And i3 <> i9 And i2 <> i5 And av(i2, i5) = 7 And avrad(i3, i9) = 7 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
-                                            figtra(lp) = Right$(Str$(i2), 2)
-                                            figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i6), 2) & Right$(Str$(i9), 2)
+                                            figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
+                                            figrad(lp) = Right$(Str$(i3), 2) & Right$(Str$(i9), 2)
                                         End If
                                     Next i10
                                 Next i7
@@ -1225,9 +1227,9 @@ Partial Module Proced
                                         If i2 = i8 And i5 = i11 And i2 <> i5 And i3 = i6 And i9 = i12 And av(i2, i5) = 13 And avrad(i3, i9) = 13 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -1259,9 +1261,9 @@ Partial Module Proced
                                         If i2 = i8 And i5 = i11 And i2 <> i5 And i3 = i6 And i9 = i12 And av(i2, i5) = 15 And avrad(i3, i9) = 15 Then
                                             lp = lp + 1
                                             If lp > 1000 Then
-                                                ReDim figpla(lp)
-                                                ReDim figtra(lp)
-                                                ReDim figrad(lp)
+                                                ReDim Preserve figpla(lp)
+                                                ReDim Preserve figtra(lp)
+                                                ReDim Preserve figrad(lp)
                                             End If
                                             figpla(lp) = "twardy prostokąt"
                                             figtra(lp) = Right$(Str$(i2), 2) & Right$(Str$(i5), 2)
@@ -1376,12 +1378,12 @@ Partial Module Proced
             ' applies at 1244, where 77 becomes 163.
             hlocate(1, 73 - 86 * (orient And Not drukuj))
             ' The Polish plural is chosen by the last digit: 1 gives "figura", a last digit of 2,
-            ' 3 or 4 gives "figury", and anything else, including 0, gives "figur". For 23, 23 -
+            ' 3 or 4 gives "figury" unless the tens digit is 1, and anything else, including 0, gives "figur". For 23, 23 -
             ' 10 * Int(23 / 10) = 3, which prints " 23 figury"; 25 gives 5 and " 25 figur". Str$
             ' puts a space before the number.
             If lz = 1 Then
                 hprint(Str$(lz) & " figura planetarna", graph)
-            ElseIf lz - 10 * Int(lz / 10) = 2 Or lz - 10 * Int(lz / 10) = 3 Or lz - 10 * Int(lz / 10) = 4 Then
+            ElseIf (lz - 10 * Int(lz / 10) = 2 Or lz - 10 * Int(lz / 10) = 3 Or lz - 10 * Int(lz / 10) = 4) And Int(lz / 10) - 10 * Int(lz / 100) <> 1 Then
                 hprint(Str$(lz) & " figury planetarne", graph)
             Else
                 hprint(Str$(lz) & " figur planetarnych", graph)
