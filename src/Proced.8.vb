@@ -94,7 +94,7 @@ Partial Module Proced
         ' Each true comparison adds -1. For 2024 the sum is -1 + 2, so h3 = -1. For 2023 it is
         ' 0 + 2, so h3 = -2. h3 = -1 marks the extra February day in the step counts and the
         ' month widths below.
-        h3 = -((ytd / 4 = Int(ytd / 4)) - (ytd / 100 = Int(y / 100)) + (ytd / 400 = Int(Int(ytd / 100) / 4)) + 2)
+        h3 = -((ytd / 4 = Int(ytd / 4)) - (ytd / 100 = Int(ytd / 100)) + (ytd / 400 = Int(Int(ytd / 100) / 4)) + 2)
         ' gf is the label occupancy map for this chart. Row 1 holds label tiers per bottom
         ' column, row 2 holds taken rows on the right margin. It must be cleared before any
         ' label is placed.
