@@ -16,7 +16,7 @@ Partial Module Proced
         ' The file list is taken once here. Files renamed, copied or deleted later in Main are not
         ' added to it or removed from it.
         Dim Dir As String = System.Windows.Forms.Application.StartupPath & "\Osoby"
-        Dim filePaths() As String = System.IO.Directory.GetFiles(Dir)
+        Dim filePaths() As String = If(System.IO.Directory.Exists(Dir), System.IO.Directory.GetFiles(Dir), New String() {})
         Dim filePath As String
 
 
@@ -314,7 +314,7 @@ Partial Module Proced
                 If System.IO.File.Exists(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat") = False And System.IO.File.Exists(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".da") = False Then 'brak dat i da, jest old - nadpisz dat old'em 
                     FileCopy(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".old", Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat")
                 Else
-                    If FileLen(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat") = 0 Then 'jest pusty dat - nadpisz old'em
+                    If System.IO.File.Exists(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat") AndAlso FileLen(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat") = 0 Then 'jest pusty dat - nadpisz old'em
                         FileCopy(Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".old", Dir & "\" & System.IO.Path.GetFileNameWithoutExtension(kl) & ".dat")
                     End If
                 End If
@@ -390,6 +390,7 @@ Partial Module Proced
         If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\osoby\osoby.dat") Or System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\osoby\zbiorczy.dat") Or System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\osoby\postaci.dat") Then
             lo = 0
             For Each mk In filePaths
+                If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\osoby\" & System.IO.Path.GetFileName(mk)) = False Then Continue For
                 zet = FileLen(System.Windows.Forms.Application.StartupPath & "\osoby\" & System.IO.Path.GetFileName(mk)) / 269
 
                 ' A name that is only ".dat" or ".old" has an empty base name, and such files are
@@ -723,7 +724,7 @@ Partial Module Proced
 
         ' A range file counts only at exactly 58322 bytes. Otherwise standard.dat of the same size
         ' is used. test is 0 for the chosen range, 1 for standard and 2 for neither. If the named
-        ' .dat is missing, test keeps the 0 set earlier.
+        ' .dat is missing, standard.dat is tried the same way.
         If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\zakres\zakres.txt") Then
             If FileNum > 0 Then
                 FileClose(FileNum)
@@ -732,6 +733,8 @@ Partial Module Proced
             FileNum = FreeFile()
             FileOpen(FileNum, System.Windows.Forms.Application.StartupPath & "\Zakres\Zakres.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Shared, -1)
             Input(FileNum, spiszakres(0))
+            FileClose(FileNum)
+            FileNum = Nothing
 
             If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\Zakres\" & spiszakres(0) & ".dat") Then
                 zet = FileLen(System.Windows.Forms.Application.StartupPath & "\zakres\" & spiszakres(0) & ".dat")
@@ -751,6 +754,17 @@ Partial Module Proced
                 Else
                     test = 2
                 End If
+            ElseIf System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\standard.dat") Then
+                zet = FileLen(System.Windows.Forms.Application.StartupPath & "\standard.dat")
+                If zet = 58322 Then
+                    FileCopy(System.Windows.Forms.Application.StartupPath & "\standard.dat", System.Windows.Forms.Application.StartupPath & "\zakres.dat")
+                    standardZakres()
+                    test = 1
+                Else
+                    test = 2
+                End If
+            Else
+                test = 2
             End If
 
         Else
