@@ -61,6 +61,7 @@ Partial Module Proced
                             If dj = 0 Then
                                 elc(jk) = j1bior
                                 dj = j1bior
+                                jk += 1
                             Else
                                 elc(jk) = colwa
                             End If
