@@ -1143,9 +1143,8 @@ Module SolariuszSpis
 
                     ileOpisow += 1
                     opis1(ileOpisow) = 2
-                    ' True is -1, so planet 15 is stored as 13; every other planet keeps its own
-                    ' number.
-                    opis3(ileOpisow) = a + 2 * (a = 15)
+                    ' Every planet, including planet 15, keeps its own number.
+                    opis3(ileOpisow) = a
                     opis4(ileOpisow) = akt(a)
                     opis5(ileOpisow) = 0
 
