@@ -835,19 +835,19 @@ opisas: For i As Integer = 1 To 17
             For i As Byte = 1 - 5 * (tw = 4) To 10 + 5 * (tw = 3)
                 ' With sortmode above 3, both inner loops shrink to one pass, so records are
                 ' grouped by slot only. Otherwise j = 0 with kol 1 to 14 writes house records by
-                ' house number. Then j = 1 to 14 with kol = 1 writes aspect records by natal point
+                ' house number. Then j = 1 to 17 with kol = 1 writes aspect records by natal point
                 ' kd.
-                For j As Byte = 0 To 14 + 14 * (sortmode > 3)
+                For j As Byte = 0 To 17 + 17 * (sortmode > 3)
                     For kol As Byte = 1 To 14 + 13 * (sortmode > 3 Or j > 0)
                         ' Opis.Tra is reread from the start for every pass. Each pass appends the
                         ' records matching one key, and this repeated scan is what sorts them,
                         ' keeping file order within a key. With sortmode 2 or 3 and ten slots,
-                        ' that is 10 x 28 = 280 reads.
+                        ' that is 10 x 31 = 310 reads.
                         FileOpen(FileNum, Application.StartupPath & "\Opis.Tra", OpenMode.Input)
                         ' The body runs before EOF is tested, so an empty file fails on the first
                         ' Input and control goes to the error handler.
                         Do
-                            Input(FileNum, wyraz) : Input(FileNum, dp) : Input(FileNum, k) : Input(FileNum, kd) : Input(FileNum, linia)
+                            Input(FileNum, wyraz) : Input(FileNum, dp) : Input(FileNum, k) : Input(FileNum, kd) : linia = LineInput(FileNum)
                             If dp = i Then
                                 If sortmode > 3 Then
                                     If kd = 0 Then
@@ -857,13 +857,13 @@ opisas: For i As Integer = 1 To 17
                                     Else
                                         Print(TraNum, "ASPEKTY," & Str(dp) & "," & Str(k) & "," & Str(kd) & ",")
                                     End If
-                                    Print(TraNum, linia)
+                                    PrintLine(TraNum, linia)
                                 ElseIf j = 0 And kol = k And kd = 0 Then
                                     Print(TraNum, "DOMY," & Str(dp) & "," & Str(k) & "," & Str(kd) & ",")
-                                    Print(TraNum, linia)
+                                    PrintLine(TraNum, linia)
                                 ElseIf kd = j And kol = 1 And kd > 0 Then
                                     Print(TraNum, "ASPEKTY," & Str(dp) & "," & Str(k) & "," & Str(kd) & ",")
-                                    Print(TraNum, linia)
+                                    PrintLine(TraNum, linia)
                                 End If
                             End If
                         Loop Until EOF(FileNum)
@@ -914,7 +914,7 @@ opisas: For i As Integer = 1 To 17
                 Else
                     If Not (dp = 0 And k = 0 And kd = 0) Then
                         wyraz1 = wyraz4 & wyraz1 : wyraz2 = wyraz4 & wyraz2
-                        Print(spisnum, wyraz & "," & Str(dp) & "," & Str(k) & "," & Str(kd) & "," & wyraz1 & "," & wyraz2 & "," & wyraz3)
+                        Print(spisnum, wyraz & "," & Str(dp) & "," & Str(k) & "," & Str(kd) & "," & wyraz1 & "," & wyraz2 & "," & wyraz3 & vbCrLf)
 
                         wyraz4 = ""
                     End If
@@ -928,7 +928,7 @@ opisas: For i As Integer = 1 To 17
             pz1 = wyraz4 & pz1 : pz2 = wyraz4 & pz2
             ' After the loop's last assignment, zaw and the pz fields hold the same values as the
             ' pending record, so this writes the last group.
-            Print(spisnum, zaw & "," & Str(dp) & "," & Str(k) & "," & Str(kd) & "," & pz1 & "," & pz2 & "," & pz3)
+            Print(spisnum, zaw & "," & Str(dp) & "," & Str(k) & "," & Str(kd) & "," & pz1 & "," & pz2 & "," & pz3 & vbCrLf)
 
             FileClose(spisnum) : FileClose(spisnum1)
         End If
@@ -1019,7 +1019,7 @@ opisas: For i As Integer = 1 To 17
                                             End If
                                         Loop Until ik = Len(wyraz3)
                                         pz1 = wyraz & wyraz1 & " - " & wyraz2
-                                        linia3 = linia1 & vbCrLf & "Czas  działania: " & pz1 & vbCrLf
+                                        linia3 = vbCrLf & "Czas  działania: " & pz1 & vbCrLf
                                     Else : linia3 = vbCrLf & "Czas  działania: " & pz1 & " - " & pz2 _
                                     & vbCrLf
                                     End If
