@@ -177,11 +177,11 @@ Public Class frm1
         ' set.
         If WindowsApplication.frmEdytor.Visible Or lw = "e" Or lw = "r" And rektkol Then Exit Sub
         Dim stb2 As Double, b As Integer, x0 As Single, xx As Single, x2 As Single, y0 As Single, yy As Single, y3 As Single, Descz As Double, Desc1 As Double, Ascz As Double, Mcz1 As Double, x As Single, nt As Double, Ar As Double, Ezc As Double, h As Single, v As Single, znaki As String = "Barana    Byka      Bliźniąt  Raka      Lwa       Panny     Wagi      Skorpiona Strzelca  KoziorożcaWodnika   Ryb       "
-        Dim z As Short, a As Short, bb As Short
+        Dim z As Short, a As Short, bb As Short, zamiana As Boolean
         ' The scale is worked out again here because the form size may have changed since the last
         ' paint.
         If lupka Then
-            skalaX = Me.Width / 1270 : skalaY = Me.Height / (540 - 120 * (lw = "v"))
+            skalaX = Me.Width / 1270 : skalaY = Me.Height / (540 - 120 * (lw = "@" Or lw = "3" Or lw = "v"))
             If skalaX < skalaY Then skalaF = skalaX Else skalaF = skalaY
         Else
             skalaX = 1 : skalaY = 1 : skalaF = 1
@@ -208,9 +208,9 @@ Public Class frm1
             lblLeon.Text = Nothing
             ' For these views, s1(19) and s1(20) are temporarily replaced by the opposite points
             ' of s1(13) and s1(14). The originals are kept in Descz and Ascz so they can be put
-            ' back when no label is shown.
+            ' back after the hit test.
             If leonzodiak = 2 Or horoskop = "mundoskop" Or leonzodiak = 1 And Not wysVtx And Not wysPkt And Not (horoskop = "antiscia" Or Microsoft.VisualBasic.Left(horoskop, 6) = "profek") Then
-                Descz = s1(19) : Ascz = s1(20)
+                Descz = s1(19) : Ascz = s1(20) : zamiana = True
                 ' This wraps to [0,360). For example, 250 + 180 = 430, which becomes 70.
                 s1(19) = s1(13) + 180 - 360 * Int((s1(13) + 180) / 360)
                 s1(20) = s1(14) + 180 - 360 * Int((s1(14) + 180) / 360)
@@ -383,9 +383,9 @@ Public Class frm1
                     If (typ = 1 And mx <> 0 And ny <> 0) Or (typ > 1 And Math.Abs(x0 - h) < 3 And Math.Abs(y0 - v) < 3 And x0 <> 0 And y0 <> 0) Then
                         wyraz = wyraz & "FAZA" & Str(nt) : wyraz1 = sabian(nt, 1)
                     ElseIf typ > 1 And Math.Abs(xx - h) < 3 And Math.Abs(yy - v) < 3 And xx <> 0 And yy <> 0 Then
-                        wyraz = wyraz & "FAZA" & Str(Ar) : wyraz1 = sabian(Ar, 1)
+                        wyraz = wyraz & "FAZA" & Str(Ar) : wyraz1 = sabian(Ar, 1) : nt = Ar
                     ElseIf typ = 4 And Math.Abs(x2 - h) < 3 And Math.Abs(y3 - v) < 3 And x2 <> 0 And y3 <> 0 Then
-                        wyraz = wyraz & "FAZA" & Str(Ezc) : wyraz1 = sabian(Ezc, 1)
+                        wyraz = wyraz & "FAZA" & Str(Ezc) : wyraz1 = sabian(Ezc, 1) : nt = Ezc
                     End If
                     If wyraz <> Nothing Then
                         wyraz0 = Nothing
@@ -427,16 +427,19 @@ Public Class frm1
                 lblLeon.BackColor = Color.FromArgb(255, 255, 255, 192)
                 lblLeon.ForeColor = Color.Black
                 lblLeon.Visible = True : lblLeon.Refresh()
+                If zamiana Then
+                    s1(19) = Descz : s1(20) = Ascz : If typ > 1 Then s2(19) = Desc1 : s2(20) = Mcz1
+                End If
             Else
                 lblLeon.Visible = False : lblLeon.Text = Nothing
-                If leonzodiak = 2 Or (leonzodiak = 1 And Not wysVtx And Not wysPkt) Then
+                If zamiana Then
                     ' This puts back the points swapped in above.
                     s1(19) = Descz : s1(20) = Ascz : If typ > 1 Then s2(19) = Desc1 : s2(20) = Mcz1
                 End If
             End If
         Else
             lblLeon.Visible = False : lblLeon.Text = Nothing
-            If leonzodiak = 2 Or (leonzodiak = 1 And Not wysVtx And Not wysPkt) Then
+            If zamiana Then
                 s1(19) = Descz : s1(20) = Ascz : If typ > 1 Then s2(19) = Desc1 : s2(20) = Mcz1
             End If
         End If
@@ -448,8 +451,8 @@ Public Class frm1
         formularzykWczyt = blokTab And rektkol
     End Sub
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If Me.Opacity = 1 And gasnij Then Me.Opacity = Me.Opacity - 0.04 : Exit Sub
-        If Not gasnij Then Me.Opacity = Me.Opacity + 0.04 : Exit Sub
+        If Me.Opacity >= 0.5 And gasnij Then Me.Opacity = Me.Opacity - 0.04 : Exit Sub
+        If Not gasnij And Me.Opacity < 1 Then Me.Opacity = Me.Opacity + 0.04 : Exit Sub
         If Me.Opacity < 0.5 Then gasnij = False : Me.Opacity = Me.Opacity + 0.04 : Exit Sub
         If Me.Opacity = 1 Then Timer2.Stop()
     End Sub
