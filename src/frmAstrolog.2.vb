@@ -82,9 +82,16 @@ Partial Public Class frmAstrolog
         win_hdc = GetWindowDC(w32f1.Handle)
         BitBlt(gr_hdc, 0, 0, w32f1.Width, w32f1.Height, win_hdc, 0, 0, SRCCOPY)
         gr.ReleaseHdc(gr_hdc)
+        ReleaseWindowDC(w32f1.Handle, win_hdc)
+        gr.Dispose()
+        img.Dispose()
 
         Return img2
 
+    End Function
+
+    <DllImport("user32.dll", EntryPoint:="ReleaseDC")>
+    Private Shared Function ReleaseWindowDC(ByVal hWnd As IntPtr, ByVal hDC As IntPtr) As Integer
     End Function
 
     Private Function CaptureControlArea(ByVal ctr As Form) As Bitmap
@@ -96,6 +103,7 @@ Partial Public Class frmAstrolog
         Left = -6 : Top = -56
         g.CopyFromScreen(ctr.PointToClient(New Point(0, 0)), New Point(0, 0), New Size(ctr.Width, ctr.Height))
         Left = xx : Top = yy
+        g.Dispose()
 
         Return img
     End Function
