@@ -294,6 +294,7 @@ Partial Public Class frmAstrolog
 
             Else
                 With frmDruk.PrintDocument1
+                    .PrinterSettings = frm1.PrintDialog1.PrinterSettings
                     .PrintController = New Printing.StandardPrintController()
                     .PrinterSettings.DefaultPageSettings.Landscape = False
                     If pdf And zapisPDF Then
@@ -302,7 +303,7 @@ Partial Public Class frmAstrolog
                         .Print()
                         MsgBox("Obraz formularza zapisano w pliku " + sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF ")
                     Else
-                        .PrinterSettings = frmDruk.PrintDialog1.PrinterSettings
+                        .PrinterSettings = frm1.PrintDialog1.PrinterSettings
                         .Print()
                     End If
                 End With
