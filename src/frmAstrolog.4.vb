@@ -26,6 +26,7 @@ Partial Public Class frmAstrolog
                 Else
                     Obraz.Save(frm1.SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
                 End If
+                Obraz.Dispose()
             End If
         Else
             ' Each three-character window of the printer name is checked, ignoring case; names
@@ -42,8 +43,8 @@ Partial Public Class frmAstrolog
                             yzac = MsgBox("Znaleziono drukarkę PDF, czy chcesz ustawić ją jako domyślną aby zapisywać obrazy horoskopów w lepszym jakościowo formacie pdf ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Zmiana drukarki PDF na domyślną")
                             ' pdf is set whatever the answer; only Yes makes this printer the
                             ' Windows default.
-                            If yzac = MsgBoxResult.Yes Then SetDefaultPrinter(drukarz) : drukarka = drukarz
-                            pdf = True : Exit For
+                            If yzac = MsgBoxResult.Yes Then SetDefaultPrinter(drukarz)
+                            drukarka = drukarz : pdf = True : Exit For
                         End If
                     Next ltr
                     ' The first printer whose name contains "pdf" ends both loops.
@@ -56,6 +57,7 @@ Partial Public Class frmAstrolog
                     ' Comparison binds tighter than And, so landscape is used only when okresowe
                     ' is "t" and grafik is True.
                     .PrinterSettings.DefaultPageSettings.Landscape = okresowe = "t" And grafik
+                    .PrinterSettings.PrinterName = drukarka
                     .PrinterSettings.PrintToFile = True : .PrinterSettings.PrintFileName = sciezynka : .Print()
                     MsgBox("Wykreślony obraz zapisano w pliku " + sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF")
                 End With
@@ -64,10 +66,11 @@ Partial Public Class frmAstrolog
                 frm1.SaveFileDialog1.Filter = "plik pdf (*.pdf)|*.pdf"
                 frm1.SaveFileDialog1.FileName = "Obraz"
                 With frm1.PrintDocument1
-                    .PrinterSettings.DefaultPageSettings.Landscape = okresowe = "t" And grafik
                     ' StandardPrintController prints without the page-progress dialog.
                     .PrintController = New System.Drawing.Printing.StandardPrintController()
                     .PrinterSettings = frm1.PrintDialog1.PrinterSettings
+                    .PrinterSettings.PrinterName = drukarka
+                    .PrinterSettings.DefaultPageSettings.Landscape = okresowe = "t" And grafik
                     .PrinterSettings.PrintFileName = Application.StartupPath + "\Obrazy_pdf\Obraz"
                     .Print()
                 End With
@@ -179,10 +182,11 @@ Partial Public Class frmAstrolog
     End Sub
     Private Sub mnuPowrot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPowrot.Click
         If horoskop = "zacma" Or horoskop = "tranefem" Then
+            Dim bylaZacma As Boolean = horoskop = "zacma"
             zacmik = False : blokTab = False : lw = "f" : aw = zw : odkryj = "zacma" : horoskop = odkryj : y = yp : m = 1 : d = 1 : sc = "0"
             ' In this one-line If, every statement after Then up to Else runs only for "zacma";
             ' the Else part runs for "tranefem".
-            If horoskop = "zacma" Then menuHide() : frm1.Hide() : Me.Hide() : wpiszTytuł() : wyrazOpa = "start" : frmZacmienia.Show() : Me.Show() Else wloz = True : wpiszTytuł() : frm1.Refresh()
+            If bylaZacma Then menuHide() : frm1.Hide() : Me.Hide() : wpiszTytuł() : wyrazOpa = "start" : frmZacmienia.Show() : Me.Show() Else wloz = True : wpiszTytuł() : frm1.Refresh()
         ElseIf horoskop = "tranzyty" And odkryj = "figtra" Then
             ' lu moves back by 12.
             lu -= 12 : gFlag = 2 : wloz = True : frm1.Refresh()
