@@ -323,6 +323,9 @@ Partial Public Class frmAstrolog
         Dim pomkol As Color = atrament
         Dim d As String = My.Forms.frm1.PrintDocument1.PrinterSettings.PrinterName
         Dim pomlup As Boolean = lupka
+        Dim pomSkX = skalaX
+        Dim pomSkY = skalaY
+        Dim pomSkF = skalaF
         atrament = Color.Black
         pdf = False
         drukuj = False
@@ -349,6 +352,7 @@ Partial Public Class frmAstrolog
                         If odp = vbYes Then
                             SetDefaultPrinter(litP)
                         End If
+                        d = litP
                         pdf = True
                         Exit For
                     End If
@@ -376,6 +380,7 @@ Partial Public Class frmAstrolog
                     My.Forms.frm1.SaveFileDialog1.InitialDirectory = Application.StartupPath & "\Obrazy_pdf\"
                 End If
                 With My.Forms.frm1.PrintDocument1
+                    .PrinterSettings.PrinterName = d
                     ' Landscape is used only for the periodic-transit graph, where okresowe is "t"
                     ' and grafik is True.
                     .PrinterSettings.DefaultPageSettings.Landscape = (okresowe = "t") And grafik
@@ -389,6 +394,7 @@ Partial Public Class frmAstrolog
                         ' default controller shows.
                         .PrintController = New System.Drawing.Printing.StandardPrintController
                         .PrinterSettings = My.Forms.frm1.PrintDialog1.PrinterSettings
+                        .PrinterSettings.PrinterName = d
                         .Print()
                     End If
                 End With
@@ -404,6 +410,7 @@ Partial Public Class frmAstrolog
                     sciezynka = Application.StartupPath & "\Obrazy_pdf\"
                 End If
                 With My.Forms.frmDruk.PrintDocument1
+                    .PrinterSettings.PrinterName = d
                     .PrinterSettings.DefaultPageSettings.Landscape = (okresowe = "t") And grafik
                     If pdf And zapisPDF Then
                         .PrinterSettings.PrintToFile = True
@@ -413,6 +420,7 @@ Partial Public Class frmAstrolog
                     Else
                         .PrintController = New System.Drawing.Printing.StandardPrintController
                         .PrinterSettings = My.Forms.frm1.PrintDialog1.PrinterSettings
+                        .PrinterSettings.PrinterName = d
                         .Print()
                     End If
                 End With
@@ -426,6 +434,9 @@ Partial Public Class frmAstrolog
         pdf = False
         drukujPoziom = False
         lupka = pomlup
+        skalaX = pomSkX
+        skalaY = pomSkY
+        skalaF = pomSkF
         atrament = pomkol
     End Sub
     ''' <summary>
