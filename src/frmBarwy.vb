@@ -43,6 +43,7 @@ Public Class frmBarwy
     End Sub
 
     Private Sub wybierzAspekty()
+        Dim staryObraz As Image = picAspekty.Image
         ' The mono preview strip ignores kolAsp and varies only with asma. A tlo outside 0..6
         ' leaves the current image unchanged.
         If tlo = 0 Then
@@ -127,9 +128,11 @@ Public Class frmBarwy
                 picAspekty.Image = New Bitmap(Application.StartupPath & "\ekran\blackasp.png")
             End If
         End If
+        If staryObraz IsNot Nothing AndAlso staryObraz IsNot picAspekty.Image Then staryObraz.Dispose()
     End Sub
 
     Private Sub wybierzHoroskop()
+        Dim staryWybór As Image = picWybór.Image
         '---------------
         If kolZyw Then    '                    Gdy widoczna kolorystyka żywiołów
             '---------------
@@ -256,6 +259,7 @@ Public Class frmBarwy
 
         End If
         '---------------
+        If staryWybór IsNot Nothing AndAlso staryWybór IsNot picWybór.Image Then staryWybór.Dispose()
         wybierzAspekty()
         '----------------------
     End Sub
