@@ -78,9 +78,10 @@ Partial Friend Class frmDane
         End If
 
         ' The loop relies on a "[" being present in num. Every pass drops the first character.
-        Do While Strings.Left(num, 1) <> "["
+        Do While num <> "" And Strings.Left(num, 1) <> "["
             num = Strings.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then Beep() : Exit Sub
 
         If spis2 = "miasta" Then
             ' Len(num) + 2 also strips the space and the closing bracket. For example, 12 - 4 - 2
