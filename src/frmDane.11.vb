@@ -15,9 +15,13 @@ Partial Friend Class frmDane
         ' and Mid 1..6 drop the "]", and the loop trims to the "[". Example: "...Lat  [42]" gives
         ' "[42". Numbers up to five digits fit in the seven characters.
         num = Mid(Microsoft.VisualBasic.Right(cboOsoby.Text, 7), 1, 6)
-        Do While Microsoft.VisualBasic.Left(num, 1) <> "["
+        Do While Microsoft.VisualBasic.Left(num, 1) <> "[" And num <> ""
             num = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
+        End If
         Dim error1, j, k, l As Short
         Dim wzorzec, obj5 As OsobyInfo
         ' Style 36 is Yes/No buttons with a question icon. The name shown is the entry text with
@@ -150,6 +154,8 @@ Partial Friend Class frmDane
             Else
                 FileOpen(k, System.Windows.Forms.Application.StartupPath + "\roboczy.dat", OpenMode.Random, , , 269)
                 ' This runs before the loop, because the loop overwrites Osoby with other records.
+                FileGet(BazaNum, objO, ObecnyRecord)
+                Osoby = objO
                 If Osoby.koment = "t" Then
                     Kill(kom)
                 End If
