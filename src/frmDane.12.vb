@@ -214,8 +214,12 @@ Partial Class frmDane
                 kome1 = kome1 & wyraz
             ElseIf kome2 = "" Then
                 kome2 = wyraz
-            Else
+            ElseIf kome3 = "" And Len(kome2 & wyraz & " ") <= 40 Then
+                kome2 = kome2 & wyraz
+            ElseIf kome3 = "" Then
                 kome3 = wyraz
+            ElseIf Len(kome3 & wyraz & " ") <= 40 Then
+                kome3 = kome3 & wyraz
             End If
             wyraz = ""
             If horoskop = "tranzegar" Then
