@@ -270,6 +270,7 @@ ErrorHandler:
         
         If spb = 1 Then
             MsgBox("Nie można zmieniać danych miasta ze spisu bieżącgo", MsgBoxStyle.Exclamation, "Spis bieżący danych horoskopowych")
+            e.Handled = True
             Exit Sub
         End If
 
