@@ -281,7 +281,7 @@ Partial Friend Class frmDane
                 VB.MsgBox("Wprowadzona strefa czasowa jest nieprawidłowa", _
                           MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
 
-                blokMsgBox = False
+                blokMsgBox = True
                 txtStrefa.Text = Nothing
                 txtStrefa.Focus()
                 txtStrefa.ReadOnly = False
