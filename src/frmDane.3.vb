@@ -444,6 +444,7 @@ ElseIf (dataznak = "g") And g = 0 Then
    End If
 
    Data.Value = New Date(y, m, d)
+   Czas.Value = New Date(y, m, d, g, f, 0)
 ElseIf dataznak = "f" And f = 0 Then
    dataznak = ""
    d = Data.Value.Day
