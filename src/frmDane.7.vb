@@ -77,7 +77,7 @@ Partial Friend Class frmDane
                     txtImie.Text = txtImie.Text & " " & dataplik
                     txtNazwisko.Text = Trim(Biezacy.nazwisko) & " " & Trim(Biezacy.imie)
                 Else
-					If txtNazwisko.Text <> Vbnullstring Then
+					If Trim(Biezacy.nazwisko) <> Vbnullstring Then
                         txtNazwisko.Text = Trim(Biezacy.nazwisko) & " " & Trim(Biezacy.imie)
                     Else
                         txtNazwisko.Text = Trim(Biezacy.imie)
@@ -92,7 +92,7 @@ Partial Friend Class frmDane
         imie = Trim(txtImie.Text)
         nazwis = Trim(txtNazwisko.Text)
         ' For Kontakt charts, Data and Czas keep the values of the previously shown chart.
-        If nieradix <> "Kontakt" Then
+        If nieradix <> "Kontakt" And Not (nieradix = "Projekt" And (Biezacy.rok = 0 Or Biezacy.miesiac = 0)) Then
             ' A year, month or day outside the DateTime range throws here and ends the load
             ' through the error handler.
             Data.Value = New DateTime(Biezacy.rok, Biezacy.miesiac, Biezacy.dzien)
@@ -103,7 +103,7 @@ Partial Friend Class frmDane
         ' Projekt charts clear every location field, take ir and ip from osobaB1 and osobaB2, and
         ' show the "Projektowane" house system.
         If nieradix = "Projekt" Then
-            If (Data.Value.Year = 0) Or (Data.Value.Month = 0) Then
+            If (Biezacy.rok = 0) Or (Biezacy.miesiac = 0) Then
                 Data.Text = vbNullString
                 DzienTygodnia.Text = vbNullString
             End If
