@@ -235,10 +235,10 @@ Partial Class frmDane
                 "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenwich ?", _
                 MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Określanie strefy czasowej")
                 If result = MsgBoxResult.Yes Then
-                    ' This picks the nearest meridian, rounding half up, from the unsigned degrees
-                    ' and minutes. 21°01' gives 21.017 / 15 + 0.5 = 1.90, so zone 1, and 22°30'
-                    ' gives exactly 2. The E/W sign is applied only to lm below.
-                    sc = Int(CDbl((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15) + 0.5).ToString
+                    ' This picks the nearest meridian, rounding half up, from the degrees and
+                    ' minutes, negative for W. 21°01' gives 21.017 / 15 + 0.5 = 1.90, so zone 1, and
+                    ' 22°30' gives exactly 2.
+                    sc = Int(CDbl(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15) + 0.5).ToString
                     tetka = "t"
                 Else
                     sc = "0"
@@ -368,7 +368,7 @@ a:
                 "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenwich ?", _
                 MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Określanie strefy czasowej")
                 If result = MsgBoxResult.Yes Then
-                    sc = Int(lm / 15 + 0.5).ToString
+                    sc = Int(CDbl((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15) + 0.5).ToString
                     tetka = "t"
                 Else
                     sc = "0"
