@@ -100,9 +100,9 @@ Partial Friend Class frmDane
             ElseIf y >= 1884 Then 
                 If MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenewich ?", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), "Określenie strefy czasowej") = MsgBoxResult.Yes Then
                     ' This is the zone of the nearest 15° meridian, rounded half up. For 21°30',
-                    ' 21.5 / 15 = 1.43, plus 0.5 gives 1.93, and Int gives 1. It uses only the
-                    ' degree and minute fields.
-                    sc = CStr(Int(Convert.ToDouble(CType(txtDlugStopien.Value + txtDlugMinuty.Value / 60, Decimal) / 15) + 0.5))
+                    ' 21.5 / 15 = 1.43, plus 0.5 gives 1.93, and Int gives 1. A W longitude is
+                    ' taken as negative.
+                    sc = CStr(Int(If(txtWE.Text = "W", -1, 1) * Convert.ToDouble(CType(txtDlugStopien.Value + txtDlugMinuty.Value / 60, Decimal) / 15) + 0.5))
                     tetka = "t"
                 Else
                     sc = "0"
@@ -282,16 +282,18 @@ err_cmdSelect_Click:
             End If
             If Osoby.koment = "t" Then
                 kom = "koment\" & Trim(Osoby.nazwisko) & " " & Trim(Osoby.imie) & " " & Osoby.dzienur & "-" & Osoby.miesiacur & "-" & Trim(Osoby.rokur) & " " & Osoby.godzinaur & "-" & Osoby.minutyur & " " & Trim(Osoby.miasto)
-                ' FileLen raises when the comment file is missing. That jumps to the handler and
-                ' skips everything below, including y, m, d and werdatjul.
-                If FileLen(kom) > 0 Then
+                ' A missing comment file leaves the comment empty, and loading continues below.
+                If System.IO.File.Exists(kom) AndAlso FileLen(kom) > 0 Then
                     FileNum = CByte(FreeFile())
                     FileOpen(FileNum, kom, OpenMode.Input)
                     Input(FileNum, kom1)
                     txtKomentarz.Text = kom1
+                    FileClose(FileNum)
+                    FileNum = 0
+                Else
+                    txtKomentarz.Text = ""
+                    kom1 = ""
                 End If
-                FileClose(FileNum)
-                FileNum = 0
             Else
                 txtKomentarz.Text = ""
                 kom1 = ""
