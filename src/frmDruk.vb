@@ -23,17 +23,18 @@ Public Class frmDruk
 
         ' bitmapa is set in PrintPage before this is called.
         e.Graphics.DrawImage(bitmapa, xB + 8, yB - 28, fb, fb)
-        e.Graphics.DrawString("A", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 2, yB - 14))
-        e.Graphics.DrawString("S", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 5.5, yB + 15.375 - 28))
-        e.Graphics.DrawString("t", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 9.35, yB + 16.475 - 28))
-        e.Graphics.DrawString("r", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 11.45, yB + 17.025 - 28))
-        e.Graphics.DrawString("o", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 13.9, yB + 17.575 - 28))
-        e.Graphics.DrawString("l", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 17.4, yB + 17.85 - 28))
-        e.Graphics.DrawString("o", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 19.15, yB + 17.575 - 28))
-        e.Graphics.DrawString("g", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 22.65, yB + 16.475 - 28))
-        e.Graphics.DrawString("4", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 26.15, yB + 15.375 - 28))
-        e.Graphics.DrawString(".", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 29.65, yB + 14.825 - 28))
-        e.Graphics.DrawString("2", ff, New System.Drawing.SolidBrush(System.Drawing.Color.Black), New PointF(xB + 30.7, yB - 14))
+        e.Graphics.DrawString("A", ff, System.Drawing.Brushes.Black, New PointF(xB + 2, yB - 14))
+        e.Graphics.DrawString("S", ff, System.Drawing.Brushes.Black, New PointF(xB + 5.5, yB + 15.375 - 28))
+        e.Graphics.DrawString("t", ff, System.Drawing.Brushes.Black, New PointF(xB + 9.35, yB + 16.475 - 28))
+        e.Graphics.DrawString("r", ff, System.Drawing.Brushes.Black, New PointF(xB + 11.45, yB + 17.025 - 28))
+        e.Graphics.DrawString("o", ff, System.Drawing.Brushes.Black, New PointF(xB + 13.9, yB + 17.575 - 28))
+        e.Graphics.DrawString("l", ff, System.Drawing.Brushes.Black, New PointF(xB + 17.4, yB + 17.85 - 28))
+        e.Graphics.DrawString("o", ff, System.Drawing.Brushes.Black, New PointF(xB + 19.15, yB + 17.575 - 28))
+        e.Graphics.DrawString("g", ff, System.Drawing.Brushes.Black, New PointF(xB + 22.65, yB + 16.475 - 28))
+        e.Graphics.DrawString("4", ff, System.Drawing.Brushes.Black, New PointF(xB + 26.15, yB + 15.375 - 28))
+        e.Graphics.DrawString(".", ff, System.Drawing.Brushes.Black, New PointF(xB + 29.65, yB + 14.825 - 28))
+        e.Graphics.DrawString("2", ff, System.Drawing.Brushes.Black, New PointF(xB + 30.7, yB - 14))
+        ff.Dispose()
     End Sub
 
     ''' <summary>
@@ -633,7 +634,7 @@ Public Class frmDruk
             ' Picks the short cell height, and with it a sixth week row, for kalendarzBio and for
             ' the two wd/dt combinations tested here. Every later "pp1 = 112" test depends on this
             ' choice.
-            If horoskop = "kalendarzBio" Or wd = 30 And dt = 6 Or wd = 31 And dt = 7 Then
+            If horoskop = "kalendarzBio" Or wd = 30 And dt = 7 Or wd = 31 And dt >= 6 Then
                 pp1 = 112    'wysokość komórki
             Else
                 pp1 = 137
@@ -678,9 +679,11 @@ Public Class frmDruk
                                     ' Kinds 3 to 6 select Faza0.bmp to Faza3.bmp. The file is read
                                     ' from disk for every entry and must exist under the program
                                     ' folder.
-                                    e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\Faza" &
-                                        (TABKRODZ(d, n) - 3).ToString & ".bmp"), szerokosc(j) + pp2 - 22,
-                                        yn + 22 + pp1 * isp, 20, 20)
+                                    Using bmpFaza As New Bitmap(Application.StartupPath & "\Kalendarz\Faza" &
+                                        (TABKRODZ(d, n) - 3).ToString & ".bmp")
+                                        e.Graphics.DrawImage(bmpFaza, szerokosc(j) + pp2 - 22,
+                                            yn + 22 + pp1 * isp, 20, 20)
+                                    End Using
                                     e.Graphics.DrawString(wyraz1 + wyraz2, NoweZ06,
                                         System.Drawing.Brushes.Black,
                                         New Rectangle(szerokosc(j) - 26, yn + 24 + pp1 * isp,
@@ -688,14 +691,18 @@ Public Class frmDruk
                                 ElseIf TABKRODZ(d, n) = 1 Then
                                     ' Kinds 1 and 2 draw one of two eclipse images, with the text
                                     ' in red instead of black.
-                                    e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp"),
-                                        szerokosc(j) + pp2 - 22, yn + 22 + pp1 * isp, 20, 20)
+                                    Using bmpZacma As New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp")
+                                        e.Graphics.DrawImage(bmpZacma,
+                                            szerokosc(j) + pp2 - 22, yn + 22 + pp1 * isp, 20, 20)
+                                    End Using
                                     e.Graphics.DrawString(wyraz1 + wyraz2, NoweZ06,
                                         System.Drawing.Brushes.Red,
                                         New Rectangle(szerokosc(j) - 26, yn + 24 + pp1 * isp, pp2, pp1), format3)
                                 ElseIf TABKRODZ(d, n) = 2 Then
-                                    e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp"),
-                                        szerokosc(j) + pp2 - 22, yn + 22 + pp1 * isp, 20, 20)
+                                    Using bmpZacma As New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp")
+                                        e.Graphics.DrawImage(bmpZacma,
+                                            szerokosc(j) + pp2 - 22, yn + 22 + pp1 * isp, 20, 20)
+                                    End Using
                                     e.Graphics.DrawString(wyraz1 + wyraz2, NoweZ06,
                                         System.Drawing.Brushes.Red,
                                         New Rectangle(szerokosc(j) - 26, yn + 24 + pp1 * isp, pp2, pp1), format3)
@@ -730,10 +737,10 @@ Public Class frmDruk
                                         Else
                                             e.Graphics.DrawString(wyraz1, NoweZ02,
                                                 System.Drawing.Brushes.Blue,
-                                                New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (ik - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                                New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (ik - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                             e.Graphics.DrawString(wyraz2, NoweZ06,
                                                 System.Drawing.Brushes.Blue,
-                                                New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (ik - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                                New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (ik - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                         End If
                                     End If
                                 Else
@@ -765,10 +772,10 @@ Public Class frmDruk
                                             Else
                                                 e.Graphics.DrawString(wyraz1, NoweZ02,
                                                     System.Drawing.Brushes.Blue,
-                                                    New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (n - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                                    New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (n - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                                 e.Graphics.DrawString(wyraz2, NoweZ06,
                                                     System.Drawing.Brushes.Blue,
-                                                    New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (n - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                                    New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (n - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                             End If
                                         End If
                                     End If
@@ -813,10 +820,10 @@ Public Class frmDruk
                                     Else
                                         e.Graphics.DrawString(wyraz1, NoweZ02,
                                             tlo,
-                                            New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (n - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                            New Rectangle(szerokosc(j) + 78, yn + 24 + 16 * (n - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                         e.Graphics.DrawString(wyraz2, NoweZ06,
                                             tlo,
-                                            New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (n - 7 + 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
+                                            New Rectangle(szerokosc(j) + 118, yn + 24 + 16 * (n - 7 - 2 * CShort(pp1 = 112)) + pp1 * isp, pp2, pp1), format6)
                                     End If
                                 End If
                             End If
@@ -839,5 +846,10 @@ Public Class frmDruk
             e.Graphics.DrawRectangle(System.Drawing.Pens.Black, xn, yn, 7 * pp2, 20 + (5 - CShort(pp1 = 112)) * pp1)
 
         End If
+        For Each czcionka As System.Drawing.Font In {NoweZ01, NoweZ02, NoweZ03, NoweZ04, NoweZ05, NoweZ06, NoweZ07, NoweZ08, NoweZ09, NoweZ10,
+                NoweZ11, NoweZ12, NoweZ13, NoweZ14, NoweZ15, NoweZ16, NoweZ17, NoweZ18, NoweZ19, NoweZ20,
+                NoweZ21, NoweZ22, NoweZ23, NoweZ24, NoweZ25, nowy04}
+            czcionka.Dispose()
+        Next
     End Sub
 End Class
