@@ -151,6 +151,7 @@ Public Class frmKalendarz
             Next h
             wpisDnia(g) = 0
             tabPerD(g) = 0
+            tabIle(g) = 0
             For j = 1 To 12
                 wpis(g, j) = 0
             Next j
@@ -637,7 +638,7 @@ Public Class frmKalendarz
                                 z = Deklar.TABKDRUK(Deklar.d, 0)
                                 Deklar.TABKDRUK(Deklar.d, 0) = (z + 1).ToString
                                 Deklar.TABKDATA(Deklar.d, j) = Mid(Deklar.ng, 2 * Deklar.g + 1, 2) & ":" & Mid(Deklar.ng, 2 * Deklar.f + 1, 2)
-                                Deklar.TABKRODZ(Deklar.d, j) = 7
+                                Deklar.TABKRODZ(Deklar.d, j) = 8
                                 Exit For
                             End If
                         Next
@@ -1331,14 +1332,14 @@ puszczAsp:              Next j
                     tabkal(0, Deklar.lp) = Deklar.kszu
                     d = 0
 
-                    For i As Short = 1 To 17
+                    For i As Short = 1 To 12
 
-                        If (Deklar.wysCer = False And i = 6) _
-                        Or (Deklar.wysEri = False And i = 12) _
-                        Or i = 13 Or i = 14 Or (i = 16 And Deklar.wysCzK) _
-                        Or (i = 17 And Deklar.wysChi) _
-                        Or ((Deklar.y < -1 Or Deklar.y >= 2500) And (i = 6 Or i = 11 _
-                        Or i = 12 Or i = 17)) Then GoTo ostat2
+                        If (Deklar.wysCer = False And Deklar.kszu = 6) _
+                        Or (Deklar.wysEri = False And Deklar.kszu = 12) _
+                        Or Deklar.kszu = 13 Or Deklar.kszu = 14 Or (Deklar.kszu = 16 And Deklar.wysCzK = False) _
+                        Or (Deklar.kszu = 17 And Deklar.wysChi = False) _
+                        Or ((Deklar.y < -1 Or Deklar.y >= 2500) And (Deklar.kszu = 6 Or Deklar.kszu = 11 _
+                        Or Deklar.kszu = 12 Or Deklar.kszu = 17)) Then GoTo ostat2
 
                         ' TABKDRUK slot 0 holds the count as text. Each writer fills the first
                         ' empty slot and increments that count.
@@ -1788,7 +1789,7 @@ ostat1:
         Deklar.dt = Deklar.dt - 7 * (Deklar.dt = 0)
         Deklar.m = Deklar.mp : Deklar.y = Deklar.yp
         Proced.verdat()
-        h = 110 * Deklar.skalaY
+        If Deklar.dt + Deklar.wd - 2 >= 35 Then h = 91 * Deklar.skalaY Else h = 110 * Deklar.skalaY
         For ww As Short = 0 To 4 - (h = CInt(91 * Deklar.skalaY))
             For dd As Short = 0 To 6
                 e.Graphics.DrawRectangle(Pens.Black, xgr(dd), CInt(y1 + (20 * Deklar.skalaY) + (h * ww)), w, h)
@@ -1821,13 +1822,15 @@ ostat1:
                         If Deklar.TABKRODZ(Deklar.d, per) < 7 Then
                             Deklar.ik = 1
                             If Deklar.TABKRODZ(Deklar.d, per) > 2 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\Faza" & (Deklar.TABKRODZ(Deklar.d, per) - 3).ToString & ".bmp"), CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
+                                Using bmpF As New Bitmap(Application.StartupPath & "\Kalendarz\Faza" & (Deklar.TABKRODZ(Deklar.d, per) - 3).ToString & ".bmp")
+                                    e.Graphics.DrawImage(bmpF, CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
+                                End Using
                                 e.Graphics.DrawString(Deklar.wyraz1 & Deklar.wyraz2, dz2, Brushes.Black, New Rectangle(xgr(dd) - (25 * Deklar.skalaX), y1 + (25 * Deklar.skalaY) + (h * ww), w, h), stz)
                             ElseIf Deklar.TABKRODZ(Deklar.d, per) = 1 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaK.bmp"), CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
+                                e.Graphics.DrawImage(bmp2, CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
                                 e.Graphics.DrawString(Deklar.wyraz1 & Deklar.wyraz2, dz2, Brushes.Red, New Rectangle(xgr(dd) - (25 * Deklar.skalaX), y1 + (25 * Deklar.skalaY) + (h * ww), w, h), stz)
                             ElseIf Deklar.TABKRODZ(Deklar.d, per) = 2 Then
-                                e.Graphics.DrawImage(New Bitmap(Application.StartupPath & "\Kalendarz\ZacmaS.bmp"), CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
+                                e.Graphics.DrawImage(bmp1, CInt(xgr(dd) + w - (22 * Deklar.skalaX)), CInt(y1 + (22 * Deklar.skalaY) + (h * ww)), CInt(20 * Deklar.skalaY), CInt(20 * Deklar.skalaY))
                                 e.Graphics.DrawString(Deklar.wyraz1 & Deklar.wyraz2, dz2, Brushes.Red, New Rectangle(xgr(dd) - (25 * Deklar.skalaX), y1 + (25 * Deklar.skalaY) + (h * ww), w, h), stz)
                             End If
                         ElseIf Deklar.TABKRODZ(Deklar.d, per) = 16 Then
@@ -1886,7 +1889,12 @@ ostat1:
             Next
         Next
 
-        e.Graphics.DrawString(Deklar.copy, dz, New SolidBrush(Color.Black), New PointF(x1, y1 + CInt(684 * Deklar.skalaY)))
+        e.Graphics.DrawString(Deklar.copy, dz, Brushes.Black, New PointF(x1, y1 + CInt(684 * Deklar.skalaY)))
+
+        bmp0.Dispose() : bmp1.Dispose() : bmp2.Dispose()
+        f.Dispose() : f1.Dispose() : hel1.Dispose() : dz.Dispose() : dz1.Dispose()
+        dz2.Dispose() : hel.Dispose() : pilk.Dispose() : pilg.Dispose() : okr.Dispose()
+        stx.Dispose() : stw.Dispose() : sty.Dispose() : stz.Dispose() : str.Dispose()
 
         Me.Cursor = Cursors.Default
 
