@@ -56,6 +56,7 @@ Partial Public Class frmLupa
         If x < m0 - o0 Or x > m0 + o0 Or y < n0 - o0 Or y > n0 + o0 Then 'Mysz musi być wewnątrz kola horoskopu
             lblTermy.Visible = False
             lblTermy.Text = Nothing
+            If horoskop = "mundoskop" Or leonzodiak = 2 Then s1(19) = c : s1(20) = d
             Exit Sub
         End If
 
@@ -271,6 +272,7 @@ Partial Public Class frmLupa
                 ' sciezynka must hold the target path by this point.
                 .PrinterSettings.PrintFileName = sciezynka
                 .Print()
+                .PrinterSettings.PrintToFile = False
                 MsgBox("Obraz powiększonego horoskopu zapisano w pliku " + sciezynka, MsgBoxStyle.Information, "Zapis powiększonego horoskopu do pliku PDF")
             Else
                 ' StandardPrintController prints without the progress dialog.
@@ -369,13 +371,14 @@ Partial Public Class frmLupa
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.PrintFileName = sciezynka
                     .Print()
+                    .PrinterSettings.PrintToFile = False
                     MsgBox("Obraz horoskopu zapisano w pliku " + sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF ")
                 Else
                     .Print()
                 End If
             End With
 
-            drukuj = False
+            drukuj = False : pdf = False
         End If
 
     End Sub
