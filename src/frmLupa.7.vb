@@ -32,6 +32,7 @@ Partial Public Class frmLupa
                         tak = MsgBox("Znaleziono drukarkę PDF, czy chcesz ustawić ją jako domyslną aby zapisywać obrazy horoskopów w lepszym jakościowo formacie pdf ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Zmiana drukarki PDF na domyślną")
                         ' 6 is the Yes answer of a YesNo box.
                         If tak = 6 Then frmAstrolog.SetDefaultPrinter(PrinterName)
+                        Printer = PrinterName
                         pdf = True
                         Exit For
                     End If
@@ -43,9 +44,10 @@ Partial Public Class frmLupa
             If zapisPDF = True Then sciezkaPDF()
             drukuj = True
             With PrintDocument1
-                ' From here on, the settings come from PrintDialog1, not from the printer name
-                ' read above.
-                .PrinterSettings = PrintDialog1.PrinterSettings
+                ' From here on, the settings are a copy of those from PrintDialog1, with the PDF
+                ' printer found above.
+                .PrinterSettings = CType(PrintDialog1.PrinterSettings.Clone(), System.Drawing.Printing.PrinterSettings)
+                .PrinterSettings.PrinterName = Printer
                 If (pdf) And (zapisPDF) Then
                     .PrinterSettings.PrintToFile = True
                     .PrinterSettings.DefaultPageSettings.Landscape = True
@@ -61,6 +63,7 @@ Partial Public Class frmLupa
         Else
             MsgBox("Nie znaleziono drukarki PDF", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Zapis do pliku PDF")
         End If
+        PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
         drukuj = False
         pdf = False
         lupka = option1
