@@ -55,16 +55,20 @@ Public Class frmMR
         If blokujDate Then Exit Sub
         ' A month spin that wraps December to January, or January to December, becomes a year
         ' step. The bounds keep the year within 1753..9998, the range named on chkKalendarz.
-        If mp = 12 And Data.Value.Month = 1 Then
+        If mp = 12 And Data.Value.Month = 1 And Data.Value.Year = yp Then
             If yp < 9998 Then
                 Data.Value = New DateTime(yp + 1, 1, 1)
                 Kalendarz.SetDate(Data.Value)
             End If
-        ElseIf mp = 1 And Data.Value.Month = 12 Then
+            mp = Data.Value.Month
+            yp = Data.Value.Year
+        ElseIf mp = 1 And Data.Value.Month = 12 And Data.Value.Year = yp Then
             If yp > 1753 Then
                 Data.Value = New DateTime(yp - 1, 12, 1)
                 Kalendarz.SetDate(Data.Value)
             End If
+            mp = Data.Value.Month
+            yp = Data.Value.Year
         Else
             mp = Data.Value.Month
             yp = Data.Value.Year
@@ -257,7 +261,7 @@ Public Class frmMR
             If blokuj = False Then
                 'tu wstawiam skalowanie przy każdej zmianie koloru
                 For j As Short = 0 To 9
-                    If j <> 8 Then
+                    If j <> 6 Then
                         kontrolki(j).Left = CInt(kartaL(j) * skalaX)
                         kontrolki(j).Top = CInt(kartaT(j) * skalaY)
                         kontrolki(j).Width = CInt(kartaW(j) * skalaX)
@@ -290,7 +294,7 @@ Public Class frmMR
     Private Sub frmMR_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         'przepisane bo tło pojawiało się po przełączeniu z innej formyprzy lupa true 
         If Me.Visible And forma = "MR" Then
-            Me.BackgroundImage = My.Resources.niebo1
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo1
             wejscie = False
         ElseIf lupka And forma <> "MR" And Me.Visible = False Then
             Me.BackgroundImage = Nothing
