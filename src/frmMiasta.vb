@@ -401,7 +401,7 @@ Lprz:   If optPolskie.Checked = True Then
                         sc = sct15
                     Else
                         MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Przyjęto strefę najbliższego południka strefowego", MsgBoxStyle.Information, "Określanie strefy czasowej")
-                        sc = Int((txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
+                        sc = Int(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
                         tetka = "t"
                     End If
                 End If
@@ -522,13 +522,14 @@ Lprz:       tetkamiast = tetka
         ' Item text must end with "[", a record number of at most four digits and one closing
         ' character. The last six characters are taken, the closing one dropped, and leading
         ' characters stripped up to "[". Example: "Kraków [57]" gives "w [57", then "[57", then
-        ' record 57. With no "[" in that window the loop shortens num to empty, and Right then
-        ' fails on a negative length.
+        ' record 57. With no "[" in that window the loop shortens num to empty, and no record
+        ' is read.
         num = Mid(Microsoft.VisualBasic.Right(cboTowns.Text, 6), 1, 5)
 
-        Do While Microsoft.VisualBasic.Left(num, 1) <> "["
+        Do While num <> "" And Microsoft.VisualBasic.Left(num, 1) <> "["
             num = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then Exit Sub
 
         CurrentRecord = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         FileGet(townsNum, objT, CurrentRecord)
@@ -596,8 +597,8 @@ Lprz:       tetkamiast = tetka
                     MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Przyjęto strefę najbliższego południka strefowego", MsgBoxStyle.Information, "Określanie strefy czasowej")
                     ' Nearest zone meridian at 15 degrees per hour, rounded half up. Example:
                     ' 21°00' gives 21/15 + 0.5 = 1.9, zone 1; 23°30' gives 1.567 + 0.5 = 2.07,
-                    ' zone 2. Only degrees and minutes enter; the E/W letter is not read.
-                    sc = Int((txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
+                    ' zone 2. A W longitude is taken as negative.
+                    sc = Int(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
                     tetka = "t"
                     strefkazap = sc
                     txtStrefa.Text = sc
@@ -647,9 +648,10 @@ Lprz:       tetkamiast = tetka
 
         num = Mid(Microsoft.VisualBasic.Right(cboTown.Text, 6), 1, 5)
 
-        Do While Microsoft.VisualBasic.Left(num, 1) <> "["
+        Do While num <> "" And Microsoft.VisualBasic.Left(num, 1) <> "["
             num = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then Exit Sub
 
         CurrentRecord = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         FileGet(townsNum, objT, CurrentRecord)
@@ -703,7 +705,7 @@ Lprz:       tetkamiast = tetka
                 Else
 
                     MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Przyjęto strefę najbliższego południka strefowego", MsgBoxStyle.Information, "Określanie strefy czasowej")
-                    sc = Int((txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
+                    sc = Int(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + (txtDlugMinuty.Value / 60)) / 15 + 0.5).ToString
                     tetka = "t"
                     strefkazap = sc
                     txtStrefa.Text = sc
@@ -752,9 +754,10 @@ Lprz:
 
         num = Mid(Microsoft.VisualBasic.Right(cboMiasta.Text, 6), 1, 5)
 
-        Do While Microsoft.VisualBasic.Left(num, 1) <> "["
+        Do While num <> "" And Microsoft.VisualBasic.Left(num, 1) <> "["
             num = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         Loop
+        If num = "" Then Exit Sub
 
         CurrentRecord = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         FileGet(miastaNum, objM, CurrentRecord)
