@@ -302,7 +302,7 @@ Partial Public Class frmMiastaDMR
                                 If strefa4 <> Nothing Then lstStrefy.Items.Add(strefa4)
                                 If strefa5 <> Nothing Then lstStrefy.Items.Add(strefa5)
                                 If lstStrefy.Items.Count = 1 Then
-                                    sc = lstStrefy.Text
+                                    sc = lstStrefy.Items(0).ToString
                                     scdek = sc
                                 Else
                                     lstStrefy.Visible = True
