@@ -176,9 +176,13 @@ Partial Public Class frmMiastaDMR
         ' the slice takes in leading characters, which the loop strips up to the bracket.
         num = Mid(Strings.Right(cboTowns.Text, 6), 1, 5)
 
-        Do While Strings.Left(num, 1) <> "["
+        Do While num <> vbNullString AndAlso Strings.Left(num, 1) <> "["
             num = Strings.Right(num, Len(num) - 1)
         Loop
+        If num = vbNullString Then
+            nom = 0
+            Exit Sub
+        End If
         CurrentRecord = Strings.Right(num, Len(num) - 1)
 
         FileGet(townsNum, objT, CurrentRecord)
@@ -273,7 +277,7 @@ Partial Public Class frmMiastaDMR
 
                             ' With one zone it is taken directly. With several, the user is asked
                             ' to choose and the first is preselected.
-                            sc = lstStrefy.Text
+                            sc = Trim(lstStrefy.Items(0).ToString)
                             strefazap = sc
                         Else
                             lstStrefy.Visible = True
@@ -290,7 +294,7 @@ Partial Public Class frmMiastaDMR
                             ' Nearest meridian means one zone per 15 degrees, rounded half up.
                             ' Example: 21°30' gives 21.5 / 15 = 1.43, plus 0.5 is 1.93, and Int
                             ' gives 1.
-                            If result = MsgBoxResult.Yes Then sc = Int((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 0.5).ToString Else sc = "0"
+                            If result = MsgBoxResult.Yes Then sc = Int(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 0.5).ToString Else sc = "0"
                             If result = MsgBoxResult.Yes Then tetka = "t" Else tetka = "n"
                             zmiana = "0"
                             strefazap = sc
@@ -363,9 +367,13 @@ Partial Public Class frmMiastaDMR
         If okinfo = 0 Then schowajMiasto()
         num = Mid(Strings.Right(cboMiasta.Text, 6), 1, 5)
 
-        Do While Strings.Left(num, 1) <> "["
+        Do While num <> vbNullString AndAlso Strings.Left(num, 1) <> "["
             num = Strings.Right(num, Len(num) - 1)
         Loop
+        If num = vbNullString Then
+            nom = 0
+            Exit Sub
+        End If
         CurrentRecord = Strings.Right(num, Len(num) - 1)
         FileGet(miastaNum, objM, CurrentRecord)
         Miasta = objM
@@ -400,8 +408,8 @@ Partial Public Class frmMiastaDMR
                                         "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenwich ?", _
                                         MsgBoxStyle.Question + _
                                         MsgBoxStyle.YesNo, "Określanie strefy czasowej")
-                        ' Same rounding, here taken from lm.
-                        If result = MsgBoxResult.Yes Then sc = Int(lm / 15 + 0.5).ToString Else sc = "0"
+                        ' Same rounding, here taken from the longitude text boxes.
+                        If result = MsgBoxResult.Yes Then sc = Int((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 0.5).ToString Else sc = "0"
                         If result = MsgBoxResult.Yes Then tetka = "t" Else tetka = "n"
                         zmiana = "0"
                         strefazap = sc
