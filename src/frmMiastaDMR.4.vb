@@ -21,11 +21,15 @@ Partial Public Class frmMiastaDMR
 
         ' Each entry must end in "[n]", with n of at most four digits. The last six characters are
         ' cut to five and then stripped up to "[". For "Abc [12]" this gives "c [12", then "[12",
-        ' then record 12. If there is no "[", the loop runs out of text and fails.
+        ' then record 12. If there is no "[", no record is read.
         num = Mid(Microsoft.VisualBasic.Right(cboTown.Text, 6), 1, 5)
-        Do While Microsoft.VisualBasic.Left(num, 1) <> "["
+        Do While num <> vbNullString AndAlso Microsoft.VisualBasic.Left(num, 1) <> "["
             num = Microsoft.VisualBasic.Right(num, Len(num) - 1)
         Loop
+        If num = vbNullString Then
+            nom = 0
+            Exit Sub
+        End If
 
         CurrentRecord = CShort(Microsoft.VisualBasic.Right(num, Len(num) - 1)) ' rekord, od którego zaczniemy szukać pasującego miasta
 
@@ -96,7 +100,7 @@ Partial Public Class frmMiastaDMR
                     lstStrefy.Items.Add(Towns.strefa5)
                 End If
                 If lstStrefy.Items.Count = 1 Then
-                    sc = lstStrefy.Text
+                    sc = Trim(lstStrefy.Items(0).ToString)
                     strefazap = sc
                 Else
                     lstStrefy.Visible = True
@@ -112,6 +116,7 @@ Partial Public Class frmMiastaDMR
                     ' nearest hour. "/" is floating division, so 1 / 2 is 0.5. For 21°00' this
                     ' gives 1.4 + 0.5, so 1; for 23°30' it gives 1.567 + 0.5, so 2.
                     sc = Int((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 1 / 2).ToString
+                    If txtWE.Text = "W" Then sc = Int(-(txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 1 / 2).ToString
                     tetka = "t"
                 Else
                     sc = "0"
