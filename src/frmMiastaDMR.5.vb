@@ -82,7 +82,7 @@ Partial Public Class frmMiastaDMR
                 cmdOK.Focus()
             End If
         Else
-            If KeyAscii <> 8 And KeyAscii <> 45 And KeyAscii <> 46 Then
+            If KeyAscii <> 8 And KeyAscii <> 45 And KeyAscii <> 46 And KeyAscii <> 44 Then
                 If KeyAscii < 48 Or KeyAscii > 57 Then
                     KeyAscii = 0
                     MsgBox("Wprowadzono znak, nie będący cyfrą, minusem lub kropką.", MsgBoxStyle.Exclamation, "Wprowadzanie strefy czasowej")
@@ -429,7 +429,7 @@ Partial Public Class frmMiastaDMR
     End Sub
 
     Private Sub txtSzerMinuty_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtSzerMinuty.MouseDown
-        If txtSzerMinuty.ReadOnly And txtSzerMinuty.Text = vbNullString Then
+        If txtSzerMinuty.ReadOnly And txtSzerMinuty.Text <> vbNullString Then
             txtSzerMinuty.Value = b2m
         End If
     End Sub
