@@ -56,8 +56,8 @@ Partial Public Class frmMiastaDMR
 
     Private Sub lstStrefy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstStrefy.SelectedIndexChanged
         ' Setting the text runs the zone check and name lookup before sc is copied.
-        txtStrefa.Text = Trim(lstStrefy.Text)
         tetka = "s"
+        txtStrefa.Text = Trim(lstStrefy.Text)
         sc = txtStrefa.Text
         scdek = sc
     End Sub
