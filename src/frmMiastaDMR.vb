@@ -430,6 +430,7 @@ Partial Public Class frmMiastaDMR
             Deklar.f = Czas.Value.Minute
             If Deklar.f > 0 Then                                'jeżeli minuta jest różna od zera to
                 Deklar.f = Deklar.f - 1                         'obniżam o jeden wartość minut w doacie
+                Deklar.skd = 59                                 'sekund na 59
             ElseIf Deklar.g > 0 Then                            'jeżeli minuta ma zero, wchodzę na godzinę wcześniej
                 Deklar.g = Deklar.g - 1                         'godzinę obniżam o 1
                 Deklar.f = 59                                   'ustawiam minuty na 59
