@@ -587,6 +587,10 @@ Public Class frmMiastaMR
         ' Example: for "... [1234]", Right(...,6) gives "[1234]", Mid(...,1,5) drops the "]", the
         ' loop strips anything before the "[", and the last step drops the "[" to leave "1234".
         Deklar.num = Mid(Microsoft.VisualBasic.Right(cboTowns.Text, 6), 1, 5)
+        If InStr(Deklar.num, "[") = 0 Then
+            nom = 0
+            Exit Sub
+        End If
         Do While Microsoft.VisualBasic.Left(Deklar.num, 1) <> "["
             Deklar.num = Microsoft.VisualBasic.Right(Deklar.num, Len(Deklar.num) - 1)
         Loop
@@ -687,6 +691,10 @@ Public Class frmMiastaMR
         ' Uses the same record number format as the foreign lists: "[n]" at the end of the item,
         ' with n at most four digits.
         Deklar.num = Mid(Microsoft.VisualBasic.Right(cboMiasta.Text, 6), 1, 5)
+        If InStr(Deklar.num, "[") = 0 Then
+            nom = 0
+            Exit Sub
+        End If
         Do While Microsoft.VisualBasic.Left(Deklar.num, 1) <> "["
             Deklar.num = Microsoft.VisualBasic.Right(Deklar.num, Len(Deklar.num) - 1)
         Loop
@@ -764,6 +772,10 @@ Public Class frmMiastaMR
         nom = 2
         If okinfo = 0 Then schowajMiasto()
         Deklar.num = Mid(Microsoft.VisualBasic.Right(cboTown.Text, 6), 1, 5)
+        If InStr(Deklar.num, "[") = 0 Then
+            nom = 0
+            Exit Sub
+        End If
         Do While Microsoft.VisualBasic.Left(Deklar.num, 1) <> "["
             Deklar.num = Microsoft.VisualBasic.Right(Deklar.num, Len(Deklar.num) - 1)
         Loop
@@ -1398,12 +1410,12 @@ Public Class frmMiastaMR
         If Deklar.mp = 0 Then Exit Sub
         ' mp holds the previous month. The up-down picker wraps the month within the same year, so
         ' a step from December to January moves the year on here, up to 9998.
-        If Deklar.mp = 12 And Data.Value.Month = 1 Then
+        If Deklar.mp = 12 And Data.Value.Month = 1 And Data.Value.Year = Deklar.yp Then
             If Deklar.yp < 9998 Then
                 Data.Value = New Date(Deklar.yp + 1, 1, 1)
                 Me.Kalendarz.SetDate(Data.Value)
             End If
-        ElseIf Deklar.mp = 1 And Data.Value.Month = 12 Then
+        ElseIf Deklar.mp = 1 And Data.Value.Month = 12 And Data.Value.Year = Deklar.yp Then
             ' A step from January back to December moves to the previous year.
             Data.Value = New Date(Deklar.yp - 1, 12, 1)
             Me.Kalendarz.SetDate(Data.Value)
