@@ -54,6 +54,13 @@ Public Class frmObiekty
         Dim dekde, sumDek As Byte, Odp As Integer
         ' Keeps iDruk(9) as it was on entry, before the prompts below can change it.
         iDruk(0) = iDruk(9)
+        ' A True Boolean converts to -1, so negating counts one per checked box. For example,
+        ' Ceres, Lilith and Vertex checked gives 3.
+        sumDek = -chkCeres.Checked - chkEris.Checked - chkLilith.Checked - chkChiron.Checked - chkVertex.Checked - chkPktSzcz.Checked
+        ' The wys* globals are not yet overwritten when this exits, and the form stays open.
+        If sumDek > 4 Then MsgBox("Można wybrać conajwyżej cztery obiekty wyświetlane w horoskopach ", MsgBoxStyle.Exclamation, "Wybór obiektów wyswietlanych w horoskopach") : Exit Sub
+        Dim stare() As Boolean = {wysCer, wysEri, wysCzK, wysChi, wysVtx, wysPkt, wysPla}
+        Dim stareWP As Array = WybranaPlaneta.Clone(), stareWys As Object = wyswietl
         wysCer = chkCeres.Checked
         wysEri = chkEris.Checked
         wysCzK = chkLilith.Checked
@@ -61,11 +68,6 @@ Public Class frmObiekty
         wysVtx = chkVertex.Checked
         wysPkt = chkPktSzcz.Checked
         wysPla = chkPlanetoidy.Checked
-        ' A True Boolean converts to -1, so negating counts one per checked box. For example,
-        ' Ceres, Lilith and Vertex checked gives 3.
-        sumDek = -wysCer - wysEri - wysCzK - wysChi - wysVtx - wysPkt
-        ' The wys* globals are already overwritten when this exits, and the form stays open.
-        If sumDek > 4 Then MsgBox("Można wybrać conajwyżej cztery obiekty wyświetlane w horoskopach ", MsgBoxStyle.Exclamation, "Wybór obiektów wyswietlanych w horoskopach") : Exit Sub
         ' A disabled planetoid box counts as unchecked even if it shows a tick.
         wysPla = chkPlanetoidy.Checked And chkPlanetoidy.Enabled
         For dekde = 0 To 3
@@ -103,6 +105,7 @@ Public Class frmObiekty
                     ' boxes are unchecked.
                     wysCer = True
                     wysEri = True
+                    For dekde = 0 To 3 : WybranaPlaneta(dekde, 6) = wysCer : WybranaPlaneta(dekde, 12) = wysEri : Next
                     frmUstawienia.optPojedyncze.Checked = True
                     wyswietl = -(chkCeres.Checked) - 2 * (chkEris.Checked) - 4 * (chkLilith.Checked) - 8 * (chkChiron.Checked)
                     MsgBox("Zachowano władztwo planetarne Ceres i Eris ", MsgBoxStyle.Information, "Zachowanie ustawień władztwa planetarnego")
@@ -116,12 +119,20 @@ Public Class frmObiekty
                 Else
                     If dekCer = True Then wysCer = True
                     If dekEri = True Then wysEri = True
+                    For dekde = 0 To 3 : WybranaPlaneta(dekde, 6) = wysCer : WybranaPlaneta(dekde, 12) = wysEri : Next
                     wyswietl = -(chkCeres.Checked) - 2 * (chkEris.Checked) - 4 * (chkLilith.Checked) - 8 * (chkChiron.Checked)
                     MsgBox("Zachowano własne władztwo planetarne", MsgBoxStyle.Information, "Zachowanie ustawień władztwa planetarnego")
                     frmUstawienia.optDefiniowane.Checked = True
 
                 End If
             End If
+        End If
+        If -wysCer - wysEri - wysCzK - wysChi - wysVtx - wysPkt > 4 Then
+            MsgBox("Można wybrać conajwyżej cztery obiekty wyświetlane w horoskopach ", MsgBoxStyle.Exclamation, "Wybór obiektów wyswietlanych w horoskopach")
+            wysCer = stare(0) : wysEri = stare(1) : wysCzK = stare(2) : wysChi = stare(3) : wysVtx = stare(4) : wysPkt = stare(5) : wysPla = stare(6)
+            Array.Copy(stareWP, WybranaPlaneta, stareWP.Length)
+            wyswietl = stareWys
+            Exit Sub
         End If
         ' Built after the prompts so the forced values count. Bits: Ceres 1, Eris 2, Lilith 4,
         ' Chiron 8, Vertex 16, PktSzcz 32, planetoids 64. For example, Ceres and Chiron give 9.
@@ -354,7 +365,8 @@ Public Class frmObiekty
         If Me.Visible = True And forma = "Obiekty" Then
             ' While hidden under magnification, wejscie stops frmObiekty_Resize from restoring the
             ' background.
-            Me.BackgroundImage = My.Resources.niebo2 : wejscie = False
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo2
+            wejscie = False
         ElseIf lupka = True And forma <> "Obiekty" And Me.Visible = False Then
             Me.BackgroundImage = Nothing
             wejscie = True
