@@ -366,7 +366,7 @@ Public Class frmSymbolAspekty
 
     Private Sub frmSymbolAspekty_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible = True And forma = "SymbolA" Then
-            Me.BackgroundImage = My.Resources.niebo0
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo0
             wejscie = False
 
         ElseIf lupka = True And forma <> "SymbolA" And Me.Visible = False Then
