@@ -217,9 +217,9 @@ Partial Public Class frmSymbolFigury
 
         If Me.Visible = True And forma = "SymbolF" Then
 
-            ' Becoming visible while this form is current always restores the sky and re-enables
-            ' background restoring in Resize.
-            Me.BackgroundImage = My.Resources.niebo0
+            ' Becoming visible while this form is current restores the sky unless the grey choice
+            ' is selected, and re-enables background restoring in Resize.
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo0
             wejscie = False
 
         ElseIf lupka = True And forma <> "SymbolF" And Me.Visible = False Then
