@@ -8,6 +8,8 @@ Partial Public Class frmUstawienia
     ''' </summary>
     Private Sub wybierzAspekty()
 
+        Dim stareAspekty As Drawing.Image = Me.picAspekty.Image
+
         ' Background 0 ignores kolAsp and has only the "m" and plain variants.
         If Deklar.tlo = 0 Then
 
@@ -112,6 +114,8 @@ Partial Public Class frmUstawienia
 
         End If
 
+        If stareAspekty IsNot Nothing AndAlso stareAspekty IsNot Me.picAspekty.Image Then stareAspekty.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -120,6 +124,8 @@ Partial Public Class frmUstawienia
     ''' each set.
     ''' </summary>
     Private Sub wybierzHoroskop()
+
+        Dim staryWybór As Drawing.Image = Me.picWybór.Image
 
         If Deklar.kolZyw = True Then
 
@@ -245,6 +251,8 @@ Partial Public Class frmUstawienia
         ' The label shows tlo counted from 1, so tlo 0 shows "1" and tlo 6 shows "7". It is set
         ' even when tlo matches no branch above.
         Me.lblWybór.Text = (Deklar.tlo + 1).ToString()
+
+        If staryWybór IsNot Nothing AndAlso staryWybór IsNot Me.picWybór.Image Then staryWybór.Dispose()
 
     End Sub
 
