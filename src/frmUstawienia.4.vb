@@ -135,7 +135,8 @@ Partial Public Class frmUstawienia
             If (sortmode = 0) Or (sortmode = 1) Then cboInterpretTra.Text = "Sortowanie chronologiczne" Else If (sortmode = 2) Or (sortmode = 3) Then cboInterpretTra.Text = "Sortowanie planetarne" Else If (sortmode = 4) Or (sortmode = 5) Then cboInterpretTra.Text = "Sortowanie planetarno-chronologiczne"
             If iDruk(9) = 0 Then optTradycyjne.Checked = True Else If iDruk(9) = 1 Then optPodwojne.Checked = True Else If iDruk(9) = 2 Then optPojedyncze.Checked = True Else If iDruk(9) = 3 Then optDefiniowane.Checked = True
             chkGodzinaPlanetarna.Checked = iDruk(10) = 1
-            optMyszNie.Checked = iDruk(11) = 0 : optMyszLeon.Checked = iDruk(11) = 1 : leonzodiak = 1 : optMyszSabian.Checked = iDruk(11) = 2 : leonzodiak = 2
+            optMyszNie.Checked = iDruk(11) = 0 : optMyszLeon.Checked = iDruk(11) = 1 : optMyszSabian.Checked = iDruk(11) = 2
+            If iDruk(11) = 1 Then leonzodiak = 1 Else If iDruk(11) = 2 Then leonzodiak = 2
             figa = CByte(iDruk(12)) : wczytajFige()
             chkSygnif.Checked = iDruk(13) = 1 : lblWzór.Text = iDruk(14).ToString
 
