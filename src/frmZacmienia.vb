@@ -404,8 +404,10 @@ Public Class frmZacmienia
                         If System.Math.Abs(jdd - jde) <= 1 / 2 Then lzac = lzac + 2
                     End If
                     aw = zw
-                    ' Exit Sub returns before wypełnij, the menu and the cursor are restored at
-                    ' the end of the procedure.
+                    ' Exit Sub returns before wypełnij is set at the end of the procedure, so the
+                    ' menu and the cursor are restored here.
+                    frmAstrolog.menuForm.Enabled = True
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
             End If
@@ -580,6 +582,8 @@ koniec:
                     Continue Do
                 ElseIf aw = "7" And (System.Math.Abs(ds - dl) > 1 And y < 3146 Or System.Math.Abs(ds - dl) > 2 And y < 7735 Or System.Math.Abs(ds - dl) > 3) Then
                     aw = zw
+                    frmAstrolog.menuForm.Enabled = True
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
                 Continue Do
