@@ -162,6 +162,7 @@ Partial Class frmZakres
         Me.lbl152.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.lbl152.Location = New System.Drawing.Point(40, 456)
         Me.lbl152.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
+        Me.lbl152.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
         Me.lbl152.Name = "lbl152"
         Me.lbl152.Size = New System.Drawing.Size(40, 25)
         Me.lbl152.TabIndex = 154
