@@ -101,6 +101,8 @@ Partial Public Class frmZakres
         zakresdat = cboZakres.Text
 
         If File.Exists(Application.StartupPath & "\Zakres\" & zakresdat & ".dat") Then
+            FileOpen(zaknum, Application.StartupPath & "\Zakres\" & zakresdat & ".dat", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 2)
+        Else
             FileOpen(zaknum, Application.StartupPath & "\Zakres\Standard.dat", OpenMode.Random, OpenAccess.Read, OpenShare.Shared, 2)
         End If
         ' Record numbers run 1 to 29160 here, with i innermost, then l, then j, then k. The stored
