@@ -204,7 +204,7 @@ Partial Public Class frmZakres
                         lbl(c).BackColor = Color.FromArgb(192, 255, 192)
                     Next
                     ' For optH2 the row also takes cell 136 + i from the last 17 cells.
-                    If optH2.Checked Then lbl(136 + i).BackColor = Color.FromArgb(192, 255, 192)
+                    If optH2.Checked AndAlso i <= 16 Then lbl(136 + i).BackColor = Color.FromArgb(192, 255, 192)
                 End If
             Else
                 ' Any chart type other than optH0..optH2 is forced to column mode with the pickers
