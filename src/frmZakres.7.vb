@@ -263,9 +263,9 @@ Partial Public Class frmZakres
                                     Else
                                         zasp(k, j, i, ik) = zaspt(k, 14, 14, ik)
                                     End If
-                                ElseIf (i > 20 And i < 24) And j < 19 Then
+                                ElseIf (i > 20 And i < 25) And j < 19 Then
                                     zasp(k, j, i, ik) = zaspt(k, j, 14, ik)
-                                ElseIf (j > 20 And j < 24) And i < 19 Then
+                                ElseIf (j > 20 And j < 25) And i < 19 Then
                                     zasp(k, j, i, ik) = zaspt(k, 14, i, ik)
                                 ElseIf j > 24 And i > 24 Then
                                     If ik < 2 Then
@@ -379,9 +379,9 @@ Partial Public Class frmZakres
                                     Else
                                         zasp(k_, j_, i_, ik_) = zaspt(k_, 14, 14, ik_)
                                     End If
-                                ElseIf (i_ > 20 And i_ < 24) And j_ < 19 Then
+                                ElseIf (i_ > 20 And i_ < 25) And j_ < 19 Then
                                     zasp(k_, j_, i_, ik_) = zaspt(k_, j_, 14, ik_)
-                                ElseIf (j_ > 20 And j_ < 24) And i_ < 19 Then
+                                ElseIf (j_ > 20 And j_ < 25) And i_ < 19 Then
                                     zasp(k_, j_, i_, ik_) = zaspt(k_, 14, i_, ik_)
                                 ElseIf j_ > 24 And i_ > 24 Then
                                     If ik_ < 2 Then
