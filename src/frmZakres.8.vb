@@ -48,7 +48,7 @@ Partial Public Class frmZakres
                     klm = klm + 1
                     lbl(stala).Value = zasp(ik, wys + 1, klm, k)
                 Next stala
-                If (ik = 2) Then
+                If ik = 2 AndAlso wys <= 16 Then
                     ' Cells 136 to 152 follow the triangle (0+1+...+16 = 136) and hold the value
                     ' of each entry paired with itself.
                     lbl(136 + wys).Value = zasp(ik, wys + 1, wys + 1, k)
@@ -57,8 +57,8 @@ Partial Public Class frmZakres
         Else 'iK=3 Dom
             klm = 0
             Do Until klm > 16
-                ' Each of the 17 cells 136 to 152 gets the same value, zasp(ik, wys+1, wys+1, k).
-                lbl(136 + klm).Value = zasp(ik, wys + 1, wys + 1, k)
+                ' Each of the 17 cells 136 to 152 gets its own entry's value, zasp(ik, klm+1, klm+1, k).
+                lbl(136 + klm).Value = zasp(ik, klm + 1, klm + 1, k)
                 klm = klm + 1
             Loop
         End If
@@ -198,9 +198,8 @@ Partial Public Class frmZakres
         Dim zak As Integer
         Dim gas As Byte
 
-        ' This checks zakresdat, the name last set, not the combo text. The file written is named
-        ' by the trimmed combo text, which is only read below.
-        If LCase(zakresdat) = "standard" Then
+        ' This checks the trimmed combo text, which also names the file written below.
+        If LCase(Trim(cboZakres.Text)) = "standard" Then
             MsgBox("Standardowego pliku zakresu oddziaływania aspektów nie można zmienić" & vbNewLine & "W celu zmiany zakresu oddziaływania aspektów dodaj nowy plik zakresu", MsgBoxStyle.Exclamation, "Zakres odziaływania aspektów")
             Exit Sub
         End If
