@@ -381,7 +381,7 @@ Partial Module Proced
 		a = 10
 		b = 0
 		for j = 1 To 12
-			if not ((j = 6 or j = 11 or j = 12) and (y < -1 or y >= 2500) or (j = 6 and not wysCer) or (j = 12 and not wysEri)) and not (j = h) then
+			if not ((j = 6 or j = 11 or j = 12) and (lw <> "%" and lw <> "k") and (yy1 < -1 or yy1 >= 2500) or (j = 6 and not wysCer) or (j = 12 and not wysEri)) and not (j = h) then
 				if av(j, h) = 1 and (j = 5 or (j > 7 and j < 12)) or av(j, h) = 4 or av(j, h) = 7 then
 					if aph(j, h) < a then
 						a = aph(j, h)
