@@ -293,7 +293,7 @@ Public Class FrmAspektyK
     End Sub
 
     Private Sub FrmAspektyK_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Me.Visible And forma = "AspektyK" Then Me.BackgroundImage = My.Resources.niebo5 : wejscie = False
+        If Me.Visible And forma = "AspektyK" Then wejscie = False : If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo5
         If lupka And Not forma = "AspektyK" And Not Me.Visible Then Me.BackgroundImage = Nothing : wejscie = True
     End Sub
 

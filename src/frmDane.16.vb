@@ -201,10 +201,10 @@ Partial Class frmDane
 
     Private Sub frmDane_VisibleChanged(sender As Object, e As System.EventArgs) Handles Me.VisibleChanged
 
-        ' Showing this form restores the sky background. Hiding it in magnified mode while another
-        ' form is active drops the background and sets wejscie.
+        ' Showing this form restores the sky background, except in the grey scheme. Hiding it in
+        ' magnified mode while another form is active drops the background and sets wejscie.
         If Me.Visible And Deklar.forma = "Dane" Then
-            Me.BackgroundImage = My.Resources.niebo0
+            If Deklar.wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo0
             wejscie = False
         ElseIf Deklar.lupka And Deklar.forma <> "Dane" And Not Me.Visible Then
             Me.BackgroundImage = Nothing

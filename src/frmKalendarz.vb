@@ -1977,7 +1977,8 @@ ostat1:
     Private Sub frmKalendarz_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
 
         If Me.Visible And Deklar.forma = "Kalendarz" Then
-            Me.BackgroundImage = My.Resources.niebo5 : wejscie = False
+            If Deklar.wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo5
+            wejscie = False
         ElseIf Deklar.lupka And Deklar.forma <> "Kalendarz" And Me.Visible = False Then
             Me.BackgroundImage = Nothing : wejscie = True
         End If

@@ -1264,7 +1264,7 @@ Lprz:
     Private Sub frmMiasta_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.VisibleChanged
 
         If Me.Visible = True And forma = "Miasta" Then
-            Me.BackgroundImage = My.Resources.niebo2
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo2
             wejscie = False
         ElseIf lupka = True And forma <> "Miasta" And Me.Visible = False Then
             Me.BackgroundImage = Nothing

@@ -322,7 +322,7 @@ Partial Public Class frmMiastaDMR
 
     Private Sub frmMiastaDMR_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible = True And forma = "MiastaDMR" Then
-            Me.BackgroundImage = My.Resources.niebo_blue
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo_blue
             wejscie = False
         ElseIf lupka = True And forma <> "MiastaDMR" And Me.Visible = False Then
             Me.BackgroundImage = Nothing

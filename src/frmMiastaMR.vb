@@ -1698,7 +1698,7 @@ Public Class frmMiastaMR
         ' wejscie records that the image was dropped while the form was hidden, so Resize does not
         ' put it back.
         If Me.Visible = True And Deklar.forma = "MiastaMR" Then
-            Me.BackgroundImage = My.Resources.niebo2
+            If Deklar.wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo2
             wejscie = False
         ElseIf Deklar.lupka = True And (Deklar.forma <> "MiastaMR" And Me.Visible = False) Then
             Me.BackgroundImage = Nothing

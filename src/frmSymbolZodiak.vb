@@ -113,7 +113,7 @@ Public Class frmSymbolZodiak
     End Sub
     Private Sub frmSymbolZodiak_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
         If Me.Visible And forma = "SymbolZ" Then
-            Me.BackgroundImage = My.Resources.Resources.niebo0
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.Resources.niebo0
             wejscie = False
         Else
             ' wejscie marks the image as dropped while another form is shown, so Resize does not

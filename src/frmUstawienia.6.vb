@@ -530,7 +530,7 @@ Partial Public Class frmUstawienia
         ' The background image is loaded only when the window becomes visible while forma is
         ' "Ustawienia". wejscie is then cleared.
         If Me.Visible And forma = "Ustawienia" Then
-            Me.BackgroundImage = My.Resources.niebo5
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo5
             wejscie = False
         ElseIf lupka And (forma <> "Ustawienia") And Not (Me.Visible) Then
             Me.BackgroundImage = Nothing

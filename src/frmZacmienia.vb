@@ -877,7 +877,7 @@ koniec:
     Private Sub frmZacmienia_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = True And forma = "Zaćmienia" Then
             'Przywrócenie tapezy podczas jej skasowania
-            Me.BackgroundImage = My.Resources.niebo5
+            If wybraneTlo <> Color.FromArgb(64, 64, 64) Then Me.BackgroundImage = My.Resources.niebo5
             ' wejscie records whether the wallpaper was removed on leaving this view. Resize
             ' restores the wallpaper only while it is False.
             wejscie = False
