@@ -70,4 +70,46 @@ Public Class AspektyTests
         BadajDowieszki(1)
         Assert.Equal({"020301", "100", "01"}, {wyraz3, wyraz4, wyraz5})
     End Sub
+
+    ' The orbs of the extra points 19 to 24 are copies of the planets' ones in every layer of the chart
+    ' kinds, not only in the layer wh of the start; standardZakres, the start's fallback, opens
+    ' standard.dat itself and reads it.
+    <Fact>
+    Public Sub ZakresyWypelniajaWszystkieWarstwy()
+        Ustaw()
+        For warstwa As Short = 0 To 4
+            Assert.NotEqual(0, CInt(zasp(warstwa, 19, 2, 1)))
+            Assert.Equal({zasp(warstwa, 13, 2, 1), zasp(warstwa, 14, 2, 1)}, {zasp(warstwa, 19, 2, 1), zasp(warstwa, 24, 2, 1)})
+        Next
+        Dim orb As Byte = zasp(2, 5, 1, 5)
+        zasp(2, 5, 1, 5) = 0 : wyraz = ""
+        Komunikaty.Odpowiadaj()
+        standardZakres()
+        Assert.Equal(orb, zasp(2, 5, 1, 5))
+        Assert.Contains(Komunikaty.Teksty, Function(t) t.Contains("Wczytany został standardowy zakres oddziaływania aspektów"))
+    End Sub
+
+    ' Small transit figures: a devil's finger of two transits at 90° and 135° from one radix planet (so
+    ' 135° apart), and a hard rectangle of two transits in opposition over two radix planets in
+    ' opposition, each found once with its own planets.
+    <Fact>
+    Public Sub PalecDiablaITwardyProstokatTranzytowe()
+        Ustaw()
+        horoskop = "figuryTranzyt" : gFlag = 0 : li = 0
+        For i As Short = 1 To 18 : trasp(i) = "" : Next
+        For i As Short = 1 To 27 : For j As Short = 1 To 27 : av(i, j) = 0 : avrad(i, j) = 0 : avtra(i, j) = 0 : Next : Next
+        For Each przypadek In {New With {.fig = {14}, .listy = {4, 15}, .wpisy = {" 1 3", " 2 3"}, .tr = 15, .rad = 0, .wynik = {"palec diabła", " 1 2", " 3"}},
+                               New With {.fig = {22, 23}, .listy = {15, 13}, .wpisy = {" 1 3 2 4", " 2 3 1 4"}, .tr = 7, .rad = 7, .wynik = {"twardy prostokąt", " 1 2", " 3 4"}}}
+            For i As Short = 0 To 23 : chkFigura_fig(i) = przypadek.fig.Contains(i) : Next
+            For i As Short = 1 To 18 : trasp(i) = "" : Next
+            trasp(przypadek.listy(0)) = przypadek.wpisy(0) : trasp(przypadek.listy(1)) = przypadek.wpisy(1)
+            av(1, 2) = przypadek.tr : av(2, 1) = przypadek.tr : avrad(3, 4) = przypadek.rad : avrad(4, 3) = przypadek.rad
+            lp = 0
+            Using bmp As New Bitmap(700, 1000), gr As Graphics = Graphics.FromImage(bmp)
+                FiguryTranzytoweMale(gr)
+            End Using
+            Assert.Equal(1, CInt(lp))
+            Assert.Equal(przypadek.wynik, {figpla(1), figtra(1), figrad(1)})
+        Next
+    End Sub
 End Class

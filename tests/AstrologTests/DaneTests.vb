@@ -257,6 +257,10 @@ Public Class DaneTests
             Komunikat("Usunięcie miejscowości ze spisu miast polskich: Miejscowość Radom")
             Assert.Equal(dlugosc, FileLen(plik))
             Assert.Equal(-1, Okno.cboMiasta.FindString("Radom"))
+            ' A name typed in the list, with no record number, deletes nothing.
+            Okno.cboMiasta.Text = "Radom"
+            Klik(Okno.cmdUsunMiasto)
+            Assert.Equal(dlugosc, FileLen(plik))
         Finally
             If Not bylaKopia Then File.Delete(kopia)
             Zamknij()

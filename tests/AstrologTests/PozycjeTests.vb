@@ -84,6 +84,17 @@ Public Class PozycjeTests
         Assert.InRange(x(3), Wierzcholek(1 / 3, 120) - 0.001, Wierzcholek(1 / 3, 120) + 0.001)
     End Sub
 
+    ' Alcabitius cusps from an ascendant of 350° and a midheaven of 260°: the thirds of the arcs run
+    ' past 0° Aries and are taken round the circle like every other system's cusps.
+    <Fact>
+    Public Sub DomyAlcabitiusaPrzezPunktBarana()
+        Ustaw()
+        sd = "Alcabitius" : lw = "r" : bezdom = "n" : aw = "" : ved = False
+        x(1) = 350 : x(10) = 260
+        Proced.domy("anelek")
+        Assert.Equal({20.0, 50.0, 290.0, 320.0}, {x(2), x(3), x(11), x(12)})
+    End Sub
+
     Private Function Wierzcholek(czesc As Double, baza As Double) As Double
         Dim r As Double = Math.PI / 180
         Dim fn = Function(dl As Double) As Double

@@ -32,6 +32,25 @@ Public Class ZakresTests
         End Try
     End Sub
 
+    ' A row name typed in the list that is none of its bodies, in the comparison chart's table: marking the
+    ' row and taking it back stay inside the table's 153 cells, and the first row is left unmarked.
+    <Fact>
+    Public Sub NazwaSpozaListyNieWychodziPozaTabele()
+        StanUstawien.Zachowaj()
+        Try
+            Dim ustawienia As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
+            Dim okno As frmZakres = StanUstawien.Otworz(ustawienia.cmdZakres, Formy.frmZakres)
+            okno.cboKolWie.Text = "Prozerpina"
+            okno.optH2.Checked = True
+            okno.optWiersz.Checked = True
+            okno.chkZbiorczy.Checked = True
+            okno.cmdNiewpisz.PerformClick()
+            Assert.Equal(Color.FromArgb(192, 192, 255), okno.lbl0.BackColor)
+        Finally
+            StanUstawien.Przywroc()
+        End Try
+    End Sub
+
     ' Zapisz writes the range under the name typed in the list as a 58322-byte Zakres\<name>.dat, refusing
     ' "standard"; the next opening lists it and choosing it reads it; Usuń deletes it but not Standard.
     <Fact>

@@ -88,8 +88,21 @@ Public Class ZegarTests
                 SolariuszTests.Rysuj()
                 Dim mcWarszawa As Double = x(10)
 
+                ' A place typed in west of Greenwich, with no zone known, takes the zone of its nearest
+                ' meridian, negative in the west: 74°00' W gives -5.
                 glowne.mnuZmianaMiasta.PerformClick()
                 Dim miejsce As frmMiasta = SolariuszTests.Pokazane(formy.frmMiasta)
+                miejsce.optZagraniczne.Checked = True
+                miejsce.txtMiasto.Text = "Nowy Jork" : miejsce.txtPanstwo.Text = "USA"
+                miejsce.txtDlugStopien.Value = 74 : miejsce.txtDlugMinuty.Value = 0 : miejsce.txtWE.Text = "W"
+                miejsce.txtSzerStopien.Value = 40 : miejsce.txtSzerMinuty.Value = 43 : miejsce.txtNS.Text = "N"
+                tetka = ""
+                miejsce.cmdOK.PerformClick()
+                Assert.Equal("-5", sc)
+
+                glowne.mnuZmianaMiasta.PerformClick()
+                SolariuszTests.Pokazane(miejsce)
+                miejsce.optPolskie.Checked = True
                 SolariuszTests.Wybierz(miejsce, miejsce.cboMiasta, "Krak")
                 miejsce.cmdOK.PerformClick()
                 SolariuszTests.Rysuj()
