@@ -2,7 +2,7 @@ Partial Module Zodiak
     ''' <summary>
     ''' Fills LeonaStopnie(1..360), one entry per zodiac degree, for the tooltip of the degree ring
     ''' (leonzodiak = 1). Entry k is degree (k - 1) Mod 30 + 1 of sign (k - 1) \ 30 + 1, written as
-    ''' in the degree notes of frmLupa.6, e.g. entry 45 gives "15° Byka". Entry 0 is never used.
+    ''' in the degree notes of frmLupa.Zdarzenia, e.g. entry 45 gives "15° Byka". Entry 0 is never used.
     ''' </summary>
     Public Sub WczytajLeona()
         ' Sign names in the genitive, padded to 10 characters each.
