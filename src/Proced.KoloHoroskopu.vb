@@ -127,7 +127,7 @@ Partial Module Proced
             hName("Astrolog2")
             kredka(9)
             ' Size 16, or 14 when typ is above 1.
-            hSize(CType(16, Single) + 2 * CShort(typ > 1))
+            hSize(16 + 2 * CShort(typ > 1))
             hBold(t2 <> 6)
             hlocate(ny / 5.5 - 1.0, mx / 7.0 - 1.3)
             ' 1 to 10 map to codes 54 to 63, and 11 and 12 map to 65 and 66, so code 64 is
@@ -432,7 +432,7 @@ segment8:           For pb = 1 - CShort(Left(horoskop, 10) = "planetoidy" And wy
                 End If
 
                 If Left(horoskop, 10) = "planetoidy" Then
-                    hName("Astrolog2") : hBold(True) : hSize(CType(15, Single) + 2 * CShort(pl = 1 Or pl = 6))
+                    hName("Astrolog2") : hBold(True) : hSize(15 + 2 * CShort(pl = 1 Or pl = 6))
                     locate1(CByte(pl))
                     If pl = 1 And Not wysCer Then hprint("&", graph)
                     If pl = 2 Then hprint("R", graph)

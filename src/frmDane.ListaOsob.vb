@@ -94,11 +94,11 @@ Partial Friend Class frmDane
                     strefazap = sc
                     cmdStrefyTowns1.Visible = False
                 Else
-                    MsgBox("Wybierz właściwą strefę czasową naciskając określający ją przycisk.", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBoxStyle), "Wybór strefy czasowej")
+                    MsgBox("Wybierz właściwą strefę czasową naciskając określający ją przycisk.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Wybór strefy czasowej")
                     cmdStrefyTowns1.Focus()
                 End If
             ElseIf y >= 1884 Then 
-                If MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenewich ?", CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), "Określenie strefy czasowej") = MsgBoxResult.Yes Then
+                If MsgBox("Strefa czasowa jest nieokreślona." & Chr(13) & Chr(10) & "Czy chcesz przyjąć strefę najbliższego południka zamiast czasu Greenewich ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Określenie strefy czasowej") = MsgBoxResult.Yes Then
                     ' This is the zone of the nearest 15° meridian, rounded half up. For 21°30',
                     ' 21.5 / 15 = 1.43, plus 0.5 gives 1.93, and Int gives 1. A W longitude is
                     ' taken as negative.
@@ -197,7 +197,7 @@ err_cmdSelect_Click:
 			' above 32767, which ends the Sub through the handler.
 			num = Mid(Microsoft.VisualBasic.Right(cboOsoby.Text, 7), 1, 6)
 			If Trim(num) = vbNullString Or Microsoft.VisualBasic.Left(Trim(cboOsoby.Text), 1) = "." Then
-                MsgBox("Spis " & spistemat(0) & " wymaga sprawdzenia i korekty" & Chr(13) & Chr(10) & "Uruchom opcję menu Sprawdzenie i korekta spisów", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBoxStyle), "Błąd pliku spisu tematycznego")
+                MsgBox("Spis " & spistemat(0) & " wymaga sprawdzenia i korekty" & Chr(13) & Chr(10) & "Uruchom opcję menu Sprawdzenie i korekta spisów", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Błąd pliku spisu tematycznego")
                 Exit Sub
             End If
             
@@ -212,7 +212,7 @@ err_cmdSelect_Click:
             ' A field whose first character is Chr(0) was never written. Such a record is reported
             ' as a list error instead of being loaded.
             If Asc(Osoby.dzienur) = 0 Or Asc(Osoby.miesiacur) = 0 Or Asc(Osoby.rokur) = 0 Or Asc(Osoby.godzinaur) = 0 Or Asc(Osoby.minutyur) = 0 Or Asc(Osoby.miasto) = 0 Then
-                MsgBox("Spis " & spistemat(0) & " wymaga sprawdzenia i korekty" & Chr(13) & Chr(10) & "Uruchom opcję menu Sprawdzenie i korekta spisów", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBoxStyle), "Błąd pliku spisu tematycznego")
+                MsgBox("Spis " & spistemat(0) & " wymaga sprawdzenia i korekty" & Chr(13) & Chr(10) & "Uruchom opcję menu Sprawdzenie i korekta spisów", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Błąd pliku spisu tematycznego")
                 Exit Sub
             End If
             
@@ -411,7 +411,7 @@ err_cmdSelect_Click:
     Private Sub cmdNoweMiasto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoweMiasto.Click
 		' Town data cannot be edited while spb = 1.
 		If spb = 1 Then
-			MsgBox("Nie można zmieniać danych miasta ze spisu bieżącgo", CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, MsgBoxStyle), "Spis bieżący danych horoskopowych")
+			MsgBox("Nie można zmieniać danych miasta ze spisu bieżącgo", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Spis bieżący danych horoskopowych")
 		Else
 			
 			nom = 0

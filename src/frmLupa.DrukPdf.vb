@@ -46,7 +46,7 @@ Partial Public Class frmLupa
             With PrintDocument1
                 ' From here on, the settings are a copy of those from PrintDialog1, with the PDF
                 ' printer found above.
-                .PrinterSettings = CType(PrintDialog1.PrinterSettings.Clone(), System.Drawing.Printing.PrinterSettings)
+                .PrinterSettings = PrintDialog1.PrinterSettings.Clone()
                 .PrinterSettings.PrinterName = Printer
                 If (pdf) And (zapisPDF) Then
                     .PrinterSettings.PrintToFile = True
