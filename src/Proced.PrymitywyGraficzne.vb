@@ -7,7 +7,6 @@ Partial Module Proced
 
     Dim ikona As Icon
     Dim zoltyPedzel As New SolidBrush(Color.FromArgb(255, 255, 128))
-    Dim pisakLinii As Pen
 
     Public Sub hfillKolko(ByVal o As Integer, ByVal i As Integer, ByVal grubosc As Integer,
           ByVal graph As Graphics)
@@ -324,9 +323,8 @@ Partial Module Proced
         End If
 
         ' Only the pen width is scaled by skalaF. The record keeps the plain grubosc.
-        If pisakLinii IsNot Nothing AndAlso pisak Is pisakLinii Then pisak.Dispose()
+        If pisak IsNot Nothing Then pisak.Dispose()
         pisak = New Pen(barwa, grubosc * skalaF)
-        pisakLinii = pisak
         graph.DrawLine(pisak, x1, y1, x2, y2)
         If odkryj <> "ciagly" And
             druknum1 > 0 And Not drukuj And Not lupa And

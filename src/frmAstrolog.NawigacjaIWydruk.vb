@@ -303,7 +303,6 @@ Partial Public Class frmAstrolog
                         .Print()
                         MsgBox("Obraz formularza zapisano w pliku " + sciezynka, MsgBoxStyle.Information, "Zapis do pliku PDF ")
                     Else
-                        .PrinterSettings = frm1.PrintDialog1.PrinterSettings
                         .Print()
                     End If
                 End With

@@ -115,8 +115,7 @@ Partial Public Class frmMiastaDMR
                     ' This is the nearest-meridian zone: one hour per 15 degrees, rounded to the
                     ' nearest hour. "/" is floating division, so 1 / 2 is 0.5. For 21°00' this
                     ' gives 1.4 + 0.5, so 1; for 23°30' it gives 1.567 + 0.5, so 2.
-                    sc = Int((txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 1 / 2).ToString
-                    If txtWE.Text = "W" Then sc = Int(-(txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 1 / 2).ToString
+                    sc = Int(If(txtWE.Text = "W", -1, 1) * (txtDlugStopien.Value + txtDlugMinuty.Value / 60) / 15 + 1 / 2).ToString
                     tetka = "t"
                 Else
                     sc = "0"

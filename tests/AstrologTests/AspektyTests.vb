@@ -96,7 +96,6 @@ Public Class AspektyTests
     Public Sub PalecDiablaITwardyProstokatTranzytowe()
         Ustaw()
         horoskop = "figuryTranzyt" : gFlag = 0 : li = 0
-        For i As Short = 1 To 18 : trasp(i) = "" : Next
         For i As Short = 1 To 27 : For j As Short = 1 To 27 : av(i, j) = 0 : avrad(i, j) = 0 : avtra(i, j) = 0 : Next : Next
         For Each przypadek In {New With {.fig = {14}, .listy = {4, 15}, .wpisy = {" 1 3", " 2 3"}, .tr = 15, .rad = 0, .wynik = {"palec diabła", " 1 2", " 3"}},
                                New With {.fig = {22, 23}, .listy = {15, 13}, .wpisy = {" 1 3 2 4", " 2 3 1 4"}, .tr = 7, .rad = 7, .wynik = {"twardy prostokąt", " 1 2", " 3 4"}}}
