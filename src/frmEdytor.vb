@@ -50,6 +50,7 @@ Public Class frmEdytor
         If horoskop = "edytor" Then
             frmAstrolog.Opacity = 1
             wczytajMenu(1)
+            If lupka Then frmAstrolog.Show()
         Else
             frmAstrolog.Opacity = 1
             menuTak()
@@ -123,13 +124,13 @@ Public Class frmEdytor
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
-                ' Each line gets vbCrLf appended, so the loaded text always ends with a line
-                ' break.
+                ' Each line gets vbCrLf appended, so a loaded text always ends with a line break;
+                ' an empty file gives no text.
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -145,11 +146,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -165,11 +166,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -185,11 +186,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -205,11 +206,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -225,11 +226,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -245,11 +246,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -265,11 +266,11 @@ Public Class frmEdytor
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -284,11 +285,11 @@ Public Class frmEdytor
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -303,11 +304,11 @@ Public Class frmEdytor
             FileOpen(edytnum, nazwapliku, OpenMode.Input)
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -324,11 +325,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum
@@ -352,11 +353,11 @@ Public Class frmEdytor
 
 
             linia1 = ""
-            Do
+            Do Until EOF(edytnum)
 
                 linia1 = linia1 + LineInput(edytnum) + vbCrLf
 
-            Loop Until EOF(edytnum)
+            Loop
 
             RichTextBox1.Text = linia1
             p = edytnum

@@ -37,18 +37,15 @@ Partial Public Class frmUstawienia
             lblWybór.Text = (tlo + 1).ToString
             optRzeczywisty.Checked = True
             optSredni.Checked = True
-            ' wyswietl is split into flags; with 79, each of the seven tests below comes out True
-            ' (79 Mod 2 = 1, 79 Mod 4 = 3, 79 Mod 8 = 7, and 79 divided by 8, 16, 32 and 64 gives
-            ' 9, 4, 2 and 1).
+            ' wyswietl is split into its bits as wczytajObiekty does; 79 = 64 + 8 + 4 + 2 + 1 leaves
+            ' only wysVtx (16) and wysPkt (32) off.
             wyswietl = 79
             wysCer = wyswietl Mod 2 = 1
             wysEri = (wyswietl Mod 4 = 2) Or (wyswietl Mod 4 = 3)
             wysCzK = wyswietl Mod 8 > 3
-            ' These tests check whether wyswietl reaches 8, 16, 32 or 64, not whether a single bit
-            ' is set.
-            wysChi = Int(wyswietl / 8) > 0
-            wysVtx = Int(wyswietl / 16) > 0
-            wysPkt = Int(wyswietl / 32) > 0
+            wysChi = Int(wyswietl / 8) Mod 2 = 1
+            wysVtx = Int(wyswietl / 16) Mod 2 = 1
+            wysPkt = Int(wyswietl / 32) Mod 2 = 1
             wysPla = Int(wyswietl / 64) > 0
             cboInterpretRad.Text = "Sortowanie tematyczne" : cboInterpretTra.Text = "Sortowanie chronologiczne"
             optPojedyncze.Checked = True

@@ -90,6 +90,8 @@ Partial Public Class frmUstawienia
             ' **** UKLAD DOMÓW ****
 
             sysd = "Placidus"
+            ' The restart promised above, which reads these settings back.
+            wyrazOpa = "formularz"
 
         Else
             'DRUK
@@ -489,7 +491,6 @@ Partial Public Class frmUstawienia
                 Else
                     cboAyanamsa.Text = "Lahiri"
                 End If
-                cboAyanamsa.Text = "Lahiri"
                 cboAyanamsa.Enabled = True
             Else
                 optTropikalny.Checked = True
@@ -530,7 +531,8 @@ Partial Public Class frmUstawienia
 
     Private Sub optDefiniowane_CheckedChanged_(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDefiniowane.CheckedChanged
         ' iDruk(0) is used as the slot remembering the interpretation type before the switch.
-        ' CheckedChanged also fires when this option becomes unchecked.
+        ' CheckedChanged also fires when this option becomes unchecked, which changes nothing.
+        If Not optDefiniowane.Checked Then Exit Sub
         iDruk(0) = iDruk(9) 'zapamiętanie interpretacji sprzed zmiany
         iDruk(9) = 3
         WczytajWladztwo()

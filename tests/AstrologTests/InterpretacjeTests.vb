@@ -8,18 +8,25 @@ Public Class InterpretacjeTests
         End Get
     End Property
 
-    ' Jan Kowalski's radix gets the editor with opisy\Kowalski Jan.txt; anyone else gets the demo notice.
+    ' Jan Kowalski's radix gets the editor with opisy\Kowalski Jan.txt (an empty file, an empty text);
+    ' anyone else gets the demo notice.
     <Fact>
     Public Sub InterpretacjaRadixuOsobyPrzykladowej()
         Dim glowne = SolariuszTests.Okno()
         horoskop = "radix" : odkryj = "" : lw = "r" : okresowe = "n"
         osoba1 = "Jan Kowalski" : yy1 = 1970 : mm1 = 1 : dd1 = 2
+        Dim opis = Application.StartupPath & "\opisy\Kowalski Jan.txt", tresc = File.ReadAllBytes(opis)
         Try
             przyciski()
             Assert.True(glowne.mnuInterpretuj.Visible)
             glowne.mnuInterpretuj.PerformClick()
             Assert.True(Edytor.Visible)
             Assert.StartsWith("Jan Kowalski - horoskop radix", Edytor.RichTextBox1.Text)
+            Edytor.Close()
+            File.WriteAllBytes(opis, {})
+            glowne.mnuInterpretuj.PerformClick()
+            Assert.True(Edytor.Visible)
+            Assert.Equal("", Edytor.RichTextBox1.Text)
             Edytor.Close()
 
             osoba1 = "Anna Nowak"
@@ -28,6 +35,7 @@ Public Class InterpretacjeTests
             Assert.StartsWith("Opisy interpretacyjne horoskopu radix: Opisy interpretacyjne horoskopu radix w wersji DEMO", Komunikaty.Teksty.Single())
         Finally
             Edytor.Close()
+            File.WriteAllBytes(opis, tresc)
             horoskop = "menu" : lw = "" : osoba1 = ""
         End Try
     End Sub

@@ -1,21 +1,24 @@
 Public Class UstawieniaTests
     ' Ustawienia → Użytkownika: Accept writes the house system into domy.txt and the 32 settings into
     ' ustaw.txt (iDruk(2), the barren rays, is its second field), and the next chart reads them from sysd
-    ' and jałowy.
+    ' and jałowy. A sidereal zodiac chosen again keeps the stored ayanamsa (Krishnamurti, 2).
     <Fact>
     Public Sub AkceptujZapisujeWybraneUstawienia()
         StanUstawien.Zachowaj()
         Try
+            iDruk(23) = 2 : wczytajUstawienia()
             Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuUzytkownika, Formy.frmUstawienia)
             Assert.True(okno.Visible)
             okno.optKoch.Checked = True
             okno.cboJalowy.Text = "Półsekstyl i kwinkunks Tak"
+            okno.optTropikalny.Checked = True : okno.optSyderyczny.Checked = True
             okno.cmdAkceptuj.PerformClick()
 
             Assert.Equal("Koch", File.ReadAllText(StanUstawien.Plik("domy.txt")).Trim())
             Assert.Equal("7", File.ReadAllText(StanUstawien.Plik("ustaw.txt")).Split(","c)(1))
             Assert.Equal("Koch", sysd)
             Assert.Equal(7, CInt(jałowy))
+            Assert.Equal(2, CInt(iDruk(23)))
         Finally
             StanUstawien.Przywroc()
         End Try
@@ -46,7 +49,8 @@ Public Class UstawieniaTests
     End Sub
 
     ' Ustawienia → Standardowe writes Placidus into domy.txt as the window opens and shows the program's
-    ' standard choices, which Accept then saves (barren rays "Kwinkunks Tak" = 5).
+    ' standard choices (bodies 79: no Vertex, 16, nor Part of Fortune, 32), which Accept then saves (barren
+    ' rays "Kwinkunks Tak" = 5).
     <Fact>
     Public Sub StandardoweWracajaDoUstawienProgramu()
         StanUstawien.Zachowaj()
@@ -55,6 +59,7 @@ Public Class UstawieniaTests
             Dim okno As frmUstawienia = StanUstawien.Otworz(Formy.frmAstrolog.mnuNasze, Formy.frmUstawienia)
             Assert.Equal("Placidus", File.ReadAllText(StanUstawien.Plik("domy.txt")).Trim())
             Assert.Equal("Kwinkunks Tak", okno.cboJalowy.Text)
+            Assert.False(wysVtx Or wysPkt)
             okno.cmdAkceptuj.PerformClick()
 
             Assert.Equal("5", File.ReadAllText(StanUstawien.Plik("ustaw.txt")).Split(","c)(1))
