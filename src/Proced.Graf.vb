@@ -414,7 +414,18 @@ Partial Module Proced
         End If
         ' In a single-line If both calls run only when ld = 0.
         hName("Astrolog1") : If ld = 0 Then czasgw() : pozycjeGraf()
-        krok = 0 : licznik = 0
+        licznik = 0
+        ' Days per sample, as kroki and the labels above span them: a 48th or a 24th of a day
+        ' over 15 days or a month, 2 minutes over a day, a quarter or half a day over a half-year
+        ' or a year, a 48th or a 24th of a year over 12 or 25 years (100 when cykl = 1). Whole
+        ' days go to d and the rest, in minutes, to f: 0.25 leaves d and adds 360 to f.
+        If aspefem And cykl <> 4 And cykl <> 6 And Left(horoskop, 11) <> "okresharmon" Or cykl = 5 Then
+            krok = 1 / (48 + 24 * (cw = "2"))
+        ElseIf cykl = 6 Then
+            krok = 1 / 720
+        Else
+            krok = Choose(Val(cw), 0.25, 0.5, 365.25 / 48, 365.25 / 24 * (1 - 3 * (cykl = 1)))
+        End If
         For i = 1 To 17 - 136 * (Left(horoskop, 11) = "okresharmon" And easp = 0)
             a(i) = 0
             For l = 1 To 7
@@ -645,17 +656,6 @@ L5:                         If f1(i, l + 1) = 0 Then
                     End If
                 Next
             Next
-            ' Days per sample, as kroki and the labels above span them: a 48th or a 24th of a day
-            ' over 15 days or a month, 2 minutes over a day, a quarter or half a day over a half-year
-            ' or a year, a 48th or a 24th of a year over 12 or 25 years (100 when cykl = 1). Whole
-            ' days go to d and the rest, in minutes, to f: 0.25 leaves d and adds 360 to f.
-            If aspefem And cykl <> 4 And cykl <> 6 And Left(horoskop, 11) <> "okresharmon" Or cykl = 5 Then
-                krok = 1 / (48 + 24 * (cw = "2"))
-            ElseIf cykl = 6 Then
-                krok = 1 / 720
-            Else
-                krok = Choose(Val(cw), 0.25, 0.5, 365.25 / 48, 365.25 / 24 * (1 - 3 * (cykl = 1)))
-            End If
             ' No date is advanced after the last sample.
             If g2 < kroki Then
                 d = d + Int(krok) : f = f + 1440 * (krok - Int(krok))

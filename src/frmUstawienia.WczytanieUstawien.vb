@@ -37,16 +37,8 @@ Partial Public Class frmUstawienia
             lblWybór.Text = (tlo + 1).ToString
             optRzeczywisty.Checked = True
             optSredni.Checked = True
-            ' wyswietl is split into its bits as wczytajObiekty does; 79 = 64 + 8 + 4 + 2 + 1 leaves
-            ' only wysVtx (16) and wysPkt (32) off.
-            wyswietl = 79
-            wysCer = wyswietl Mod 2 = 1
-            wysEri = (wyswietl Mod 4 = 2) Or (wyswietl Mod 4 = 3)
-            wysCzK = wyswietl Mod 8 > 3
-            wysChi = Int(wyswietl / 8) Mod 2 = 1
-            wysVtx = Int(wyswietl / 16) Mod 2 = 1
-            wysPkt = Int(wyswietl / 32) Mod 2 = 1
-            wysPla = Int(wyswietl / 64) > 0
+            ' 79 = 64 + 8 + 4 + 2 + 1 leaves only wysVtx (16) and wysPkt (32) off.
+            wyswietl = 79 : wczytajObiekty()
             cboInterpretRad.Text = "Sortowanie tematyczne" : cboInterpretTra.Text = "Sortowanie chronologiczne"
             optPojedyncze.Checked = True
             chkGodzinaPlanetarna.Checked = True
